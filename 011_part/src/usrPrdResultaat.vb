@@ -1,0 +1,16 @@
+''' <summary>
+''' Both labels keep their placeholder text until the caller fills them.
+''' </summary>
+Public Class usrPrdResultaat
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+End Class
