@@ -7,22 +7,32 @@ Module modBackEnd
 
 #Region "Start"
 
-	Private ReadOnly varCommands As String() = { _
-		"(no job is joined yet)"}
-
 	Public Function Main(ByVal parArgs As String()) As Integer
 		If parArgs.Length = 0 Then
-			Console.WriteLine("Back end: BackEnd <command> [arguments]")
-			Console.WriteLine("Commands:")
-			For Each lokCommand As String In varCommands
-				Console.WriteLine("  " & lokCommand)
-			Next
+			mtdCommandsPrint()
 			Return 0
 		End If
 		Try
 			Select Case parArgs(0).ToLowerInvariant
+				' 002 pin
+
+				' 004 zip
+
+				' 006 backup
+
+				' 007 bank
+
+				' 009 map
+
+				' 011 periode
+
+				' 012 rdc vwe
+
+				' 012 mail
+
 				Case Else
 					Console.Error.WriteLine("Unknown command: " & parArgs(0))
+					mtdCommandsPrint()
 					Return 2
 			End Select
 		Catch ex As Exception
@@ -31,6 +41,53 @@ Module modBackEnd
 		End Try
 	End Function
 
+	Private Sub mtdCommandsPrint()
+		Console.WriteLine("Back end: BackEnd <command> [arguments]")
+		Console.WriteLine("Commands:")
+		' 002 pin
+
+		' 004 zip
+
+		' 006 backup
+
+		' 007 bank
+
+		' 009 map
+
+		' 011 periode
+
+		' 012 rdc vwe
+
+		' 012 mail
+
+	End Sub
+
+	''' <summary>Reads name=value arguments from parFirst on.</summary>
+	Friend Function mtdArgsNameValues(ByVal parArgs As String(), ByVal parFirst As Integer) As Dictionary(Of String, String)
+		Dim lokValues As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+		For lokIndex As Integer = parFirst To parArgs.Length - 1
+			Dim lokPos As Integer = parArgs(lokIndex).IndexOf("="c)
+			If lokPos > 0 Then lokValues(parArgs(lokIndex).Substring(0, lokPos)) = parArgs(lokIndex).Substring(lokPos + 1)
+		Next
+		Return lokValues
+	End Function
+
 #End Region
+
+	' 002 pin
+
+	' 004 zip
+
+	' 006 backup
+
+	' 007 bank
+
+	' 009 map
+
+	' 011 periode
+
+	' 012 rdc vwe
+
+	' 012 mail
 
 End Module
