@@ -1,0 +1,10 @@
+namespace DorbeRel.quavoRix
+{
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// A handler of the evtOperationTimeLast event of clsObjTimeEstimator.
+    /// </summary>
+    [ComVisible(false)]
+    public delegate void __clsObjTimeEstimator_evtOperationTimeLastEventHandler();
+}
