@@ -157,7 +157,7 @@ Public Class clsZipFile
                 ' Encryption is switched on only for a non-empty password. Otherwise EncryptFlag
                 ' stays False, as mtdZipAdjust set it.
                 .EncryptFlag = True
-                .EncryptCode = ssnMethods1000.clsMtdString.mtdStringChopTrailing(parZipPassword, 65)
+                .EncryptCode = clsMtdString.mtdStringChopTrailing(parZipPassword, 65)
             End If
             ' mtdZipAdjust cleared AddCommentFlag, so it must be set again after that reset.
             .AddCommentFlag = True
@@ -175,18 +175,18 @@ Public Class clsZipFile
                 '
                 varFileCount = varFileCount + 1
                 ' One file per archive: ItemList holds a single entry for every pass.
-                .ItemList = ssnMethods1000.clsMtdString.mtdStringQuotesAdd(varFileName)
+                .ItemList = clsMtdString.mtdStringQuotesAdd(varFileName)
                 ' The archive name uses only the input file name, so two inputs with the same name
                 ' in different folders target the same archive.
-                varFileNameZip = ssnMethods1000.clsMtdString.mtdStringCharEndWith(parZipFolder, "\") & IO.Path.GetFileNameWithoutExtension(varFileName) & parZipExt
+                varFileNameZip = clsMtdString.mtdStringCharEndWith(parZipFolder, "\") & IO.Path.GetFileNameWithoutExtension(varFileName) & parZipExt
                 .ZIPFile = varFileNameZip
                 ' The count starts at 1, so the last file reports varFileCount equal to
                 ' varReturnCount.
-                RaiseEvent evtZipMajorStatus(varFileName, ssnMethods1000.clsMtdMath.mtdMathPercentage(varFileCount, varReturnCount), varZipCancel)
+                RaiseEvent evtZipMajorStatus(varFileName, clsMtdMath.mtdMathPercentage(varFileCount, varReturnCount), varZipCancel)
                 ' Reset for each file, because the previous file may have been skipped.
                 varFileProcessed = True
                 '
-                If ssnMethods1000.clsMtdFile.mtdFileExtNameCheck(varFileNameZip) = ssnMethods1000.clsMtdFile.enmFileExtName.encFileExtNameAllowed Then
+                If clsMtdFile.mtdFileExtNameCheck(varFileNameZip) = clsMtdFile.enmFileExtName.encFileExtNameExists Then
                     ' This branch handles a target archive that the prompts report as already
                     ' existing.
                     Select Case parZipOverwrite
@@ -203,7 +203,7 @@ Public Class clsZipFile
                                 Case enmZipResponse.encZipResponseIdYes
                                     ' The old archive is removed before compressing. If deletion
                                     ' fails, only this file is skipped and the loop goes on.
-                                    If ssnMethods1000.clsMtdFile.mtdFileDelete(varFileNameZip) Then
+                                    If clsMtdFile.mtdFileDelete(varFileNameZip) Then
                                         ' all OK; no code needed
                                     Else
                                         MsgBox("ssnZip.clsZipFile: Het bestand " & varFileNameZip & " is niet aangemaakt omdat het bestaande bestand niet verwijderd kon worden.", MsgBoxStyle.Information, parZipMsgBoxTitle)
@@ -224,7 +224,7 @@ Public Class clsZipFile
                             End Select
                         ' Silent mode deletes the existing archive without asking.
                         Case enmZipOverwrite.encZipOverwriteSilent
-                            If ssnMethods1000.clsMtdFile.mtdFileDelete(varFileNameZip) Then
+                            If clsMtdFile.mtdFileDelete(varFileNameZip) Then
                                 ' all OK; no code needed
                             Else
                                 MsgBox("ssnZip.clsZipFile: Het bestand " & varFileNameZip & " is niet aangemaakt omdat het bestaande bestand niet verwijderd kon worden.", vbInformation, parZipMsgBoxTitle)
@@ -522,10 +522,10 @@ mtdZipFilesError:
                 .ActionDZ = CDUnZipNET.DUZACTION.UNZ_NextItem
                 varFileInfo(varFileIndex, enmZupFileInfoIndex.encZupFileInfoFileExt) = .zi_FileName
                 varDataTime = .zi_DateTimeEx
-                ssnMethods1000.clsMtdString.mtdStringDateTimeSplit(varDataTime, varDate, varTime)
+                clsMtdString.mtdStringDateTimeSplit(varDataTime, varDate, varTime)
                 ' The date part is reordered from CC_YY_MM_DD to DD_MM_YY_YY with "/" as
                 ' separator. The time part is appended unchanged.
-                varDate = ssnMethods1000.clsMtdString.mtdStringDateShuffle(varDate, "/", ssnMethods1000.clsMtdString.enmDateShuffleFormat.encDateShuffleFormatCC_YY_MM_DD, ssnMethods1000.clsMtdString.enmDateShuffleFormat.encDateShuffleFormatDD_MM_YY_YY)
+                varDate = clsMtdString.mtdStringDateShuffle(varDate, "/", clsMtdString.enmDateShuffleFormat.encDataShuffleFormatYMD, clsMtdString.enmDateShuffleFormat.encDataShuffleFormatDMY)
                 varFileInfo(varFileIndex, enmZupFileInfoIndex.encZupFileInfoDateTime) = varDate & " " & varTime
                 ' "N0" formats with the current culture's group separator and no decimals. For
                 ' example, 1234567 becomes "1,234,567" under en-US and "1.234.567" under nl-NL.
@@ -636,7 +636,7 @@ mtdZipFilesError:
             If parZupPassword <> "" Then
                 ' Decryption is switched on only for a non-empty password.
                 .DecryptFlag = True
-                .DecryptCode = ssnMethods1000.clsMtdString.mtdStringChopTrailing(parZupPassword, 65)
+                .DecryptCode = clsMtdString.mtdStringChopTrailing(parZupPassword, 65)
             End If
             .RecurseFlag = False
             .NoDirectoryItemsFlag = True ' do not create directories when unzipping files i.e. flatten the directory structure
@@ -659,19 +659,19 @@ mtdZipFilesError:
                 If parZupFile Is Nothing Then
                     ' Without names, a timestamp is appended. An archive restored twice within the
                     ' same second gets the same name both times.
-                    varZupFolderFileExt = ssnMethods1000.clsMtdString.mtdStringCharEndWith(parZupFolder, "\") & IO.Path.GetFileNameWithoutExtension(varZipFolderFileExt) & " - teruggezet " & ssnMethods1000.clsMtdString.mtdStringDateTime(Now, ssnMethods1000.clsMtdString.enmDateTimeFormat.encDateTimeFormatdd_mm_yyyy_hh_mm_ss) & parZupExt
+                    varZupFolderFileExt = clsMtdString.mtdStringCharEndWith(parZupFolder, "\") & IO.Path.GetFileNameWithoutExtension(varZipFolderFileExt) & " - teruggezet " & clsMtdString.mtdStringDateTime(Now, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSEnkPnt) & parZupExt
                 Else
                     ' varFileNameIndex is already incremented, so subtracting 1 gives the
                     ' archive's 0-based position.
-                    varZupFolderFileExt = ssnMethods1000.clsMtdString.mtdStringCharEndWith(parZupFolder, "\") & parZupFile(varFileNameIndex - 1) & parZupExt
+                    varZupFolderFileExt = clsMtdString.mtdStringCharEndWith(parZupFolder, "\") & parZupFile(varFileNameIndex - 1) & parZupExt
                 End If
                 ' Unlike mtdZipFiles, the major status reports the destination path, not the
                 ' source.
-                RaiseEvent evtZupMajorStatus(varZupFolderFileExt, ssnMethods1000.clsMtdMath.mtdMathPercentage(varFileNameIndex, varReturnCount), varZupCancel)
+                RaiseEvent evtZupMajorStatus(varZupFolderFileExt, clsMtdMath.mtdMathPercentage(varFileNameIndex, varReturnCount), varZupCancel)
                 varFileProcessed = True
                 '
 
-                If ssnMethods1000.clsMtdFile.mtdFileExtNameCheck(varZupFolderFileExt) = ssnMethods1000.clsMtdFile.enmFileExtName.encFileExtNameAllowed Then
+                If clsMtdFile.mtdFileExtNameCheck(varZupFolderFileExt) = clsMtdFile.enmFileExtName.encFileExtNameExists Then
                     Select Case parZipOverwrite
                         Case enmZipOverwrite.encZipOverwriteMessage
                             If parZipFolderFileExtArray.GetLength(0) = 1 Then
@@ -684,7 +684,7 @@ mtdZipFilesError:
                                 Case enmZipResponse.encZipResponseIdYes
                                     ' The existing file is deleted here, because mtdZupAdjust sets
                                     ' OverwriteFlag to False.
-                                    If ssnMethods1000.clsMtdFile.mtdFileDelete(varZupFolderFileExt) Then
+                                    If clsMtdFile.mtdFileDelete(varZupFolderFileExt) Then
                                         ' all OK; no code needed
                                     Else
                                         MsgBox("ssnZip.clsZipFile: Het bestand " & varZupFolderFileExt & " is niet teruggezet omdat het bestaande bestand niet verwijderd kon worden.", MsgBoxStyle.Information, parZupMsgBoxTitle)
@@ -702,7 +702,7 @@ mtdZipFilesError:
                                     ' do not unzip this file
                             End Select
                         Case enmZipOverwrite.encZipOverwriteSilent
-                            If ssnMethods1000.clsMtdFile.mtdFileDelete(varZupFolderFileExt) Then
+                            If clsMtdFile.mtdFileDelete(varZupFolderFileExt) Then
                                 ' all OK; no code needed
                             Else
                                 MsgBox("ssnZip.clsZipFile: Het bestand " & varZupFolderFileExt & " is niet teruggezet omdat het bestaande bestand niet verwijderd kon worden.", MsgBoxStyle.Information, parZupMsgBoxTitle)
@@ -780,7 +780,7 @@ mtdZupFilesError:
         '
         Dim varCancel As Boolean
         ' The leading "Extracting:" word is dropped and the text trimmed before forwarding.
-        RaiseEvent evtZupMinorStatus(Trim(ssnMethods1000.clsMtdString.mtdStringWordsDeleteLeading(parZupItemName, "Extracting:")), parZupPercentage, varCancel)
+        RaiseEvent evtZupMinorStatus(Trim(clsMtdString.mtdStringWordsDeleteLeading(parZupItemName, "Extracting:")), parZupPercentage, varCancel)
         varZupCancel = varCancel
         parZupCancel = CInt(varCancel)
         '
