@@ -17,6 +17,12 @@ Module modBackEnd
 				' 002 pin
 
 				' 004 zip
+				Case "zip"
+					Return mtdZip(parArgs)
+				Case "unzip"
+					Return mtdUnzip(parArgs)
+				Case "ziplist"
+					Return mtdZipList(parArgs)
 
 				' 006 backup
 
@@ -47,6 +53,9 @@ Module modBackEnd
 		' 002 pin
 
 		' 004 zip
+		Console.WriteLine("  zip <zip-folder> <file>... [password=..] [comment=..] [ext=.zip]   one archive per file")
+		Console.WriteLine("  unzip <folder> <archive>... [password=..] [names=a,b] [ext=..]   each archive's items under its name")
+		Console.WriteLine("  ziplist <archive>   the archive's items (name, date, sizes, attributes) and comment")
 
 		' 006 backup
 
@@ -77,6 +86,106 @@ Module modBackEnd
 	' 002 pin
 
 	' 004 zip
+#Region "004 zip"
+
+	''' <summary>BackEnd zip: clsZipFile.mtdZipFiles as the suite calls it, one archive per file, never overwriting.</summary>
+	Private Function mtdZip(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		Dim lokFiles As List(Of String) = mtdZipArgsPlain(parArgs)
+		If lokFiles.Count < 2 Then
+			Console.Error.WriteLine("zip <zip-folder> <file>... [password=..] [comment=..] [ext=.zip]")
+			Return 2
+		End If
+		Dim lokZipFile As clsZipFile = mtdZipFileNew()
+		Dim lokZipped() As String = Nothing
+		Dim lokResult As Boolean = lokZipFile.mtdZipFiles(lokFiles.GetRange(1, lokFiles.Count - 1).ToArray, mtdZipOption(lokOptions, "password", ""), mtdZipOption(lokOptions, "comment", ""), "Back end", clsZipFile.enmZipThreadControl.encZipThreadControlDyna, clsZipFile.enmZipOverwrite.encZipOverwriteNot, lokFiles(0), mtdZipOption(lokOptions, "ext", ".zip"), lokZipped)
+		Return mtdZipResultPrint(lokResult, lokZipped)
+	End Function
+
+	''' <summary>BackEnd unzip: clsZipFile.mtdZupFiles into a folder under the given names (or the timestamped default), replacing existing files.</summary>
+	Private Function mtdUnzip(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		Dim lokFiles As List(Of String) = mtdZipArgsPlain(parArgs)
+		If lokFiles.Count < 2 Then
+			Console.Error.WriteLine("unzip <folder> <archive>... [password=..] [names=a,b] [ext=..]")
+			Return 2
+		End If
+		Dim lokNames() As String = Nothing
+		If lokOptions.ContainsKey("names") Then lokNames = lokOptions("names").Split(","c)
+		Dim lokZipFile As clsZipFile = mtdZipFileNew()
+		Dim lokUnzipped() As String = Nothing
+		Dim lokResult As Boolean = lokZipFile.mtdZupFiles(lokFiles.GetRange(1, lokFiles.Count - 1).ToArray, mtdZipOption(lokOptions, "password", ""), "Back end", clsZipFile.enmZipThreadControl.encZipThreadControlDyna, clsZipFile.enmZipOverwrite.encZipOverwriteSilent, lokFiles(0), lokNames, mtdZipOption(lokOptions, "ext", ""), lokUnzipped)
+		Return mtdZipResultPrint(lokResult, lokUnzipped)
+	End Function
+
+	''' <summary>BackEnd ziplist: count, comment and items of one archive.</summary>
+	Private Function mtdZipList(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 2 Then
+			Console.Error.WriteLine("ziplist <archive>")
+			Return 2
+		End If
+		Dim lokZipFile As New clsZipFile
+		Dim lokOwner As clsZipFile.enmZipThreadControl = clsZipFile.enmZipThreadControl.encZipThreadControlOwner
+		Console.WriteLine("Items: " & lokZipFile.mtdZupFileCountGet(parArgs(1), lokOwner))
+		Console.WriteLine("Comment: " & lokZipFile.mtdZupCommentGet(parArgs(1), lokOwner))
+		Dim lokInfo(,) As String = lokZipFile.mtdZupFileInfoGet(parArgs(1), lokOwner)
+		If lokInfo Is Nothing Then Return 1
+		For lokIndex As Integer = 0 To lokInfo.GetUpperBound(0)
+			Console.WriteLine(String.Join(vbTab, lokInfo(lokIndex, clsZipFile.enmZupFileInfoIndex.encZupFileInfoFileExt), lokInfo(lokIndex, clsZipFile.enmZupFileInfoIndex.encZupFileInfoDateTime), lokInfo(lokIndex, clsZipFile.enmZupFileInfoIndex.encZupFileInfoSizeZip), lokInfo(lokIndex, clsZipFile.enmZupFileInfoIndex.encZupFileInfoSizeZup), lokInfo(lokIndex, clsZipFile.enmZupFileInfoIndex.encZupFileInfoAttributes)))
+		Next
+		Return 0
+	End Function
+
+	''' <summary>A clsZipFile whose progress events are printed; the message boxes it shows are printed and closed, standing in for the user's OK.</summary>
+	Private Function mtdZipFileNew() As clsZipFile
+		Dim lokZipFile As New clsZipFile
+		AddHandler lokZipFile.evtZipMajorStatus, Sub(parName As String, parPercentage As Integer, ByRef parCancel As Boolean) Console.WriteLine("zip major " & parPercentage & "% " & parName)
+		AddHandler lokZipFile.evtZipMinorStatus, Sub(parName As String, parPercentage As Integer, ByRef parCancel As Boolean) Console.WriteLine("zip minor " & parPercentage & "% " & parName)
+		AddHandler lokZipFile.evtZupMajorStatus, Sub(parName As String, parPercentage As Integer, ByRef parCancel As Boolean) Console.WriteLine("unzip major " & parPercentage & "% " & parName)
+		AddHandler lokZipFile.evtZupMinorStatus, Sub(parName As String, parPercentage As Integer, ByRef parCancel As Boolean) Console.WriteLine("unzip minor " & parPercentage & "% " & parName)
+		Dim lokTimer As New System.Windows.Forms.Timer With {.Interval = 100}
+		AddHandler lokTimer.Tick, AddressOf mtdZipMsgBoxAnswer
+		lokTimer.Start()
+		Return lokZipFile
+	End Function
+
+	Private Sub mtdZipMsgBoxAnswer(ByVal sender As Object, ByVal e As EventArgs)
+		For Each lokForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+			If lokForm.Modal Then
+				' Mono's message box keeps its text in this field.
+				Dim lokText As Reflection.FieldInfo = lokForm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+				Console.WriteLine("MsgBox [" & lokForm.Text & "] " & If(lokText Is Nothing, "", CStr(lokText.GetValue(lokForm))))
+				lokForm.Close()
+				Exit For
+			End If
+		Next
+	End Sub
+
+	Private Function mtdZipResultPrint(ByVal parResult As Boolean, ByVal parFiles() As String) As Integer
+		Console.WriteLine("Result: " & parResult)
+		If parFiles IsNot Nothing Then
+			For Each lokFile As String In parFiles
+				Console.WriteLine("  " & lokFile)
+			Next
+		End If
+		Return If(parResult, 0, 1)
+	End Function
+
+	''' <summary>The arguments after the command that are not name=value.</summary>
+	Private Function mtdZipArgsPlain(ByVal parArgs As String()) As List(Of String)
+		Dim lokPlain As New List(Of String)
+		For lokIndex As Integer = 1 To parArgs.Length - 1
+			If parArgs(lokIndex).IndexOf("="c) <= 0 Then lokPlain.Add(parArgs(lokIndex))
+		Next
+		Return lokPlain
+	End Function
+
+	Private Function mtdZipOption(ByVal parOptions As Dictionary(Of String, String), ByVal parName As String, ByVal parDefault As String) As String
+		If parOptions.ContainsKey(parName) Then Return parOptions(parName)
+		Return parDefault
+	End Function
+
+#End Region
 
 	' 006 backup
 

@@ -169,7 +169,7 @@ Public Class CDUnZipNET
 					Dim lokCount As Integer = lokIn.Read(lokBuffer, 0, lokBuffer.Length)
 					If lokCount > 0 Then lokOut.Write(lokBuffer, 0, lokCount)
 					lokDone += lokCount
-					If MinorStatusFlag Then
+					If MinorStatusFlag AndAlso (lokCount > 0 OrElse parEntry.Size <= 0) Then
 						RaiseEvent UnZipMinorStatus("Extracting: " & parEntry.Name, If(parEntry.Size <= 0, 100, CInt(lokDone * 100 \ parEntry.Size)), lokCancel)
 						If lokCancel <> 0 Then Throw New OperationCanceledException
 					End If

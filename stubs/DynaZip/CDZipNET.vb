@@ -146,7 +146,7 @@ Public Class CDZipNET
 				Dim lokCount As Integer = lokIn.Read(lokBuffer, 0, lokBuffer.Length)
 				If lokCount > 0 Then parZip.Write(lokBuffer, 0, lokCount)
 				lokDone += lokCount
-				If MinorStatusFlag Then
+				If MinorStatusFlag AndAlso (lokCount > 0 OrElse parLength = 0) Then
 					RaiseEvent ZipMinorStatus(parName, If(parLength = 0, 100, CInt(lokDone * 100 \ parLength)), lokCancel)
 					If lokCancel <> 0 Then Return False
 				End If
