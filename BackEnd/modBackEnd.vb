@@ -15,6 +15,8 @@ Module modBackEnd
 		Try
 			Select Case parArgs(0).ToLowerInvariant
 				' 002 pin
+				Case "pin"
+					Return mtdPin(parArgs)
 
 				' 004 zip
 
@@ -45,6 +47,7 @@ Module modBackEnd
 		Console.WriteLine("Back end: BackEnd <command> [arguments]")
 		Console.WriteLine("Commands:")
 		' 002 pin
+		Console.WriteLine("  pin <port> check|<amount>     CCV PIN terminal on a serial port: check the link, or pay an amount (12,34)")
 
 		' 004 zip
 
@@ -75,6 +78,33 @@ Module modBackEnd
 #End Region
 
 	' 002 pin
+#Region "002 pin"
+
+	''' <summary>pin &lt;port&gt; check|&lt;amount&gt;: checks the link with the CCV PIN terminal (mtdCheckCCV) or pays an
+	''' amount (mtdPinTransactie, written as 12,34), and prints what clsCCVCommunicatie gives back.</summary>
+	Private Function mtdPin(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 3 Then
+			Console.Error.WriteLine("Usage: BackEnd pin <port> check|<amount>")
+			Return 2
+		End If
+		Dim lokCultuur As New Globalization.CultureInfo("nl-NL")
+		Dim lokCCV As New pelreBex.clsCCVCommunicatie()
+		lokCCV.prpPortName = parArgs(1)
+		If parArgs(2).ToLowerInvariant = "check" Then
+			Console.WriteLine("Result: " & lokCCV.mtdCheckCCV().ToString)
+		Else
+			Dim lokBedrag As Decimal = Decimal.Parse(parArgs(2), Globalization.NumberStyles.AllowDecimalPoint Or Globalization.NumberStyles.AllowLeadingSign, lokCultuur)
+			Console.WriteLine("Result: " & lokCCV.mtdPinTransactie(lokBedrag).ToString)
+		End If
+		Console.WriteLine("TerminalNr: " & lokCCV.prpTerminalNr)
+		Console.WriteLine("Amount: " & lokCCV.prpAmount.ToString(lokCultuur))
+		Console.WriteLine("IssuerInf: " & lokCCV.prpIssuerInf)
+		Console.WriteLine("CardIssuer: " & lokCCV.prpCardIssuer.ToString)
+		Console.WriteLine("ExceptionMessage: " & lokCCV.prpExceptionMessage)
+		Return 0
+	End Function
+
+#End Region
 
 	' 004 zip
 

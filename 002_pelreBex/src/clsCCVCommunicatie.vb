@@ -421,7 +421,7 @@ Public Class clsCCVCommunicatie
 
         End Try
 
-        If retvalue <> enmTransactionResult.ecnNietGoed Then
+        If retvalue <> enmTransactionResult.ecnNietGoed AndAlso retvalue <> enmTransactionResult.encSlechtGeformatteerdBericht Then
             Me.varTerminalNr = strTerminalNumber
 
             Me.mtdParseAmountFromString(strAmountString)
