@@ -8,7 +8,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace nl.vwe.xmlmode_easy
+Namespace nl.vwe.diensten.apk
     
     ''' <summary>
     ''' Wraps the outcome of an asynchronous gebreken query. The return value sits in results at
