@@ -6,7 +6,6 @@ Imports System.Runtime.InteropServices
 ''' stay equal to it.
 ''' </summary>
 <ComClass(clsAntwTransactieOutputBase.ClassId, clsAntwTransactieOutputBase.InterfaceId, clsAntwTransactieOutputBase.EventsId, InterfaceShadows:=True)> _
-<Guid("D1D56E9A-D23B-4219-8971-960E3D6FDE3C")> _
 Public Class clsAntwTransactieOutputBase
     ''' <summary>
     ''' Each class in this file has its own three GUIDs. A new version made by copying a class needs
@@ -141,7 +140,6 @@ End Class
 ''' property. A change to a shared field has to be made in all four classes separately.
 ''' </summary>
 <ComClass(clsAntwTransactieOutputV2.ClassId, clsAntwTransactieOutputV2.InterfaceId, clsAntwTransactieOutputV2.EventsId)> _
-<Guid("3080859F-6E2B-41DA-AB0C-A48E72BF9A54")> _
 Public Class clsAntwTransactieOutputV2
     Public Const ClassId As String = "3080859F-6E2B-41DA-AB0C-A48E72BF9A54"
     Public Const InterfaceId As String = "2859B9C8-84A7-4C82-BDBF-4021A1BC1AA7"
@@ -272,7 +270,6 @@ Public Class clsAntwTransactieOutputV2
 End Class
 
 <ComClass(clsAntwTransactieOutputV1.ClassId, clsAntwTransactieOutputV1.InterfaceId, clsAntwTransactieOutputV1.EventsId)> _
-<Guid("E2C26654-19BA-488A-9E8B-8D2BFEF4AB96")> _
 Public Class clsAntwTransactieOutputV1
     Public Const ClassId As String = "E2C26654-19BA-488A-9E8B-8D2BFEF4AB96"
     Public Const InterfaceId As String = "05AFD850-A64C-4E94-8764-077B1E723924"
@@ -420,7 +417,6 @@ End Class
 ''' clsAntwTransactieOutputV1 plus vervaldatumkeuring.
 ''' </summary>
 <ComClass(clsAntwTransactieOutput.ClassId, clsAntwTransactieOutput.InterfaceId, clsAntwTransactieOutput.EventsId, InterfaceShadows:=True)> _
-<Guid("814472CC-38D5-4B09-A9B0-E93F0CDE2EDC")> _
 Public Class clsAntwTransactieOutput
     Public Const ClassId As String = "814472CC-38D5-4B09-A9B0-E93F0CDE2EDC"
     Public Const InterfaceId As String = "96DE26E0-BDF9-4E4C-AE61-2B16C8A29C67"

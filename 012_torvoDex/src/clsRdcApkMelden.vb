@@ -8,9 +8,7 @@ Imports torvoDex.nl.rdc.diensten.apk
 ''' COM-visible class that reports one inspection. The GUIDs are part of the COM contract; changing
 ''' them breaks clients registered against the current ones.
 ''' </summary>
-<System.Runtime.InteropServices.Guid("DF2D0B70-5F9C-473E-8D20-1A98DED006F8"), _
- System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None), _
- Microsoft.VisualBasic.ComClass("DF2D0B70-5F9C-473E-8D20-1A98DED006F8", "0FBF3BBB-1268-4002-B4A1-A9ABD3F80956", "90086CE6-014C-4B5C-A846-031813739AAC")> _
+<Microsoft.VisualBasic.ComClass("DF2D0B70-5F9C-473E-8D20-1A98DED006F8", "0FBF3BBB-1268-4002-B4A1-A9ABD3F80956", "90086CE6-014C-4B5C-A846-031813739AAC")> _
 Public Class clsRdcApkMelden
 
     ''' <summary>

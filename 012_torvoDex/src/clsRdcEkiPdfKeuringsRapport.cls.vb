@@ -3,7 +3,6 @@
 ''' the current values.
 ''' </summary>
 <ComClass(clsRdcEkiPdfKeuringsRapport.ClassId, clsRdcEkiPdfKeuringsRapport.InterfaceId, clsRdcEkiPdfKeuringsRapport.EventsId)> _
-<System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)> _
 Public Class clsRdcEkiPdfKeuringsRapport
 
     Public Const ClassId As String = "6E8EF50F-B877-4170-9D4F-3A370FF74454"

@@ -9,9 +9,7 @@ Imports System.Web.Services.Protocols
 ''' clients bind to these identifiers. Changing either one breaks callers that are already
 ''' registered.
 ''' </summary>
-<ComClass(clsRdcWwWijzigenWachtwoord.ClassId, clsRdcWwWijzigenWachtwoord.InterfaceId, clsRdcWwWijzigenWachtwoord.EventsId), _
- Guid("B622C26F-8349-4B6B-A48D-97022EAC948E"), _
- ClassInterface(ClassInterfaceType.None)> _
+<ComClass(clsRdcWwWijzigenWachtwoord.ClassId, clsRdcWwWijzigenWachtwoord.InterfaceId, clsRdcWwWijzigenWachtwoord.EventsId)> _
 Public Class clsRdcWwWijzigenWachtwoord
 #Region "COM-Registration-Related items"
 

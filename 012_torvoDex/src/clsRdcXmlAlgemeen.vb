@@ -8,9 +8,7 @@ Imports System.Runtime.InteropServices
 ''' mtdWwWijzigenWachtwoord copies RDCNUMMER, REFERENTIE, WACHTWOORD1 and WACHTWOORD2 into the
 ''' request.
 ''' </summary>
-<ComClass(clsRdcXmlAlgemeen.ClassId, clsRdcXmlAlgemeen.InterfaceId, clsRdcXmlAlgemeen.EventsId), _
- Guid("DBFE6E04-5B64-4258-A044-3D4C0EEC6E55"), _
- ClassInterface(ClassInterfaceType.None)> _
+<ComClass(clsRdcXmlAlgemeen.ClassId, clsRdcXmlAlgemeen.InterfaceId, clsRdcXmlAlgemeen.EventsId)> _
 Public Class clsRdcXmlAlgemeen
 
 #Region "COM-Registration-Related items"

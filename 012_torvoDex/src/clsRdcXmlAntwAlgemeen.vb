@@ -8,9 +8,7 @@ Imports System.Runtime.InteropServices
 ''' hands out instances of it as copies.
 ''' </summary>
 <ComClass(clsRdcXmlAntwAlgemeen.ClassId, clsRdcXmlAntwAlgemeen.InterfaceId, _
-   clsRdcXmlAntwAlgemeen.EventsId), _
- Guid("6DA9EF31-677D-46E1-8451-0F0168066066"), _
- ClassInterface(ClassInterfaceType.None)> _
+   clsRdcXmlAntwAlgemeen.EventsId)> _
 Public Class clsRdcXmlAntwAlgemeen
 
 #Region "COM-Registration-Related items"

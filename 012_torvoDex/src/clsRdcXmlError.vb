@@ -7,9 +7,7 @@ Imports System.Runtime.InteropServices
 ''' COM-visible error description: number, message and category, plus optional code, actor, detail
 ''' and RDW message.
 ''' </summary>
-<ComClass(clsRdcXmlError.ClassId, clsRdcXmlError.InterfaceId, clsRdcXmlError.EventsId), _
-  Guid("BB78A92C-9D03-404E-9BC5-DA8CA2588665"), _
-  ClassInterface(ClassInterfaceType.None)> _
+<ComClass(clsRdcXmlError.ClassId, clsRdcXmlError.InterfaceId, clsRdcXmlError.EventsId)> _
 Public Class clsRdcXmlError
 
 #Region "COM-Registration-Related items"

@@ -3,7 +3,6 @@ Imports System.Net
 ''' <summary>
 ''' The Guid attribute repeats ClassId; change neither without the other.
 ''' </summary>
-<System.Runtime.InteropServices.Guid("BC4FC765-AC7B-44e0-B398-093D7CE35590")> _
 <Microsoft.VisualBasic.ComClass(clsSimpleWebClient.ClassId, clsSimpleWebClient.InterfaceId, clsSimpleWebClient.EventsId)> _
 Public Class clsSimpleWebClient
 

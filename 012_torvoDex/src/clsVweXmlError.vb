@@ -7,9 +7,7 @@ Imports System.Runtime.InteropServices
 ''' Same shape as clsRdcXmlError, but without the RDW message and with its own GUIDs and category
 ''' enum. Instances of the two types cannot be compared with each other.
 ''' </summary>
-<ComClass(clsVweXmlError.ClassId, clsVweXmlError.InterfaceId, clsVweXmlError.EventsId), _
- Guid("CAC3EB7D-F7C2-44FF-8FD5-C3559337E1DA"), _
- ClassInterface(ClassInterfaceType.None)> _
+<ComClass(clsVweXmlError.ClassId, clsVweXmlError.InterfaceId, clsVweXmlError.EventsId)> _
 Public Class clsVweXmlError
 
 #Region "COM-Registration-Related items"
