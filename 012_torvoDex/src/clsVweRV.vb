@@ -80,7 +80,7 @@ Imports torvoDex.nl.vwe.xmlmode_easyRV
         ' A non-empty easy key code selects the enterprise URL. Nothing and "" both select the
         ' other URL.
         blnUseEnterPriseUrl = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
-        modTortadorXmlUtilities.mtdSetupVweConnectionProperties(Webservice, conServiceNameIntern, blnUseEnterPriseUrl)
+        modOmniXmlUtilities.mtdSetupVweConnectionProperties(Webservice, conServiceNameIntern, blnUseEnterPriseUrl)
 
         Try
             Service = Webservice.VersturenV2(request)
