@@ -174,8 +174,8 @@ Partial Public Class clsFrkRead
                         If varSrcPrgVersionNumber = 1 Then
                             varTrgFolderFileExt = .prpFrkFileExtNameGet
                             If InStr(varTrgFolderFileExt, "?") > 0 Then
-                                varTrgFolderFileExt = mtdStringWordsReplace(varTrgFolderFileExt, "?", "x", enmDoNumberOfTimes.encDoNumberOfTimesAll)
-                                varTrgFileExt = mtdStringWordsReplace(varTrgFileExt, "?", "x", enmDoNumberOfTimes.encDoNumberOfTimesAll)
+                                varTrgFolderFileExt = mtdStringWordsReplace(varTrgFolderFileExt, "?", "x", enmDoNumberOfTimes.encDoRepeat)
+                                varTrgFileExt = mtdStringWordsReplace(varTrgFileExt, "?", "x", enmDoNumberOfTimes.encDoRepeat)
                                 If varTrgFileExtUsage = False Then
                                     varTrgFileExtUsage = True
                                     Select Case varSrcFileType
@@ -214,7 +214,7 @@ Partial Public Class clsFrkRead
                                     mtdFrkSrcFileRead = enmFrkReadResult.encFrkReadResultErrorTrgFileInfoMissing
                                     Exit Function
                                 End If
-                                varTrgBinaryWriter = New BinaryWriter(File.OpenWrite(varTrgDriveFolderFileExtName))
+                                varTrgBinaryWriter = New BinaryWriter(File.Create(varTrgDriveFolderFileExtName))
                                 varTrgBinaryWriterOpen = True
                             End If
                             '* Perform event for read progress.
@@ -455,7 +455,7 @@ Partial Public Class clsFrkRead
                             mtdFrkDiskControlRead = ""
                             Exit Function
                         Else
-                            If mtdFileExtNameCheck(varSrcDriveFolderFileExt) <> clsMtdFile.enmFileExtName.encFileExtNameFile Then
+                            If mtdFileExtNameCheck(varSrcDriveFolderFileExt) <> clsMtdFile.enmFileExtName.encFileExtNameExists Then
                                 MsgBox("Het bestand " & varSrcDriveFolderFileExt & " staat niet in de map " & varSrcDriveFolderFileExt & ".", MsgBoxStyle.Information, varMsgBoxTitle)
                                 mtdFrkDiskControlRead = ""
                                 Exit Function
@@ -525,7 +525,7 @@ Partial Public Class clsFrkRead
                         varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
 
                     Case enmFrkDiskPhase.encFrkDiskPhaseCheckFileExists
-                        If mtdFileExtNameCheck(varSrcDriveFolderFileExt) <> clsMtdFile.enmFileExtName.encFileExtNameFile Then
+                        If mtdFileExtNameCheck(varSrcDriveFolderFileExt) <> clsMtdFile.enmFileExtName.encFileExtNameExists Then
                             If MsgBox("Deze disk in drive " & varDriveLetter & " bevat niet het juiste bestand. Verwijder de disk.", MsgBoxStyle.OkCancel, varMsgBoxTitle) = MsgBoxResult.Cancel Then
                                 mtdFrkDiskControlRead = ""
                                 Exit Function

@@ -213,13 +213,13 @@ Public Class clsFrkWrite
       'De Write permissie wordt gecontroleerd bij het wegschrijven. Mocht de file zijn beveiligd dan gaat openFile fout maar dat geeft geen problemen.
 
       'Als het eerste te creeren bestand al bestaat.
-      If clsMtdFile.mtdFileExtNameCheck(ParFileTrgOpen) = clsMtdFile.enmFileExtName.encFileExtNameExist Then
+      If clsMtdFile.mtdFileExtNameCheck(ParFileTrgOpen) = clsMtdFile.enmFileExtName.encFileExtNameExists Then
         If MsgBox("Het bestand " & ParFileTrgOpen & " bestaat al." & vbCrLf & "Wilt u dit bestand overschrijven ?", MsgBoxStyle.YesNo, varMsgBoxTitle) = MsgBoxResult.No Then
           Return CType(1, enmFrkWriteInfo)
         End If
       End If
 
-      varTrgBinaryWriter = New BinaryWriter(File.OpenWrite(ParFileTrgOpen))
+      varTrgBinaryWriter = New BinaryWriter(File.Create(ParFileTrgOpen))
       varTrgBinaryWriterOpen = True
       ParFileTrgSizeCurrent = varTrgFileSizeMax
       ParTrgHeaderByteNrEind = 0
@@ -319,7 +319,7 @@ Public Class clsFrkWrite
                     ParFileTrgOpen = clsMtdFile.mtdFileNamePostFixInsert(varTrgFolderFileExt, " Bestand " & ParFileTrgDiskNr & " van " & varTrgNrOfFiles)
                   End If
 
-                  varTrgBinaryWriter = New BinaryWriter(File.OpenWrite(ParFileTrgOpen))
+                  varTrgBinaryWriter = New BinaryWriter(File.Create(ParFileTrgOpen))
                   varTrgBinaryWriterOpen = True
 
                   'Aangepaste waardes t.b.v. bovenstaande header disk
