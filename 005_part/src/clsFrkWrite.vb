@@ -67,6 +67,73 @@ Public Class clsFrkWrite
   'Declaration of the event.
   Public Event evtFrkWriteProgress As evtFrkWriteProgressEventHandler
 
+  Public Function mtdFrkSrcFileInfoSet(ByVal parSrcPassword As String, ByVal parSrcHeaderData() As Byte, ByVal parSrcFakeFileData() As Byte, ByVal parSrcFolderFileExtArr() As String, ByVal parTrgFileType As clsFrkSupport.enmFrkFileType, ByVal parPrgVersionNumber As Byte) As Boolean
+    'Informatie t.b.v. de te lezen src files geven. De eerste file is altijd de informatie file (FakeFile.Dat, of zonder naam als er geen gegevens zijn).
+
+    Dim ParFakeFileData() As Byte
+    Dim ParFileObject As clsFrkFile
+    Dim ParFrkTransform As New clsFrkTransform
+    Dim ParSrcFolderFileExt As String
+
+    Try
+      varSrcFileCollection = Nothing
+
+      Select Case parTrgFileType
+        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpAccess
+          varTrgFileType = New System.Guid(clsFrkSupport.conFrkFileTypeBackUpAccess)
+        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql
+          varTrgFileType = New System.Guid(clsFrkSupport.conFrkFileTypeBackUpSql)
+        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeKlantExportAccess
+          varTrgFileType = New System.Guid(clsFrkSupport.conFrkFileTypeKlantExportAccess)
+        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntExportAccess
+          varTrgFileType = New System.Guid(clsFrkSupport.conFrkFileTypeAccntExportAccess)
+        Case Else
+          Return False
+      End Select
+
+      varPrgVersionNumber = parPrgVersionNumber
+      varTrgFileId = System.Guid.NewGuid
+      varSrcPasswordString = parSrcPassword
+      If parSrcPassword = "" Then
+        varSrcPasswordByteArr = Nothing
+      Else
+        varSrcPasswordByteArr = mtdFrkPasswordToBytes(parSrcPassword)
+      End If
+      varSrcHeaderData = clsMtdArray.mtdArrayCopy(parSrcHeaderData)
+
+      varSrcFileCollection = New Collection
+      If parSrcFakeFileData Is Nothing Then
+        varSrcFileCollection.Add(New clsFrkFile("", "", 0, Nothing))
+      Else
+        'Transformeren zoals clsFrkRead.mtdFrkSrcFileRead het terug doet.
+        ParFakeFileData = clsMtdArray.mtdArrayCopy(parSrcFakeFileData)
+        ParFrkTransform.mtdTrfTransform(ParFakeFileData, 23, 50, 1)
+        varSrcFileCollection.Add(New clsFrkFile("", clsFrkSupport.conFrkFakeFileDataNameExt, ParFakeFileData.Length, ParFakeFileData))
+      End If
+      For Each ParSrcFolderFileExt In parSrcFolderFileExtArr
+        varSrcFileCollection.Add(New clsFrkFile(clsMtdFolder.mtdFolderNameGet(ParSrcFolderFileExt), Path.GetFileName(ParSrcFolderFileExt), New FileInfo(ParSrcFolderFileExt).Length, Nothing))
+      Next ParSrcFolderFileExt
+
+      varSrcFileLengthTotal = mtdFrkFileSizeTotal(varSrcFileCollection)
+
+      'Omvang van de header zoals mtdFrkTrgDiskHeaderCreate die schrijft: size, type, versie, id, aantal, disks, password, header, per file en disk nr.
+      varTrgHeaderSizeTotal = 4 + 16 + 1 + 16 + 4 + 1 + 4 + 4 + 1
+      If varSrcPasswordByteArr IsNot Nothing Then varTrgHeaderSizeTotal = varTrgHeaderSizeTotal + varSrcPasswordByteArr.Length
+      If varSrcHeaderData IsNot Nothing Then varTrgHeaderSizeTotal = varTrgHeaderSizeTotal + varSrcHeaderData.Length
+      For Each ParFileObject In varSrcFileCollection
+        varTrgHeaderSizeTotal = varTrgHeaderSizeTotal + 4 + ParFileObject.prpFrkFileExtNameSizeGet + 1 + 8 + 1 + 8 + 8
+      Next ParFileObject
+
+      Return True
+
+    Catch ex As Exception
+      'Bijvoorbeeld een src file die niet bestaat, de aanroeper meldt dit.
+      varSrcFileCollection = Nothing
+      Return False
+    End Try
+
+  End Function
+
   Public Function mtdFrkTrgFileInfoSet(ByVal parTrgFolderFileExt As String, ByVal parDelFolderFileExtArr() As String, ByVal parMsgBoxTitle As String) As enmFrkWriteInfo
     'Informatie t.b.v. de te maken trg files geven.
 
