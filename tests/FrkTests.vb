@@ -41,6 +41,7 @@ Public Class FrkTests
 		Dim lokRead As New clsFrkRead
 		Dim lokWritten() As String = Nothing
 		Assert.Equal(clsFrkRead.enmFrkFileResult.encFrkFileResultOk, lokRead.mtdFrkTrgFileInfoSet(parFolderFileExt, parPassword))
+		Assert.Equal("a.zip", lokRead(clsFrkRead.enmFrkFile.encFrkFileBronZipDb).prpFrkFileExtNameGet)
 		Assert.Equal(2, CInt(lokRead.mtdFrkSrcFileRead(varFolder & "uit", {"a.zip", "b.zip"}, clsFrkRead.enmFrkTrgFileExtUsage.encFrkTrgFileExtUse, "Test", lokWritten, Nothing)))
 		For Each lokName As String In {"a.zip", "b.zip"}
 			Assert.Equal(File.ReadAllBytes(varFolder & lokName), File.ReadAllBytes(varFolder & "uit/" & lokName))

@@ -11,6 +11,12 @@ Partial Public Class clsFrkRead
     '*                                                                                                    *
     '******************************************************************************************************
 
+    '* Enum 70 - Index in prpFrkFileGet: 1 is de informatie file, 2 het eerste opgenomen bestand.
+
+    Public Enum enmFrkFile As Integer
+        encFrkFileBronZipDb = 2                             '* Eerste opgenomen bestand (de zip van de database).
+    End Enum
+
     '* PUBLIC METHODES ************************************************************************************
 
     Public Function mtdFrkSrcFileInfoRead(ByVal parSrcFolderFileExt As String, ByVal parSrcPassword As String, ByRef parSrcFileType As clsFrkSupport.enmFrkFileType, ByRef parSrcFileId As Guid, ByRef parSrcFileCount As Integer, ByRef parSrcHeaderData() As Byte, ByRef parSrcPrgVersionNumber As Byte) As enmFrkFileResult
