@@ -35,6 +35,8 @@ Module modBackEnd
 				' 011 periode
 
 				' 012 rdc vwe
+				Case "vwe"
+					Return mtdVwe(parArgs)
 
 				' 012 mail
 
@@ -69,6 +71,9 @@ Module modBackEnd
 		' 011 periode
 
 		' 012 rdc vwe
+		Console.WriteLine("  vwe <job> name=value...   VWE job: " & String.Join("|", mtdVweJobs.Keys))
+		Console.WriteLine("      names: vweinlognaam, vwewachtwoord, vweextranetnummer, vweeasykeycode, vwesessionkey, vwereferentie, certificateserialcode,")
+		Console.WriteLine("      the job's properties (kenteken=..) and methods (addReparatiepunt=1,AB12); URL from HKCU\Software\Fendavel\V7\Url\Vwe*")
 
 		' 012 mail
 
@@ -226,6 +231,124 @@ Module modBackEnd
 	' 011 periode
 
 	' 012 rdc vwe
+#Region "012 vwe"
+
+	''' <summary>The VWE jobs: the start's name and the class of 012 that does the job.</summary>
+	Private Function mtdVweJobs() As Dictionary(Of String, Type)
+		Return New Dictionary(Of String, Type)(StringComparer.OrdinalIgnoreCase) From {
+			{"apk", GetType(torvoDex.clsVweApkMelden)}, {"apk2", GetType(torvoDex.clsVweApk2Melden)}, {"gebreken", GetType(torvoDex.clsVweApkGebrekenOphalen)},
+			{"steekproef", GetType(torvoDex.clsVweApkSteekproef)}, {"rapport", GetType(torvoDex.clsVweAPKOpvragenKeuringsRaport)}, {"pincode", GetType(torvoDex.clsVweApkPincodeWijzigen)},
+			{"nappas", GetType(torvoDex.clsVweNapAanvragenPas)}, {"napkm", GetType(torvoDex.clsVweNapOpvoerenKMstand)}, {"okr", GetType(torvoDex.clsVweOkr)},
+			{"orad", GetType(torvoDex.clsVweOrad)}, {"orb", GetType(torvoDex.clsVweOrb)}, {"oreh", GetType(torvoDex.clsVweOreh)}, {"rv", GetType(torvoDex.clsVweRV)}, {"tvi", GetType(torvoDex.clsVweTviOpvragen)}}
+	End Function
+
+	''' <summary>vwe &lt;job&gt; name=value...: fills clsVweXmlAlgemeen (prpVwe* and prpCertificateSerialCode) and the job's
+	''' properties and lists in the order given, calls the job with the clsVweXmlAlgemeen as the suite does, and prints
+	''' PrpVweXmlError or the answer (every prpAntw* of the job).</summary>
+	Private Function mtdVwe(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 2 OrElse Not mtdVweJobs.ContainsKey(parArgs(1)) Then
+			Console.Error.WriteLine("Usage: BackEnd vwe " & String.Join("|", mtdVweJobs.Keys) & " name=value...")
+			Return 2
+		End If
+		Dim lokAlgemeen As New torvoDex.clsVweXmlAlgemeen
+		Dim lokJob As Object = Activator.CreateInstance(mtdVweJobs(parArgs(1)))
+		For lokIndex As Integer = 2 To parArgs.Length - 1
+			Dim lokPos As Integer = parArgs(lokIndex).IndexOf("="c)
+			If lokPos <= 0 Then Continue For
+			Dim lokNaam As String = parArgs(lokIndex).Substring(0, lokPos)
+			Dim lokWaarde As String = parArgs(lokIndex).Substring(lokPos + 1)
+			If Not mtdVweZet(lokAlgemeen, "prp" & lokNaam, lokWaarde) AndAlso Not mtdVweZet(lokJob, "prp" & lokNaam, lokWaarde) AndAlso Not mtdVweZet(lokJob, lokNaam, lokWaarde) Then
+				Dim lokMethode As Reflection.MethodInfo = lokJob.GetType.GetMethod(lokNaam, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+				If lokMethode Is Nothing Then
+					Console.Error.WriteLine("Unknown name: " & lokNaam)
+					Return 2
+				End If
+				Dim lokDelen() As String = If(lokWaarde = "", New String() {}, lokWaarde.Split(","c))
+				Dim lokParameters() As Reflection.ParameterInfo = lokMethode.GetParameters
+				Dim lokWaarden(lokParameters.Length - 1) As Object
+				For lokParameter As Integer = 0 To lokParameters.Length - 1
+					lokWaarden(lokParameter) = mtdVweWaarde(lokParameters(lokParameter).ParameterType, lokDelen(lokParameter))
+				Next
+				lokMethode.Invoke(lokJob, lokWaarden)
+			End If
+		Next
+		' The job's one method that takes the clsVweXmlAlgemeen.
+		For Each lokMethode As Reflection.MethodInfo In lokJob.GetType.GetMethods
+			Dim lokParameters() As Reflection.ParameterInfo = lokMethode.GetParameters
+			If lokParameters.Length = 1 AndAlso lokParameters(0).ParameterType.GetElementType Is GetType(torvoDex.clsVweXmlAlgemeen) Then
+				lokMethode.Invoke(lokJob, New Object() {lokAlgemeen})
+				Exit For
+			End If
+		Next
+		Dim lokFout As torvoDex.clsVweXmlError = CallByName(lokJob, "PrpVweXmlError", CallType.Get)
+		If lokFout IsNot Nothing Then
+			Console.WriteLine("PrpVweXmlError: " & lokFout.prpErrorNumber & " " & lokFout.prpErrorMessage & If(lokFout.prpDetail = "", "", " (" & lokFout.prpDetail & ")"))
+			Return 1
+		End If
+		mtdVweAfdruk(lokJob, "")
+		Return 0
+	End Function
+
+	''' <summary>Sets the property parNaam of parDoel when it has one.</summary>
+	Private Function mtdVweZet(ByVal parDoel As Object, ByVal parNaam As String, ByVal parWaarde As String) As Boolean
+		Dim lokProperty As Reflection.PropertyInfo = parDoel.GetType.GetProperty(parNaam, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
+		If lokProperty Is Nothing OrElse Not lokProperty.CanWrite Then Return False
+		lokProperty.SetValue(parDoel, mtdVweWaarde(lokProperty.PropertyType, parWaarde), Nothing)
+		Return True
+	End Function
+
+	''' <summary>A value of the argument's text: an enum by its name or number, a date as yyyy-MM-dd, a number as written.</summary>
+	Private Function mtdVweWaarde(ByVal parType As Type, ByVal parTekst As String) As Object
+		If parType.IsEnum Then Return [Enum].Parse(parType, parTekst, True)
+		If parType Is GetType(Date) Then Return Date.Parse(parTekst, Globalization.CultureInfo.InvariantCulture)
+		Return Convert.ChangeType(parTekst, parType, Globalization.CultureInfo.InvariantCulture)
+	End Function
+
+	''' <summary>Prints every answer property (prpAntw*) of the job, and of an answer object each of its properties; an
+	''' indexed one (prpAntwNieuwsBericht(i)) runs over the count property whose name it starts with.</summary>
+	Private Sub mtdVweAfdruk(ByVal parObject As Object, ByVal parVoor As String)
+		Dim lokType As Type = parObject.GetType
+		Dim lokTellers As New List(Of Reflection.PropertyInfo)
+		For Each lokProperty As Reflection.PropertyInfo In lokType.GetProperties
+			If lokProperty.Name.EndsWith("Count", StringComparison.OrdinalIgnoreCase) Then lokTellers.Add(lokProperty)
+		Next
+		For Each lokLid As Reflection.MemberInfo In lokType.GetMembers(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+			If parVoor = "" AndAlso Not lokLid.Name.StartsWith("prpAntw", StringComparison.OrdinalIgnoreCase) Then Continue For
+			Try
+				If TypeOf lokLid Is Reflection.PropertyInfo AndAlso CType(lokLid, Reflection.PropertyInfo).GetIndexParameters.Length = 0 Then
+					mtdVweRegel(parVoor & lokLid.Name, CType(lokLid, Reflection.PropertyInfo).GetValue(parObject, Nothing))
+				ElseIf TypeOf lokLid Is Reflection.MethodInfo AndAlso Not CType(lokLid, Reflection.MethodInfo).IsSpecialName AndAlso CType(lokLid, Reflection.MethodInfo).GetParameters.Length = 1 AndAlso CType(lokLid, Reflection.MethodInfo).GetParameters(0).ParameterType Is GetType(Integer) Then
+					Dim lokTeller As Reflection.PropertyInfo = Nothing
+					For Each lokKandidaat As Reflection.PropertyInfo In lokTellers
+						Dim lokStam As String = lokKandidaat.Name.Substring(3, lokKandidaat.Name.Length - 8)
+						If lokLid.Name.Substring(3).StartsWith(lokStam, StringComparison.OrdinalIgnoreCase) AndAlso (lokTeller Is Nothing OrElse lokStam.Length > lokTeller.Name.Length - 8) Then lokTeller = lokKandidaat
+					Next
+					If lokTeller Is Nothing Then Continue For
+					For lokIndex As Integer = 0 To CInt(lokTeller.GetValue(parObject, Nothing)) - 1
+						mtdVweRegel(parVoor & lokLid.Name & "(" & lokIndex & ")", CType(lokLid, Reflection.MethodInfo).Invoke(parObject, New Object() {lokIndex}))
+					Next
+				End If
+			Catch ex As Reflection.TargetInvocationException
+				Console.WriteLine(parVoor & lokLid.Name & ": <" & ex.InnerException.GetType.Name & ": " & ex.InnerException.Message & ">")
+			End Try
+		Next
+	End Sub
+
+	Private Sub mtdVweRegel(ByVal parNaam As String, ByVal parWaarde As Object)
+		If parWaarde IsNot Nothing AndAlso parWaarde.GetType.Assembly Is GetType(torvoDex.clsVweXmlAlgemeen).Assembly AndAlso Not parWaarde.GetType.IsEnum Then
+			mtdVweAfdruk(parWaarde, parNaam & ".")
+		ElseIf TypeOf parWaarde Is Array Then
+			Dim lokIndex As Integer = 0
+			For Each lokDeel As Object In CType(parWaarde, Array)
+				mtdVweRegel(parNaam & "(" & lokIndex & ")", lokDeel)
+				lokIndex += 1
+			Next
+		Else
+			Console.WriteLine(parNaam & ": " & If(parWaarde Is Nothing, "", Convert.ToString(parWaarde, Globalization.CultureInfo.InvariantCulture)))
+		End If
+	End Sub
+
+#End Region
 
 	' 012 mail
 
