@@ -304,8 +304,9 @@ Module modBackEnd
 		Return Convert.ChangeType(parTekst, parType, Globalization.CultureInfo.InvariantCulture)
 	End Function
 
-	''' <summary>Prints every answer property (prpAntw*) of the job, and of an answer object each of its properties; an
-	''' indexed one (prpAntwNieuwsBericht(i)) runs over the count property whose name it starts with.</summary>
+	''' <summary>Prints every answer member (prpAntw*) of the job, and of an answer object each of its members; an indexed
+	''' one (prpAntwNieuwsBericht(i)) runs over the count property whose name it starts with, or else up to the first
+	''' index that gives Nothing or fails.</summary>
 	Private Sub mtdVweAfdruk(ByVal parObject As Object, ByVal parVoor As String)
 		Dim lokType As Type = parObject.GetType
 		Dim lokTellers As New List(Of Reflection.PropertyInfo)
@@ -314,18 +315,37 @@ Module modBackEnd
 		Next
 		For Each lokLid As Reflection.MemberInfo In lokType.GetMembers(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
 			If parVoor = "" AndAlso Not lokLid.Name.StartsWith("prpAntw", StringComparison.OrdinalIgnoreCase) Then Continue For
+			Dim lokLezer As Func(Of Object(), Object) = Nothing
+			Dim lokParameters() As Reflection.ParameterInfo = Nothing
 			Try
-				If TypeOf lokLid Is Reflection.PropertyInfo AndAlso CType(lokLid, Reflection.PropertyInfo).GetIndexParameters.Length = 0 Then
-					mtdVweRegel(parVoor & lokLid.Name, CType(lokLid, Reflection.PropertyInfo).GetValue(parObject, Nothing))
-				ElseIf TypeOf lokLid Is Reflection.MethodInfo AndAlso Not CType(lokLid, Reflection.MethodInfo).IsSpecialName AndAlso CType(lokLid, Reflection.MethodInfo).GetParameters.Length = 1 AndAlso CType(lokLid, Reflection.MethodInfo).GetParameters(0).ParameterType Is GetType(Integer) Then
+				If TypeOf lokLid Is Reflection.FieldInfo Then
+					mtdVweRegel(parVoor & lokLid.Name, CType(lokLid, Reflection.FieldInfo).GetValue(parObject))
+				ElseIf TypeOf lokLid Is Reflection.PropertyInfo Then
+					lokParameters = CType(lokLid, Reflection.PropertyInfo).GetIndexParameters
+					lokLezer = Function(parIndex As Object()) CType(lokLid, Reflection.PropertyInfo).GetValue(parObject, parIndex)
+				ElseIf TypeOf lokLid Is Reflection.MethodInfo AndAlso Not CType(lokLid, Reflection.MethodInfo).IsSpecialName Then
+					lokParameters = CType(lokLid, Reflection.MethodInfo).GetParameters
+					lokLezer = Function(parIndex As Object()) CType(lokLid, Reflection.MethodInfo).Invoke(parObject, parIndex)
+				End If
+				If lokLezer Is Nothing Then Continue For
+				If lokParameters.Length = 0 AndAlso TypeOf lokLid Is Reflection.PropertyInfo Then
+					mtdVweRegel(parVoor & lokLid.Name, lokLezer(Nothing))
+				ElseIf lokParameters.Length = 1 AndAlso lokParameters(0).ParameterType Is GetType(Integer) Then
 					Dim lokTeller As Reflection.PropertyInfo = Nothing
 					For Each lokKandidaat As Reflection.PropertyInfo In lokTellers
 						Dim lokStam As String = lokKandidaat.Name.Substring(3, lokKandidaat.Name.Length - 8)
 						If lokLid.Name.Substring(3).StartsWith(lokStam, StringComparison.OrdinalIgnoreCase) AndAlso (lokTeller Is Nothing OrElse lokStam.Length > lokTeller.Name.Length - 8) Then lokTeller = lokKandidaat
 					Next
-					If lokTeller Is Nothing Then Continue For
-					For lokIndex As Integer = 0 To CInt(lokTeller.GetValue(parObject, Nothing)) - 1
-						mtdVweRegel(parVoor & lokLid.Name & "(" & lokIndex & ")", CType(lokLid, Reflection.MethodInfo).Invoke(parObject, New Object() {lokIndex}))
+					Dim lokAantal As Integer = If(lokTeller Is Nothing, 1000, CInt(lokTeller.GetValue(parObject, Nothing)))
+					For lokIndex As Integer = 0 To lokAantal - 1
+						Dim lokWaarde As Object
+						Try
+							lokWaarde = lokLezer(New Object() {lokIndex})
+						Catch ex As Reflection.TargetInvocationException When lokTeller Is Nothing
+							Exit For
+						End Try
+						If lokWaarde Is Nothing AndAlso lokTeller Is Nothing Then Exit For
+						mtdVweRegel(parVoor & lokLid.Name & "(" & lokIndex & ")", lokWaarde)
 					Next
 				End If
 			Catch ex As Reflection.TargetInvocationException
@@ -334,15 +354,16 @@ Module modBackEnd
 		Next
 	End Sub
 
+
 	Private Sub mtdVweRegel(ByVal parNaam As String, ByVal parWaarde As Object)
-		If parWaarde IsNot Nothing AndAlso parWaarde.GetType.Assembly Is GetType(torvoDex.clsVweXmlAlgemeen).Assembly AndAlso Not parWaarde.GetType.IsEnum Then
-			mtdVweAfdruk(parWaarde, parNaam & ".")
-		ElseIf TypeOf parWaarde Is Array Then
+		If TypeOf parWaarde Is Array Then
 			Dim lokIndex As Integer = 0
 			For Each lokDeel As Object In CType(parWaarde, Array)
 				mtdVweRegel(parNaam & "(" & lokIndex & ")", lokDeel)
 				lokIndex += 1
 			Next
+		ElseIf parWaarde IsNot Nothing AndAlso parWaarde.GetType.Assembly Is GetType(torvoDex.clsVweXmlAlgemeen).Assembly AndAlso Not parWaarde.GetType.IsEnum Then
+			mtdVweAfdruk(parWaarde, parNaam & ".")
 		Else
 			Console.WriteLine(parNaam & ": " & If(parWaarde Is Nothing, "", Convert.ToString(parWaarde, Globalization.CultureInfo.InvariantCulture)))
 		End If

@@ -321,7 +321,7 @@
     Public ReadOnly Property prpAntwVoertuig() As clsVweAntwVoertuig
         Get
             Return New clsVweAntwVoertuig(Me.varAntwVoertuig.chassisnummer, _
-                                          Me.varAntwVoertuig.meldcode, _
+                                          Me.varAntwVoertuig.duplicaatcode, _
                                           Me.varAntwVoertuig.kenteken, _
                                           Me.varAntwVoertuig.meldcode, _
                                           Me.varAntwVoertuig.afstandseenheidtellerstand, _

@@ -126,19 +126,26 @@ Public Module modVweDiensten
 			lokFout = "Pincode van de keurmeester onjuist."
 		End If
 		If lokFout = "" AndAlso lokGoedgekeurd Then mtdVoertuigZet(lokKenteken, "vervaldatumapk", Today.AddYears(1).ToString("yyyy-MM-dd"))
-		parUit.Add(mtdTransactie(lokKenteken, lokFout, If(lokGoedgekeurd, "APK goedgekeurd afgemeld.", "APK afgekeurd afgemeld."), If(lokGoedgekeurd AndAlso lokFout = "", Today.AddYears(1), Nothing)))
+		Dim lokTransactie As XElement = mtdTransactie(lokKenteken, lokFout, If(lokGoedgekeurd, "APK goedgekeurd afgemeld.", "APK afgekeurd afgemeld."), If(lokGoedgekeurd AndAlso lokFout = "", Today.AddYears(1), Nothing))
+		parUit.Add(lokTransactie)
 		parUit.Add(mtdE("transactietype", "APK"))
 		If lokVoertuig IsNot Nothing Then parUit.Add(New XElement(lokVoertuig))
 		If lokApk IsNot Nothing Then parUit.Add(New XElement(lokApk))
+		If lokFout = "" AndAlso lokApk IsNot Nothing Then varMeldingen(mtdTekst(lokTransactie, "referentieidhen")) = New XElement(lokApk)
 		Return parUit
 	End Function
+
+	''' <summary>The APK reports this stand-in registered, by their reference; a spot check gives its report back.</summary>
+	Private ReadOnly varMeldingen As New Dictionary(Of String, XElement)
 
 	Private Function mtdApkSteekproef(ByVal parIn As XElement, ByVal parUit As XElement, ByVal parV3 As Boolean) As XElement
 		Dim lokOpvraging As XElement = parIn.Element(varNs + "transactieopvraging")
 		Dim lokKenteken As String = mtdTekst(lokOpvraging, "kenteken")
-		Dim lokFout As String = If(mtdTekst(lokOpvraging, "referentieidhen") = "", "Geen referentie van de melding opgegeven.", "")
+		Dim lokReferentie As String = mtdTekst(lokOpvraging, "referentieidhen")
+		Dim lokFout As String = If(varMeldingen.ContainsKey(lokReferentie), "", "Geen APK-melding met referentie " & lokReferentie & ".")
 		Dim lokTransactie As XElement = mtdTransactie(lokKenteken, lokFout, "Steekproef gezien.", Nothing)
-		If lokFout = "" Then lokTransactie.Element(varNs + "referentieidhen").Value = mtdTekst(lokOpvraging, "referentieidhen")
+		If lokFout = "" Then lokTransactie.Element(varNs + "referentieidhen").Value = lokReferentie
+
 		parUit.Add(lokTransactie)
 		parUit.Add(mtdE("transactietype", "STEEKPROEF"))
 		If parV3 Then
@@ -149,6 +156,7 @@ Public Module modVweDiensten
 			If lokStand <> "" Then lokVoertuig.Add(mtdE("kilometerstand", lokStand))
 			parUit.Add(lokVoertuig)
 		End If
+		If lokFout = "" Then parUit.Add(New XElement(varMeldingen(lokReferentie)))
 		Return parUit
 	End Function
 
@@ -321,6 +329,10 @@ Public Module modVweDiensten
 			' Export: the vehicle gets an export registration, and its chassis number comes from the register.
 			lokUitVoertuig.Add(mtdE("chassisnummer", mtdVoertuigWaarde(lokKenteken, "chassisnummer")), mtdE("uitvoerkenteken", "U-" & lokKenteken.Replace("-", "")))
 		End If
+		' The counter's status and unit as registered: empty where none was sent.
+		For Each lokVeld As String In {"statuscodetellerstand", "afstandseenheidtellerstand"}
+			If lokUitVoertuig.Element(varNs + lokVeld) Is Nothing Then lokUitVoertuig.Add(mtdE(lokVeld, ""))
+		Next
 		parUit.Add(lokUitVoertuig)
 		parUit.Add(mtdTransactie(lokKenteken, lokFout, lokMelding, Nothing))
 		If lokKoper IsNot Nothing Then parUit.Add(New XElement(lokKoper))
@@ -376,7 +388,7 @@ Public Module modVweDiensten
 			If lokToelating <> "" Then lokUitVoertuig.Add(mtdE("datumeerstetoelatingnationaal", lokToelating & "T00:00:00"), mtdE("datumdeeltwee", lokToelating & "T00:00:00"))
 			If mtdVoertuigWaarde(lokKenteken, "vervaldatumapk") <> "" Then lokUitVoertuig.Add(mtdE("apkvervaldatum", mtdVoertuigWaarde(lokKenteken, "vervaldatumapk") & "T00:00:00"))
 		End If
-		If lokBekend Then lokUitVoertuig.Add(mtdE("brutobpm", mtdVoertuigWaarde(lokKenteken, "brutobpm")))
+		If lokBekend Then lokUitVoertuig.Add(mtdE("brutobpm", CInt(Val(mtdVoertuigWaarde(lokKenteken, "brutobpm")))))
 		parUit.Add(lokUitVoertuig)
 		Return parUit
 	End Function
@@ -402,12 +414,13 @@ Public Module modVweDiensten
 		Return lokRegister
 	End Function
 
-	''' <summary>Keeps every filled value of a request's vehicle block in the register.</summary>
+	''' <summary>Keeps every filled value of a request's vehicle block in the register (a number 0 or the empty date
+	''' is a field the sender left unset).</summary>
 	Private Sub mtdVoertuigLeer(ByVal parVoertuig As XElement)
 		Dim lokKenteken As String = mtdTekst(parVoertuig, "kenteken")
 		If lokKenteken = "" Then Exit Sub
 		For Each lokVeld As XElement In parVoertuig.Elements
-			If Not lokVeld.HasElements AndAlso lokVeld.Value <> "" Then mtdVoertuigZet(lokKenteken, lokVeld.Name.LocalName, lokVeld.Value)
+			If Not lokVeld.HasElements AndAlso lokVeld.Value <> "" AndAlso lokVeld.Value <> "0" AndAlso Not lokVeld.Value.StartsWith("0001-01-01") Then mtdVoertuigZet(lokKenteken, lokVeld.Name.LocalName, lokVeld.Value)
 		Next
 	End Sub
 
