@@ -75,9 +75,9 @@ Public Class frmLvwFileName
                 If varUsrLvwFile.prpLvwFolderSelectedTypeGet = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
                     ' Only a selected SQL-server folder counts as server; any other selection is
                     ' treated as local.
-                    varDatabaseType = enmDbType.encDbTypeServer
+                    varDatabaseType = enmDbType.encDbTypeSQL
                 Else
-                    varDatabaseType = enmDbType.encDbTypeLocal
+                    varDatabaseType = enmDbType.encDbTypeJET
                 End If
                 ' The folder name is joined directly to the file name, so it must already end with
                 ' a separator, or the split below yields the wrong folder.
@@ -184,7 +184,7 @@ Public Class frmLvwFileName
         End If
 
         Select Case varDatabaseType
-            Case enmDbType.encDbTypeServer
+            Case enmDbType.encDbTypeSQL
                 varDatabaseName = varUsrLvwFile.mtdLvwSQLDatabaseNameCheck(usrTxtFileNaam.Text)
                 ' Every outcome except ExistsNot leaves the dialog open so the name can be
                 ' corrected.
@@ -213,16 +213,16 @@ Public Class frmLvwFileName
                 ' extension ".ext" gives "C:\Data\Nieuw.ext".
                 varPathFileName = varFilePath & "\" & usrTxtFileNaam.Text & varFileExtension
                 Select Case clsMtdFile.mtdFileExtNameCheck(varPathFileName)
-                    Case clsMtdFile.enmFileExtName.encFileNameMissing
+                    Case clsMtdFile.enmFileExtName.encFileExtNameMissing
                         MsgBox("U heeft nog geen bestandsnaam opgegeven.", MsgBoxStyle.Information, Me.Text)
                         Exit Sub
-                    Case clsMtdFile.enmFileExtName.encFileNameError
+                    Case clsMtdFile.enmFileExtName.encFileExtNameError
                         MsgBox("Er is een fout opgetreden bij het uitlezen van de bestandsnamen in de map.", MsgBoxStyle.Information, Me.Text)
                         Exit Sub
-                    Case clsMtdFile.enmFileExtName.encFileNameExists
+                    Case clsMtdFile.enmFileExtName.encFileExtNameExists
                         MsgBox("De door u opgegeven bestandsnaam bestaat al. Dit bestand mag niet overschreven worden.", MsgBoxStyle.Information, Me.Text)
                         Exit Sub
-                    Case clsMtdFile.enmFileExtName.encFileNameExistsNot
+                    Case clsMtdFile.enmFileExtName.encFileExtNameExistsNot
 
                         'API dbtoegang
                         Dim varDatabaseServer As New libDbtDatabaseServer
@@ -283,7 +283,7 @@ Public Class frmLvwFileName
         If parHuidigeCompleteNaam = "" Then
             Throw New ArgumentOutOfRangeException("parHuidigeNaam", "De huidige naam mag niet leeg zijn.")
         Else
-            Return RenameDatabaseFile(parHuidigeCompleteNaam, enmDbType.encDbTypeLocal, Nothing)
+            Return RenameDatabaseFile(parHuidigeCompleteNaam, enmDbType.encDbTypeJET, Nothing)
         End If
 
     End Function
@@ -293,7 +293,7 @@ Public Class frmLvwFileName
         Else
             ' The type passed here is ignored, because setting the list view decides it from the
             ' selected folder.
-            Return RenameDatabaseFile("", enmDbType.encDbTypeLocal, parListViewFileToSync)
+            Return RenameDatabaseFile("", enmDbType.encDbTypeJET, parListViewFileToSync)
 
         End If
 

@@ -115,7 +115,7 @@ Public Class usrCmbExt
 #Region " Function : Indien meerdere dan 1 combobox based op Range en Index "
 
     Private Function mtdCmbExtRangeFormat(ByVal parCmbExtRange As String) As String
-        Return clsMtdString.mtdStringWordsReplace(clsMtdString.mtdStringWordsDeleteLeading(clsMtdString.mtdStringWordsDeleteTrailing(parCmbExtRange, "|"), "|"), "||", "|", clsMtdString.enmDoNumberOfTimes.encDoAllRequired)
+        Return clsMtdString.mtdStringWordsReplace(clsMtdString.mtdStringWordsDeleteLeading(clsMtdString.mtdStringWordsDeleteTrailing(parCmbExtRange, "|"), "|"), "||", "|", clsMtdString.enmDoNumberOfTimes.encDoRepeat)
     End Function
 
     Private Sub mtdCmbExtDataShow()

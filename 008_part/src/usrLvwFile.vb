@@ -785,6 +785,85 @@ Public Class usrLvwFile
         End Try
 
     End Sub
+    ''' <summary>
+    ''' SQL server view: one row per database of the server, with its size and the date its first
+    ''' table was made; no extension. A server that can't be read leaves the list empty.
+    ''' </summary>
+    Private Sub mtdLvwShowDatabase()
+
+        Dim varItem As ListViewItem
+        Dim varNetMethods As New DorbeRel.ssNetwerk1000.clsNetMethodsClass
+
+        Try
+            BeginUpdate()
+            Items.Clear()
+
+            If varDbLoginSettings Is Nothing Then Exit Sub
+
+            For Each varDatabase As DorbeRel.ssNetwerk1000.typNetSqlDatabaseInfo In varNetMethods.mtdNetSqlDatabasesGet(varDbLoginSettings)
+                varItem = New ListViewItem(varDatabase.tvrRemoteName)
+                varItem.SubItems.Add("")
+                varItem.SubItems.Add(varDatabase.tvrDatabaseSize.ToString("N0"))
+                varItem.SubItems.Add(Format(varDatabase.tvrDateCreated, "dd-MM-yyyy"))
+                varItem.SubItems.Add(Format(varDatabase.tvrDateCreated, "HH:mm:ss"))
+                Items.Add(varItem)
+            Next
+
+            Sort()
+
+        Catch
+            Items.Clear()
+        Finally
+            EndUpdate()
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' SQL folder view: the files of a folder of the SQL server ("SERVER\folder"), shown as a folder
+    ''' view of that folder. Only the folders of this machine's server can be read.
+    ''' </summary>
+    Private Sub mtdLvwShowFileSql()
+
+        Dim varNetMethods As New DorbeRel.ssNetwerk1000.clsNetMethodsClass
+
+        If varNetMethods.mtdSqlFolderExist(varLvwSqlServerFolderName, varDbLoginSettings) Then
+            varLvwFileFolderName = clsMtdString.mtdStringCharEndWith(varNetMethods.mtdStringSqlFolderNameGet(varLvwSqlServerFolderName), "\")
+        Else
+            varLvwFileFolderName = ""
+        End If
+
+        mtdLvwShowFile()
+
+    End Sub
+    ''' <summary>
+    ''' Checks a new database name against the server of the SQL server view: empty, reserved, already
+    ''' there (case ignored) or free; Error or NoPermission when the server can't be read.
+    ''' </summary>
+    Function mtdLvwSQLDatabaseNameCheck(ByVal parDatabaseName As String) As enmDatabaseName
+
+        Dim varNetMethods As New DorbeRel.ssNetwerk1000.clsNetMethodsClass
+
+        If Trim(parDatabaseName) = "" Then Return enmDatabaseName.encDatabaseNameMissing
+
+        Try
+            Call New DorbeRel.ssDbToegang1000.libDbtDatabaseServer().mtdCheckGeldigheidDatabasenaam(parDatabaseName)
+        Catch
+            Return enmDatabaseName.encDatabaseNameReserved
+        End Try
+
+        Try
+            For Each varDatabase As DorbeRel.ssNetwerk1000.typNetSqlDatabaseInfo In varNetMethods.mtdNetSqlDatabasesGet(varDbLoginSettings)
+                If LCase(varDatabase.tvrRemoteName) = LCase(parDatabaseName) Then Return enmDatabaseName.encDatabaseNameExists
+            Next
+        Catch ex As MySqlConnector.MySqlException When ex.ErrorCode = MySqlConnector.MySqlErrorCode.AccessDenied
+            Return enmDatabaseName.encDatabaseNameNoPermission
+        Catch
+            Return enmDatabaseName.encDatabaseNameError
+        End Try
+
+        Return enmDatabaseName.encDatabaseNameExistsNot
+
+    End Function
 
 #End Region
 

@@ -49,6 +49,22 @@ Public Class usrMenuItem
 
 #End Region
 
+#Region " Constructors "
+
+    ''' <summary>
+    ''' An item with text, layout (title bar or not), click handler and the icon at parImageIndex of
+    ''' parImageList.
+    ''' </summary>
+    Public Sub New(ByVal parText As String, ByVal parMainMenuTitelbalkItem As Boolean, ByVal parOnClick As System.EventHandler, ByVal parImageList As System.Windows.Forms.ImageList, ByVal parImageIndex As Integer)
+        MyBase.New(parText, parOnClick)
+        mtdInitMenuItem()
+        varMainMenuTitelbalkItem = parMainMenuTitelbalkItem
+        varImageList = parImageList
+        varImageIndex = parImageIndex
+    End Sub
+
+#End Region
+
 #Region " Properties "
 
     Public Property prpFont() As System.Drawing.Font

@@ -595,17 +595,17 @@ Public Class usrTvwFolder
             For Each varDriveName In varDriveNames
                 Call clsMtdDrive.mtdDriveInfoGet(varDriveName, , varDriveType)
                 Select Case varDriveType
-                    Case enmDriveType.encCD
+                    Case enmDriveType.encDriveTypeCDRom
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveCD, enmImagesIndex.encImagesIndexDriveCD)
-                    Case enmDriveType.encNetwork
+                    Case enmDriveType.encDriveTypeRemote
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveNetwerk, enmImagesIndex.encImagesIndexDriveNetwerk)
-                    Case enmDriveType.encRamDisk
+                    Case enmDriveType.encDriveTypeRamDisk
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveRam, enmImagesIndex.encImagesIndexDriveRam)
-                    Case enmDriveType.encRemovable
+                    Case enmDriveType.encDriveTypeRemovable
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveRemovable, enmImagesIndex.encImagesIndexDriveRemovable)
-                    Case enmDriveType.encFixed
+                    Case enmDriveType.encDriveTypeFixed
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveLokaal, enmImagesIndex.encImagesIndexDriveLokaal)
-                    Case enmDriveType.encUnknown
+                    Case enmDriveType.encDriveTypeUnknownType
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveOnbekend, enmImagesIndex.encImagesIndexDriveOnbekend)
                 End Select
                 With varTreeNodeDrive
@@ -615,7 +615,7 @@ Public Class usrTvwFolder
 
                     ' Removable drives get a placeholder without being probed. Whether they hold
                     ' folders shows only on expand.
-                    If varDriveType = clsMtdDrive.enmDriveType.encRemovable Then
+                    If varDriveType = clsMtdDrive.enmDriveType.encDriveTypeRemovable Then
                         .Nodes.Add(New System.Windows.Forms.TreeNode("Dummy", enmImagesIndex.encImagesIndexDummy, enmImagesIndex.encImagesIndexDummy))
                     Else
                         If Me.mtdTvwSubFoldersToShow(varDirectoryInfoDrive) Then

@@ -71,9 +71,9 @@ Public Class clsMtdDrive
   ''' </summary>
   Public Shared Function mtdDriveInfoGet( _
                           ByVal parFolderName As String, _
-                          ByRef parDriveLetter As String, _
-                          ByRef parDriveType As enmDriveType, _
-                          ByRef parDriveRemovable As Boolean) _
+                          Optional ByRef parDriveLetter As String = "", _
+                          Optional ByRef parDriveType As enmDriveType = enmDriveType.encDriveTypeUnknownType, _
+                          Optional ByRef parDriveRemovable As Boolean = False) _
                           As Boolean
 
     Try
