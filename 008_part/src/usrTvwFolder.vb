@@ -373,6 +373,9 @@ Public Class usrTvwFolder
                         ' A local path is placed under the Deze Computer node, so "C:\DATA\"
                         ' becomes "DEZE COMPUTER\C:\DATA\". This only matches when that node's
                         ' registry-supplied text upper-cases to DEZE COMPUTER.
+                        ' A rooted path of this machine goes through its root node "/": "/HOME/X/"
+                        ' becomes "DEZE COMPUTER\/\HOME\X\".
+                        If parFolderName.StartsWith("/") Then parFolderName = "/\" & Mid(parFolderName, 2).Replace("/", "\")
                         parFolderName = mtdStringWordsReplace("DEZE COMPUTER\" & parFolderName, "\\", "\", 1)
                     End If
 
@@ -1248,6 +1251,9 @@ Public Class usrTvwFolder
         If parTvwFolderName = "" Then
             Return usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeNone
         End If
+
+        ' A rooted path of this machine ("/home/...") is a local folder.
+        If parTvwFolderName.StartsWith("/") Then Return usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
 
         varLocationOn = InStr(parTvwFolderName, ":\")
 
