@@ -25,6 +25,7 @@ Public Class clsBankRekening
         encStandaardMT940
         encBizner
         encFrieslandBank
+        encTriodos
     End Enum
 
     ''' <summary>
