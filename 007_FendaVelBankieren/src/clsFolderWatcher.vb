@@ -17,6 +17,12 @@ Friend Class clsFolderWatcher
         varParent = parParent
         Dim varDirectory As New System.IO.DirectoryInfo(parFolder)
         If Not varDirectory.Exists Then varDirectory.Create()
+        varFileSystemWatcher.Path = parFolder
+        AddHandler varFileSystemWatcher.Changed, AddressOf mtdOnChanged
+        AddHandler varFileSystemWatcher.Created, AddressOf mtdOnChanged
+        AddHandler varFileSystemWatcher.Deleted, AddressOf mtdOnChanged
+        AddHandler varFileSystemWatcher.Error, AddressOf mtdOnError
+        varFileSystemWatcher.EnableRaisingEvents = True
         'kijken of er bestanden staan in folder, dan alvast proberen in te lezen
         Dim varFiles() As IO.FileInfo = varDirectory.GetFiles()
         For Each varFileInfo In varFiles

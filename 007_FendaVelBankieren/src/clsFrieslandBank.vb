@@ -94,11 +94,12 @@ Friend Class clsFrieslandBank
                 Dim varTegenrekeningnummerAlleenNumeriek As String = mtdDelimitingQuotes(Replace(varCsvVelden(enmCsvVeld.encTegenRekNr), ".", "").Trim())
                 varMutatie.prpTegenrekeningNummer = fncCLng(varTegenrekeningnummerAlleenNumeriek)
                 varMutatie.prpNaamTegenrekeningHouder = mtdDelimitingQuotes(varCsvVelden(enmCsvVeld.encNaam)).Trim()
-                ' The Af/Bij column is stored uppercased as the mutation code. The amount is taken
-                ' as it stands and is not negated here.
+                ' The Af/Bij column is stored uppercased as the mutation code; "AF" makes the
+                ' amount negative.
                 varMutatie.prpMutatiecode = mtdDelimitingQuotes(varCsvVelden(enmCsvVeld.encAfBij)).Trim.ToUpper
                 ' The amount is parsed with a comma as the decimal separator.
                 varBedrag = fncCDec(mtdDelimitingQuotes(varCsvVelden(enmCsvVeld.encBedrag)).Trim, ",")
+                If varMutatie.prpMutatiecode = "AF" Then varBedrag = -varBedrag
                 varMutatie.prpMutatieBedrag = varBedrag
                 varOmschrijving = mtdNummerNaamOmschrijvingSamenvoegen(clsBankRekening.enmBankSoort.encFrieslandBank, "", varMutatie.prpTegenrekeningNummer, varMutatie.prpNaamTegenrekeningHouder, mtdDelimitingQuotes(varCsvVelden(enmCsvVeld.encOmschrijving)).Trim())
                 'Omschrijving

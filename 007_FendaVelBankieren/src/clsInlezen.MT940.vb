@@ -102,7 +102,7 @@ Friend Class clsInlezenMT940
                 Case enmSwiftMT940ImportStates.encStatementHeader
                     mtdAfschriftenMt940ImportStatesStatementHeader(parRekeningNummer, parFileStream.Name, mvrSkipCustomerStatementMessage)
                 Case enmSwiftMT940ImportStates.encTransactionData
-                    mtdAfschriftenMt940ImportStatesTransactionData(parBankSoort)
+                    mtdAfschriftenMt940ImportStatesTransactionData(parBankSoort, mvrMutatieCode)
                 Case enmSwiftMT940ImportStates.encTransactionDataFurtherInfo
                     mtdAfschriftenMt940ImportStatesTransactionDataFurtherInfo()
                 Case enmSwiftMT940ImportStates.encTransactionDescription
@@ -156,7 +156,7 @@ Friend Class clsInlezenMT940
                 Case enmSwiftMT940ImportStates.encStatementHeader
                     mtdAfschriftenMt940ImportStatesStatementHeader(parRekeningNummer, parFileStream.Name, mvrSkipCustomerStatementMessage)
                 Case enmSwiftMT940ImportStates.encTransactionData
-                    mtdAfschriftenMt940ImportStatesTransactionData(parBankSoort)
+                    mtdAfschriftenMt940ImportStatesTransactionData(parBankSoort, mvrMutatieCode)
                 Case enmSwiftMT940ImportStates.encTransactionDataFurtherInfo
                     mtdAfschriftenMt940ImportStatesTransactionDataFurtherInfo()
                 Case enmSwiftMT940ImportStates.encTransactionDescription
@@ -446,7 +446,7 @@ Friend Class clsInlezenMT940
         Return parRegel
     End Function
 
-    Private Sub mtdAfschriftenMt940ImportStatesTransactionData(ByVal parBankSoort As clsBankRekening.enmBankSoort)
+    Private Sub mtdAfschriftenMt940ImportStatesTransactionData(ByVal parBankSoort As clsBankRekening.enmBankSoort, ByRef parMutatieCode As String)
 
         Dim mvrMutatieDatum As Date
         Dim mvrYearNow As Integer
@@ -540,6 +540,8 @@ Friend Class clsInlezenMT940
                     varMutatieBedrag = -varMutatieBedrag
                 End If
 
+                ' The four-character transaction type after the amount, e.g. "NTRF", is the mutation code.
+                parMutatieCode = Left(Mid(varRegel, mvrChar), 4)
                 If mvrWasGeenGeldigeDatum Then
                     varBetalingsKenmerkRABO = ""
                 Else

@@ -249,7 +249,7 @@ Friend Class clsRaboBank
                     End If
                     l_omschrijvingHulpString = l_omschrijving.ToString
                     If Right$(l_omschrijvingHulpString, 2) = vbCrLf Then l_omschrijvingHulpString = Mid$(l_omschrijvingHulpString, 1, l_omschrijvingHulpString.Length - 2)
-                    l_clsBankAfschriftMutatie.mtdWijzigOmschrijving(mtdNummerNaamOmschrijvingSamenvoegen(clsBankRekening.enmBankSoort.encRABO, "", l_clsBankAfschriftMutatie.prpTegenrekeningNummer, l_clsBankAfschriftMutatie.prpNaamTegenrekeningHouder, l_omschrijving.ToString))
+                    l_clsBankAfschriftMutatie.mtdWijzigOmschrijving(mtdNummerNaamOmschrijvingSamenvoegen(clsBankRekening.enmBankSoort.encRABO, "", l_clsBankAfschriftMutatie.prpTegenrekeningNummer, l_clsBankAfschriftMutatie.prpNaamTegenrekeningHouder, l_omschrijvingHulpString))
                     l_clsBankAfschriftMutatie = Nothing
                 End If
             End If
@@ -414,7 +414,7 @@ Fout:
                     mtdAfschriftenRaboBankMutAscReadRecordsoort3Sub(parStreamReader, parFileStreamName, parRekNr, parRegel, l_omschrijving, l_hulpString, l_aantalRecordSoort3)
                     l_hulpString = l_omschrijving.ToString
                     If Right$(l_hulpString, 2) = vbCrLf Then l_hulpString = Mid$(l_hulpString, 1, l_hulpString.Length - 2)
-                    l_hulpString = mtdNummerNaamOmschrijvingSamenvoegen(clsBankRekening.enmBankSoort.encRABO, "", l_clsBankAfschriftMutatie.prpTegenrekeningNummer, l_clsBankAfschriftMutatie.prpNaamTegenrekeningHouder, l_omschrijving.ToString)
+                    l_hulpString = mtdNummerNaamOmschrijvingSamenvoegen(clsBankRekening.enmBankSoort.encRABO, "", l_clsBankAfschriftMutatie.prpTegenrekeningNummer, l_clsBankAfschriftMutatie.prpNaamTegenrekeningHouder, l_hulpString)
                     ' At this point parRegel holds the last record that was read. That is the
                     ' type-3 record when its count is 0, otherwise the last type-4 record. Its
                     ' columns 109-124 are put in front of the text unless a case-insensitive
