@@ -145,7 +145,7 @@ Module modBackEnd
 				For Each lokMutatie As FendaVel.Bankieren.clsBankAfschriftMutatie In lokAfschrift.prpBankAfschriftMutaties
 					Console.WriteLine("    {0}. {1:yyyy-MM-dd} {2,10} code {3} counter account {4} {5} x{6}: {7}", lokMutatie.prpRegelnummer, lokMutatie.prpBoekdatum,
 						lokMutatie.prpMutatieBedrag.ToString("0.00", lokInv), lokMutatie.prpMutatiecode, lokMutatie.prpTegenrekeningNummer, lokMutatie.prpNaamTegenrekeningHouder,
-						lokMutatie.prpAantalVoorkomens, Replace(lokMutatie.prpOmschrijving, vbCrLf, " | "))
+						lokMutatie.prpAantalVoorkomens, Replace(Replace(lokMutatie.prpOmschrijving, vbCrLf, vbLf), vbLf, " | "))
 				Next
 			Next
 		End SyncLock

@@ -188,7 +188,7 @@ Public Class clsBankRekeningen
                 parFileStream.Close()
                 ' For example, "C:\Bank\a.sta" gives the folder "C:\Bank\OnverwerkteBestanden" and
                 ' the title "a.sta".
-                Dim varPos As Integer = parFileStream.Name.LastIndexOf("\")
+                Dim varPos As Integer = parFileStream.Name.LastIndexOfAny({"\"c, "/"c})
                 Dim varFolder As String = String.Format("{0}\OnverwerkteBestanden", parFileStream.Name.Substring(0, varPos))
                 Dim varTitle As String = parFileStream.Name.Substring(varPos + 1)
                 If Not IO.Directory.Exists(varFolder) Then IO.Directory.CreateDirectory(varFolder)
