@@ -17,7 +17,7 @@ Friend Class clsFolderWatcher
         varParent = parParent
         Dim varDirectory As New System.IO.DirectoryInfo(parFolder)
         If Not varDirectory.Exists Then varDirectory.Create()
-        varFileSystemWatcher.Path = parFolder
+        varFileSystemWatcher.Path = varDirectory.FullName
         AddHandler varFileSystemWatcher.Changed, AddressOf mtdOnChanged
         AddHandler varFileSystemWatcher.Created, AddressOf mtdOnChanged
         AddHandler varFileSystemWatcher.Deleted, AddressOf mtdOnChanged
