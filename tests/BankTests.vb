@@ -25,7 +25,7 @@ Public Class BankTests
 		Do Until Directory.Exists(Path.Combine(lokData, "data", "bank"))
 			lokData = Path.GetDirectoryName(lokData.TrimEnd("/"c, "\"c))
 		Loop
-		Dim lokMap As String = Path.Combine(Path.GetTempPath, "banktest" & Guid.NewGuid.ToString("N"))
+		Dim lokMap As String = Path.Combine(Path.GetTempPath, "BankTest" & Guid.NewGuid.ToString("N"))
 		Directory.CreateDirectory(lokMap)
 		For Each lokBestand As String In parBestanden
 			File.Copy(Path.Combine(lokData, "data", "bank", lokBestand), Path.Combine(lokMap, lokBestand))

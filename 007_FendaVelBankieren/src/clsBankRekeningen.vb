@@ -64,6 +64,7 @@ Public Class clsBankRekeningen
     ''' <summary>
     ''' The folder key is lowercased and always ends in a backslash, so "C:\Bank" and "c:\bank\"
     ''' share one watcher. A folder that is already registered is left as it is.
+    ''' The watcher itself gets the folder as written, since paths can be case-sensitive.
     ''' </summary>
     Public Sub mtdAfschriftenFolderToevoegen(parAfschriftenFolder As String)
         'bij toevoegen AfschriftenFolder, de onderliggende bankrekeningen van currenct Financieel Jaar met sub-afschriftenfolder separaat registreren
@@ -75,7 +76,7 @@ Public Class clsBankRekeningen
         If Not varAfschriftenFolderFileExt.EndsWith("\") Then varAfschriftenFolderFileExt &= "\"
 
         If Not varFolderWatchers.ContainsKey(varAfschriftenFolderFileExt) Then
-            varFolderWatchers.Add(varAfschriftenFolderFileExt, New clsFolderWatcher(varAfschriftenFolderFileExt, Me))
+            varFolderWatchers.Add(varAfschriftenFolderFileExt, New clsFolderWatcher(parAfschriftenFolder, Me))
         End If
 
     End Sub
