@@ -70,10 +70,10 @@ Public Module modVweDiensten
 		lokUit.Add(mtdE("nieuwsberichten", mtdE("nieuwsbericht", mtdE("kop", "xmlMode " & lokDienst), mtdE("bericht", "Verzoek " & parBewerking & " ontvangen op " & Now.ToString("dd-MM-yyyy HH:mm:ss") & "."))))
 
 		Select Case lokDienst & "/" & parBewerking
-			Case "apk/versturenv3", "apk/versturenv2"
+			Case "apk/versturenv3"
 				Return mtdApkVersturen(parIn, lokUit)
-			Case "apk/steekproefgeziennieuw", "apk/steekproefgezienv3"
-				Return mtdApkSteekproef(parIn, lokUit, parBewerking.EndsWith("v3"))
+			Case "apk/steekproefgeziennieuw"
+				Return mtdApkSteekproef(parIn, lokUit)
 			Case "apk/opvragengebreken"
 				Return mtdApkGebreken(parIn, lokUit)
 			Case "apk/wijzigkmpincode"
@@ -84,22 +84,20 @@ Public Module modVweDiensten
 				Return mtdNapAanvragenPas(parIn, lokUit)
 			Case "nap/opvoerenkmstand"
 				Return mtdNapOpvoeren(parIn, lokUit)
-			Case "orad/versturen", "orad/versturenv2", "orb/versturen", "orb/versturenv2", "oreh/versturen", "oreh/versturenv2"
+			Case "orad/versturenv2", "orb/versturenv2", "oreh/versturenv2"
 				Return mtdOrxVersturen(parIn, lokUit, lokDienst)
-			Case "rv/versturen", "rv/versturennieuw"
+			Case "rv/versturennieuw"
 				Return mtdRvVersturen(parIn, lokUit)
-			Case "tvi/gettvisimple", "tvi/gettviextended"
-				Return mtdTvi(parIn, lokUit, parBewerking = "gettviextended")
+			Case "tvi/gettviextended"
+				Return mtdTvi(parIn, lokUit)
 			Case "okr/registrerentellerstand"
 				Return mtdOkrRegistreren(parIn, lokUit)
 		End Select
 		Return Nothing
 	End Function
 
-	''' <summary>xml_in_x gives xml_out_x, x_in gives x_out, request gives response; TVI answers xml_out_simple or
-	''' xml_out_extended.</summary>
+	''' <summary>xml_in_x gives xml_out_x, x_in gives x_out, request gives response; TVI answers xml_out_extended.</summary>
 	Private Function mtdUitNaam(ByVal parBewerking As String, ByVal parInNaam As String) As String
-		If parBewerking = "gettvisimple" Then Return "xml_out_simple"
 		If parBewerking = "gettviextended" Then Return "xml_out_extended"
 		If parInNaam = "request" Then Return "response"
 		If parInNaam.StartsWith("xml_in") Then Return "xml_out" & parInNaam.Substring(6)
@@ -138,7 +136,7 @@ Public Module modVweDiensten
 	''' <summary>The APK reports this stand-in registered, by their reference; a spot check gives its report back.</summary>
 	Private ReadOnly varMeldingen As New Dictionary(Of String, XElement)
 
-	Private Function mtdApkSteekproef(ByVal parIn As XElement, ByVal parUit As XElement, ByVal parV3 As Boolean) As XElement
+	Private Function mtdApkSteekproef(ByVal parIn As XElement, ByVal parUit As XElement) As XElement
 		Dim lokOpvraging As XElement = parIn.Element(varNs + "transactieopvraging")
 		Dim lokKenteken As String = mtdTekst(lokOpvraging, "kenteken")
 		Dim lokReferentie As String = mtdTekst(lokOpvraging, "referentieidhen")
@@ -148,14 +146,10 @@ Public Module modVweDiensten
 
 		parUit.Add(lokTransactie)
 		parUit.Add(mtdE("transactietype", "STEEKPROEF"))
-		If parV3 Then
-			parUit.Add(mtdVoertuig(lokKenteken, "voertuig", "kenteken", "meldcode", "merk", "modeltype", "chassisnummer", "tellerstand", "afstandseenheidtellerstand"))
-		Else
-			Dim lokVoertuig As XElement = mtdVoertuig(lokKenteken, "voertuig", "kenteken", "meldcode", "merk", "modeltype", "chassisnummer")
-			Dim lokStand As String = mtdVoertuigWaarde(lokKenteken, "tellerstand")
-			If lokStand <> "" Then lokVoertuig.Add(mtdE("kilometerstand", lokStand))
-			parUit.Add(lokVoertuig)
-		End If
+		Dim lokVoertuig As XElement = mtdVoertuig(lokKenteken, "voertuig", "kenteken", "meldcode", "merk", "modeltype", "chassisnummer")
+		Dim lokStand As String = mtdVoertuigWaarde(lokKenteken, "tellerstand")
+		If lokStand <> "" Then lokVoertuig.Add(mtdE("kilometerstand", lokStand))
+		parUit.Add(lokVoertuig)
 		If lokFout = "" Then parUit.Add(New XElement(varMeldingen(lokReferentie)))
 		Return parUit
 	End Function
@@ -368,18 +362,17 @@ Public Module modVweDiensten
 		Return parUit
 	End Function
 
-	Private Function mtdTvi(ByVal parIn As XElement, ByVal parUit As XElement, ByVal parExtended As Boolean) As XElement
+	Private Function mtdTvi(ByVal parIn As XElement, ByVal parUit As XElement) As XElement
 		Dim lokVoertuig As XElement = parIn.Element(varNs + "voertuig")
 		Dim lokKenteken As String = mtdTekst(lokVoertuig, "kenteken")
 		Dim lokBekend As Boolean = varVoertuigen.ContainsKey(lokKenteken)
 		If lokVoertuig IsNot Nothing Then parUit.Add(New XElement(lokVoertuig))
 		parUit.Add(mtdTransactie(lokKenteken, If(lokBekend, "", "Kenteken " & lokKenteken & " niet gevonden."), "Voertuiginformatie opgevraagd.", Nothing))
-		Dim lokVelden As New List(Of String) From {"kenteken", "merk", "modeltype", "inrichting", "chassisnummer", "meldcode", "kleur", "brandstof", "motorcode", "aantalcilinders", "aantaldeuren", "cilinderinhoud", "vermogen", "massaledig", "laadvermogen", "maxmassa"}
-		If parExtended Then lokVelden.AddRange({"emissiecode", "aantalwielen", "wielbasis", "aantalassen"})
-		Dim lokUitVoertuig As XElement = mtdVoertuig(lokKenteken, If(parExtended, "voertuigextended", "voertuigsimple"), lokVelden.ToArray)
+		Dim lokUitVoertuig As XElement = mtdVoertuig(lokKenteken, "voertuigextended", "kenteken", "merk", "modeltype", "inrichting", "chassisnummer", "meldcode", "kleur", "brandstof", "motorcode", "aantalcilinders", "aantaldeuren", "cilinderinhoud", _
+			"vermogen", "massaledig", "laadvermogen", "maxmassa", "emissiecode", "aantalwielen", "wielbasis", "aantalassen")
 		Dim lokToelating As String = mtdVoertuigWaarde(lokKenteken, "datumeerstetoelating")
 		If lokToelating <> "" Then lokUitVoertuig.Add(mtdE("datumeerstetoelatinginternationaal", lokToelating & "T00:00:00"))
-		If parExtended AndAlso lokBekend Then
+		If lokBekend Then
 			Dim lokBijzonderheden As XElement = mtdE("byzonderheden")
 			For Each lokTekst As String In mtdVoertuigWaarde(lokKenteken, "bijzonderheden").Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
 				lokBijzonderheden.Add(mtdE("byzonderheid", lokTekst))
