@@ -129,7 +129,7 @@ Public Class clsDlgFolder
         If varDlgClsDataExtra.vtvDlgClsDataExtraResult = enmDlgResult.encDlgResultOk Then
             ' bewaar folderinfo in registry
             If varDlgClsData.vtvDlgClsDataFolderRegistry <> "" Then
-                clsMtdRegistry.mtdRegistryValueSet(clsMtdRegistry.enmBaseRegistryKey.enm_hkey_local_machine,
+                clsMtdRegistry.mtdRegistryValueSet(clsMtdRegistry.enmBaseRegistryKey.encLocalMachine,
                                     "Software\FendaVel\v7\",
                                     varDlgClsData.vtvDlgClsDataFolderRegistry, "Folder",
                                     varDlgClsData.vtvDlgClsDataFolderName)
@@ -184,7 +184,7 @@ Public Class clsDlgFolder
             ' close, or a saved choice is never found again.
             If varDlgClsData.vtvDlgClsDataFolderRegistry <> "" Then
                 varDlgClsData.vtvDlgClsDataFolderName =
-                    clsMtdRegistry.mtdRegistryValueGet(clsMtdRegistry.enmBaseRegistryKey.enm_hkey_local_machine,
+                    clsMtdRegistry.mtdRegistryValueGet(clsMtdRegistry.enmBaseRegistryKey.encLocalMachine,
                                         "Software\FendaVel\v7\",
                                         varDlgClsData.vtvDlgClsDataFolderRegistry,
                                         "Folder",

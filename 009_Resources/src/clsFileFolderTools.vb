@@ -179,7 +179,7 @@ Option Explicit On
         Dim myInfo As New System.IO.FileInfo(parFilename)
         ' Case-insensitive substring test, so "c:\program files (x86)\x" also matches "c:\program
         ' files".
-        If myInfo.DirectoryName.ToLower.Contains(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles).ToLower) Then
+        If Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) <> "" AndAlso myInfo.DirectoryName.ToLower.Contains(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles).ToLower) Then
             ' Write is tried before read: writable means it can be moved out, readable only means
             ' it must be copied.
             If mtdTryFileAndFolderCanWrite(parFilename, myFoutMeldingWrite) = enmLeesSchrijfTestResultaat.encGoed Then

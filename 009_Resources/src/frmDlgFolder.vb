@@ -65,7 +65,7 @@ Public Class frmDlgFolder
             Call mtdDlgShowDialogTitle(varDlgFrmData.vtvDlgClsDataDialogTitle)
 
             ' Set Recent Folders
-            usrCmbFolderGeselecteerd.mtdCmbRecentDataSet(varDlgFrmData.vtvDlgClsDataFolderRegistry, "Recent", 9, "/[]`!'""|<>*?", 1)
+            usrCmbFolderGeselecteerd.mtdCmbRecentDataSet(varDlgFrmData.vtvDlgClsDataFolderRegistry, "Recent", 9, "[]`!'""|<>*?", 1)
             usrCmbFolderGeselecteerd.mtdCmbRecentFill()
 
             ' Set OK Button
@@ -90,7 +90,7 @@ Public Class frmDlgFolder
             End If
 
             ' Set Sql Button
-            usrBtnSqlServers.Visible = (varDlgFrmData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportYes)
+            usrBtnSqlServers.Visible = (varDlgFrmData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport)
             usrCmbExt1.mtdCmbExtDataSet(varDlgFrmData.vtvDlgClsDataExtRange, varDlgFrmData.vtvDlgClsDataExtIndex)
 
             ' Set the fielname visible and enabled
@@ -175,7 +175,7 @@ Public Class frmDlgFolder
         Select Case varDlgFrmData.vtvDlgClsDataDialogType
             Case clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileOpen
                 If varDlgFrmData.vtvDlgClsDataFileExtName <> "" Then
-                    If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase Then
+                    If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
                         ' A database name is joined to the server with "\", but a file name is
                         ' appended directly, so a file-system folder name must end in a separator:
                         ' "C:\Data\" & "a.txt". The type is whatever varFolderSelectedType holds
@@ -189,14 +189,14 @@ Public Class frmDlgFolder
 
             Case clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileSave
                 If varDlgFrmData.vtvDlgClsDataFileExtName <> "" Then
-                    If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase Then
+                    If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
                         strFileExtSelect(0) = varDlgFrmData.vtvDlgClsDataFolderName & "\" & varDlgFrmData.vtvDlgClsDataFileExtName
                     Else
                         strFileExtSelect(0) = varDlgFrmData.vtvDlgClsDataFolderName & varDlgFrmData.vtvDlgClsDataFileExtName
                     End If
                     usrLvwFile1.prpLvwFileSelectedArraySet = strFileExtSelect
                     If usrTxtFileExtGeselecteerd.Text = "" Then
-                        If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase Then
+                        If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
                             ' Only fills an empty box. Database names are shown without extension,
                             ' so "Admin.mdb" becomes "Admin".
                             usrTxtFileExtGeselecteerd.Text = System.IO.Path.GetFileNameWithoutExtension(varDlgFrmData.vtvDlgClsDataFileExtName)
@@ -287,6 +287,55 @@ Public Class frmDlgFolder
     End Sub
 
     ''' <summary>
+    ''' Collapsing a node clears its children (usrTvwFolder's BeforeCollapse). When the selection
+    ''' was one of them it is gone, so the collapsed node takes it and the folder box, the list and
+    ''' OK follow it through evtTvwFolderSelected.
+    ''' </summary>
+    Private Sub usrTvwFolder1_AfterCollapse(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+
+        If usrTvwFolder1.SelectedNode Is Nothing OrElse usrTvwFolder1.SelectedNode.TreeView Is Nothing Then
+            usrTvwFolder1.SelectedNode = e.Node
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' The folder chosen in the tree becomes the dialog's folder: it goes into the recent-folder box
+    ''' (unless the tree was expanded from that box's own text), sets the selected type, fills the
+    ''' list with the folder's files, the server's databases or the SQL folder's files, and decides
+    ''' OK: a folder is enough to select a folder, open and save also need a name.
+    ''' </summary>
+    Private Sub usrTvwFolder1_evtTvwFolderSelected(ByVal parTvwFolderSelected As String, ByVal parTvwFolderSelectedType As usrTvwFolder.enmTvwFolderSelectedType)
+
+        Dim lokDbLoginSettings As DorbeRel.ssDbToegang1000.clsDbLoginSettings = New DorbeRel.ssDbToegang1000.clsDbLoginSettingsClass
+
+        If Not varDlgTvwExpandedByCmbRecent Then
+            usrCmbFolderGeselecteerd.Text = parTvwFolderSelected
+        End If
+        prpFolderSelectedTypeSet = parTvwFolderSelectedType
+
+        Select Case parTvwFolderSelectedType
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
+                usrLvwFile1.mtdLvwFileDataSet(parTvwFolderSelected, usrLvwFile1.prpLvwFileExtShowGet)
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
+                Call mtdLoginDbSettingsLoad(lokDbLoginSettings)
+                usrLvwFile1.mtdLvwSqlDatabaseDataSet(parTvwFolderSelected, lokDbLoginSettings)
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder
+                Call mtdLoginDbSettingsLoad(lokDbLoginSettings)
+                usrLvwFile1.mtdLvwSqlFileDataSet(parTvwFolderSelected, lokDbLoginSettings)
+            Case Else
+                usrLvwFile1.mtdLvwFileClear()
+        End Select
+
+        If varDlgFrmData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFolderSelect Then
+            usrBtnFolderOk.Enabled = parTvwFolderSelected <> ""
+        Else
+            usrBtnFolderOk.Enabled = parTvwFolderSelected <> "" And Not System.IO.Path.GetFileNameWithoutExtension(usrTxtFileExtGeselecteerd.Text) = ""
+        End If
+
+    End Sub
+
+    ''' <summary>
     ''' Mid$(..., 2) drops the leading "*", so "*.txt" becomes ".txt". On save, a name whose
     ''' extension matches the previous filter gets it replaced, and any other name gets the new one
     ''' appended. With previous "*.doc" and new "*.txt", "brief.doc" becomes "brief.txt" and "brief"
@@ -344,11 +393,11 @@ Public Class frmDlgFolder
         Dim parDbLoginSettings As DorbeRel.ssDbToegang1000.clsDbLoginSettings = New DorbeRel.ssDbToegang1000.clsDbLoginSettingsClass
 
         Select Case usrLvwFile1.prpLvwFolderSelectedTypeGet
-            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedFolder
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
 
                 usrLvwFile1.mtdLvwFileDataSet(usrCmbFolderGeselecteerd.Text, usrLvwFile1.prpLvwFileExtShowGet)
 
-            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
 
                 ' Set Sql Login
                 parDbLoginSettings.mtdDbSQLLoginSettingsFromRegistryRead(Nothing)
@@ -473,10 +522,10 @@ Public Class frmDlgFolder
 
         Select Case varFolderSelectedType
 
-            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
                 ' Show Lbl
                 usrLblMessage.Text = "  Bezig met uitlezen SQL-databases, dit kan even duren..."
-                usrLblMessage.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusOK)
+                usrLblMessage.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
                 usrLblMessage.Visible = True
                 ' Refresh paints the message now, because the database read that follows blocks
                 ' the UI thread until it returns.
@@ -488,7 +537,7 @@ Public Class frmDlgFolder
                 usrLblMessage.Visible = False
                 Me.Refresh()
 
-            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlServer
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder
 
                 ' Set Tvw
                 usrTvwFolder1.mtdTvwSqlLoginChange(tmpDbLoginSettings)
@@ -510,11 +559,11 @@ Public Class frmDlgFolder
 
                 Select Case varFolderSelectedType
 
-                    Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedFolder
+                    Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
                         usrTxtFileExtGeselecteerd.Text = usrTxtFileExtGeselecteerd.Text
-                    Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase
+                    Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
                         usrTxtFileExtGeselecteerd.Text = System.IO.Path.GetFileNameWithoutExtension(usrTxtFileExtGeselecteerd.Text)
-                    Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlServer
+                    Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder
                         usrTxtFileExtGeselecteerd.Text = usrTxtFileExtGeselecteerd.Text
                     Case Else
                         usrTxtFileExtGeselecteerd.Text = ""
@@ -553,22 +602,22 @@ Public Class frmDlgFolder
         ' status check
         Select Case varFolderSelectedType
 
-            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
                 ' save or open
                 If varDlgFrmData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileSave Then
                     ' Every outcome except Ok and an accepted overwrite shows a message and leaves
                     ' the dialog open.
                     Select Case usrLvwFile1.mtdLvwSQLDatabaseNameCheck(usrTxtFileExtGeselecteerd.Text)
-                        Case usrLvwFile.enmDatabaseName.encDatabaseNameBlank
+                        Case usrLvwFile.enmDatabaseName.encDatabaseNameMissing
                             MsgBox("U heeft nog geen bestandsnaam opgegeven.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, varDlgFrmData.vtvDlgClsDataDialogTitle)
                             Exit Sub
                         Case usrLvwFile.enmDatabaseName.encDatabaseNameReserved
                             MsgBox("De door u opgegeven bestandsnaam is gereserveerd. Geef een andere naam op.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, varDlgFrmData.vtvDlgClsDataDialogTitle)
                             Exit Sub
-                        Case usrLvwFile.enmDatabaseName.encDatabaseNameNoRead
+                        Case usrLvwFile.enmDatabaseName.encDatabaseNameError
                             MsgBox("Er is een fout opgetreden bij het uitlezen van de bestandsnamen in de server.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, varDlgFrmData.vtvDlgClsDataDialogTitle)
                             Exit Sub
-                        Case usrLvwFile.enmDatabaseName.encDatabaseNameExits
+                        Case usrLvwFile.enmDatabaseName.encDatabaseNameExists
                             ' The save mode decides what happens to an existing name. Message
                             ' asks, and No aborts. Silent overwrites without asking. Not refuses.
                             ' Any other value proceeds.
@@ -585,9 +634,9 @@ Public Class frmDlgFolder
                                 Case Else
                                     'DoSomethingElse
                             End Select
-                        Case usrLvwFile.enmDatabaseName.encDatabaseNameOk
+                        Case usrLvwFile.enmDatabaseName.encDatabaseNameExistsNot
                             'Doenothing
-                        Case usrLvwFile.enmDatabaseName.encDatabaseNameNoUserRight
+                        Case usrLvwFile.enmDatabaseName.encDatabaseNameNoPermission
                             MsgBox("U heeft onvoldoende rechten om de server te benaderen.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, varDlgFrmData.vtvDlgClsDataDialogTitle)
                             Exit Sub
                     End Select
@@ -595,7 +644,7 @@ Public Class frmDlgFolder
 
             ' For a server selection the name comes from the list's current selection, not from
             ' what was typed.
-            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlServer
+            Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder
                 ' geselecteerde lbr invullen in txtb
                 usrTxtFileExtGeselecteerd.Text = usrLvwFile1.prpLvwFileSelectedFileExtNameGet
 
@@ -619,13 +668,13 @@ Public Class frmDlgFolder
                     ' the folder text ending in "\". A wrong extension or missing rights passes
                     ' here without a message, unlike the database branch.
                     Select Case clsMtdFile.mtdFileExtNameCheck(usrCmbFolderGeselecteerd.Text & usrTxtFileExtGeselecteerd.Text)
-                        Case clsMtdFile.enmFileExtName.encFileExtNameBlank
+                        Case clsMtdFile.enmFileExtName.encFileExtNameMissing
                             MsgBox("U heeft nog geen bestandsnaam opgegeven.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, varDlgFrmData.vtvDlgClsDataDialogTitle)
                             Exit Sub
-                        Case clsMtdFile.enmFileExtName.encFileExtNameNoRead
+                        Case clsMtdFile.enmFileExtName.encFileExtNameError
                             MsgBox("Er is een fout opgetreden bij het uitlezen van de bestandsnamen in de map.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, varDlgFrmData.vtvDlgClsDataDialogTitle)
                             Exit Sub
-                        Case clsMtdFile.enmFileExtName.encFileExtNameExits
+                        Case clsMtdFile.enmFileExtName.encFileExtNameExists
                             Select Case varDlgFrmData.vtvDlgClsDataFileExistsSave
                                 Case clsDlgFolder.enmDlgFileExistsSave.encDlgFileExistsSaveMessage
                                     If MsgBox("De door u opgegeven bestandsnaam bestaat al. Wilt u deze overschrijven ?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton1, varDlgFrmData.vtvDlgClsDataDialogTitle) = MsgBoxResult.No Then
@@ -639,9 +688,7 @@ Public Class frmDlgFolder
                                 Case Else
                                     'DoSomethingElse
                             End Select
-                        Case clsMtdFile.enmFileExtName.encFileExtNameOk, _
-                             clsMtdFile.enmFileExtName.encFileExtNamWrongExt, _
-                             clsMtdFile.enmFileExtName.encFileExtNameNoUserRight
+                        Case clsMtdFile.enmFileExtName.encFileExtNameExistsNot
                             ' Do Nothing
                         Case Else
                             ' Do Nothing
@@ -659,18 +706,18 @@ Public Class frmDlgFolder
         varDlgFrmData.vtvDlgClsDataFolderSelectedType = varFolderSelectedType
         ' SQL selections get SQL Server login settings read from the registry for the server text.
         ' Anything else is treated as a Jet folder path.
-        If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlServer Or varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlDatabase Then
-            parDbLoginSettings.prpDbTypeSet = DorbeRel.quavoRix.enmDbType.encDbSQLServer
+        If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder Or varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
+            parDbLoginSettings.prpDbTypeSet = DorbeRel.quavoRix.enmDbType.encDbTypeSQL
             parDbLoginSettings.prpDbtSQLServerNameSet = usrCmbFolderGeselecteerd.Text
             parDbLoginSettings.mtdDbSQLLoginSettingsFromRegistryReadNET(usrCmbFolderGeselecteerd.Text)
         Else
-            parDbLoginSettings.prpDbTypeSet = DorbeRel.quavoRix.enmDbType.encDbJet
+            parDbLoginSettings.prpDbTypeSet = DorbeRel.quavoRix.enmDbType.encDbTypeJET
             parDbLoginSettings.prpJETFolderSet = usrCmbFolderGeselecteerd.Text
         End If
         varDlgFrmData.vtvDlgDbLoginSettings = parDbLoginSettings
 
         ' if SqlServer -> malformed
-        If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedSqlServer Then
+        If varFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder Then
             ' A server is stored in the recent list as the name returned by mtdStringServerNameGet
             ' rather than the raw combo text.
             usrCmbFolderGeselecteerd.mtdCmbRecentStore(tmpNetMethods.mtdStringServerNameGet(usrCmbFolderGeselecteerd.Text))

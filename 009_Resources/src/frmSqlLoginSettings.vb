@@ -71,9 +71,6 @@ Public Class frmSqlLoginSettings
         Dim objDbLoginSettings As DorbeRel.ssDbToegang1000.clsDbLoginSettings
 
         objTmp = New DorbeRel.ssDbToegang1000.clsDbUtils
-        ' Set before the work below so the Close at the end does not trigger the unsaved-settings
-        ' prompt in the Closing handler.
-        varSettingsSaved = True
         Try
             If varChoice = enmOptChoice.encOptAccountNieuw Then
                 ' If the account cannot be created directly, a second dialog asks for another
@@ -98,6 +95,9 @@ Public Class frmSqlLoginSettings
                 objDbLoginSettings = New DorbeRel.ssDbToegang1000.clsDbLoginSettings
                 objDbLoginSettings.mtdDbSQLLoginSettingsSetAndWriteNET(varUserName, varPassword, varServer)
             End If
+            ' Set only once the work above succeeded, so the Close does not trigger the
+            ' unsaved-settings prompt and a refused login is not reported as saved.
+            varSettingsSaved = True
             Me.Close()
         Catch exc As Exception
             ' Any failure leaves the form open so the login can be corrected and tried again.
