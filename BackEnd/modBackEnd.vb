@@ -31,6 +31,8 @@ Module modBackEnd
 				' 007 bank
 
 				' 009 map
+				Case "map"
+					Return mtdMap(parArgs)
 
 				' 011 periode
 
@@ -65,6 +67,7 @@ Module modBackEnd
 		' 007 bank
 
 		' 009 map
+		Console.WriteLine("  map [<folder>] [open|save [<file>]]   folder/file dialog (clsDlgFolder): the chosen folder, file and result")
 
 		' 011 periode
 
@@ -222,6 +225,50 @@ Module modBackEnd
 	' 007 bank
 
 	' 009 map
+#Region "009 map"
+
+	''' <summary>
+	''' BackEnd map: the folder/file dialog through clsDlgFolder as the suite calls it. The folder chosen on
+	''' OK is kept in the registry under the key "BackEnd" and is the start folder next time.
+	''' </summary>
+	Private Function mtdMap(ByVal parArgs As String()) As Integer
+		Dim lokData As New clsDlgFolder.vtpDlgClsData
+		lokData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFolderSelect
+		If parArgs.Length > 2 Then
+			Select Case parArgs(2).ToLowerInvariant
+				Case "open"
+					lokData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileOpen
+				Case "save"
+					lokData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileSave
+				Case Else
+					Console.Error.WriteLine("map [<folder>] [open|save [<file>]]")
+					Return 2
+			End Select
+			lokData.vtvDlgClsDataExtEnable = True
+			lokData.vtvDlgClsDataExtRange = "Administraties (*.mdb)|*.mdb|Alle bestanden (*.*)|*.*"
+			If parArgs.Length > 3 Then lokData.vtvDlgClsDataFileExtName = parArgs(3)
+		End If
+		lokData.vtvDlgClsDataFolderRegistry = "BackEnd"
+		If parArgs.Length > 1 Then lokData.vtvDlgClsDataFolderName = parArgs(1)
+		lokData.vtvDlgClsDataFileExistsSave = clsDlgFolder.enmDlgFileExistsSave.encDlgFileExistsSaveMessage
+		lokData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
+		lokData.vtvDlgDbLoginSettings = New DorbeRel.ssDbToegang1000.clsDbLoginSettingsClass
+
+		Dim lokDialog As New clsDlgFolder
+		lokDialog.prpDlgClsDataSet = lokData
+		lokDialog.mtdDlgFormOpen()
+
+		Dim lokExtra As clsDlgFolder.vtpDlgClsDataExtra = lokDialog.prpDlgClsDataExtraGet
+		lokData = lokDialog.prpDlgClsDataGet
+		Console.WriteLine("Result: " & lokExtra.vtvDlgClsDataExtraResult.ToString)
+		If lokExtra.vtvDlgClsDataExtraErrMsg <> "" Then Console.WriteLine("Error: " & lokExtra.vtvDlgClsDataExtraErrMsg)
+		Console.WriteLine("Folder: " & lokData.vtvDlgClsDataFolderName)
+		Console.WriteLine("File: " & lokData.vtvDlgClsDataFileExtName)
+		Console.WriteLine("Type: " & lokData.vtvDlgClsDataFolderSelectedType.ToString)
+		Return If(lokExtra.vtvDlgClsDataExtraResult = clsDlgFolder.enmDlgResult.encDlgResultOk, 0, 1)
+	End Function
+
+#End Region
 
 	' 011 periode
 
