@@ -249,7 +249,11 @@ Module modBackEnd
 			If parArgs.Length > 3 Then lokData.vtvDlgClsDataFileExtName = parArgs(3)
 		End If
 		lokData.vtvDlgClsDataFolderRegistry = "BackEnd"
-		If parArgs.Length > 1 Then lokData.vtvDlgClsDataFolderName = parArgs(1)
+		If parArgs.Length > 1 Then
+			' a folder as the suite gives it: ending in "\", which the dialog joins file names to
+			lokData.vtvDlgClsDataFolderName = If(parArgs(1).Length > 1, parArgs(1).TrimEnd("/"c), parArgs(1))
+			lokData.vtvDlgClsDataFolderName = clsMtdString.mtdStringCharEndWith(lokData.vtvDlgClsDataFolderName, "\")
+		End If
 		lokData.vtvDlgClsDataFileExistsSave = clsDlgFolder.enmDlgFileExistsSave.encDlgFileExistsSaveMessage
 		lokData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
 		lokData.vtvDlgDbLoginSettings = New DorbeRel.ssDbToegang1000.clsDbLoginSettingsClass
