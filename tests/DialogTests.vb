@@ -3,7 +3,6 @@ Imports System.Linq
 Imports System.Reflection
 Imports System.Windows.Forms
 
-<Collection("WinForms")>
 Public Class DialogTests
 	Implements IDisposable
 
