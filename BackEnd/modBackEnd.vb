@@ -331,7 +331,11 @@ Module modBackEnd
 
 		Dim lokDialog As New clsDlgFolder
 		lokDialog.prpDlgClsDataSet = lokData
+		Dim lokTimer As New System.Windows.Forms.Timer With {.Interval = 500}
+		AddHandler lokTimer.Tick, Sub() mtdMapActivate(lokTimer)
+		lokTimer.Start()
 		lokDialog.mtdDlgFormOpen()
+		lokTimer.Dispose()
 
 		Dim lokExtra As clsDlgFolder.vtpDlgClsDataExtra = lokDialog.prpDlgClsDataExtraGet
 		lokData = lokDialog.prpDlgClsDataGet
@@ -342,6 +346,23 @@ Module modBackEnd
 		Console.WriteLine("Type: " & lokData.vtvDlgClsDataFolderSelectedType.ToString)
 		Return If(lokExtra.vtvDlgClsDataExtraResult = clsDlgFolder.enmDlgResult.encDlgResultOk, 0, 1)
 	End Function
+
+	''' <summary>
+	''' Mono raises Form.Activated only when a window manager activates the window, and the dialog fills
+	''' its tree then; under a bare Xvfb none does. Once the dialog shows and is still not active, the
+	''' start does the window manager's part (the dialog acts on its first activation only).
+	''' </summary>
+	Private Sub mtdMapActivate(ByVal parTimer As System.Windows.Forms.Timer)
+		For Each lokForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+			If TypeOf lokForm Is frmDlgFolder AndAlso lokForm.Visible Then
+				parTimer.Stop()
+				If System.Windows.Forms.Form.ActiveForm IsNot lokForm Then
+					GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lokForm, {EventArgs.Empty})
+				End If
+				Exit For
+			End If
+		Next
+	End Sub
 
 #End Region
 
