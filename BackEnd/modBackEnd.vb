@@ -37,6 +37,14 @@ Module modBackEnd
 				' 012 rdc vwe
 
 				' 012 mail
+				Case "mail"
+					Return mtdMail(parArgs)
+				Case "mailtekst"
+					Return mtdMailTekst(parArgs)
+				Case "certificaat"
+					Return mtdCertificaat()
+				Case "download"
+					Return mtdDownload(parArgs)
 
 				Case Else
 					Console.Error.WriteLine("Unknown command: " & parArgs(0))
@@ -71,6 +79,12 @@ Module modBackEnd
 		' 012 rdc vwe
 
 		' 012 mail
+		Console.WriteLine("  mail simple|send|list|factuur|test host=.. port=.. [user=.. password=..] from=.. [naam=..] to=a;b [cc=..] [bcc=..] [subject=..] [body=..] <file>...")
+		Console.WriteLine("       simple: SmtpMailer.SimpleSendMail (one file); send: ElektronischFactureren.SendMail (pdf, xml, the rest as")
+		Console.WriteLine("       standard attachments); list: SendMailAttachList; factuur: MailFactuur with its dialog; test: TestSmtpServer")
+		Console.WriteLine("  mailtekst <type-name> <text> [<file>...]   the message-template dialog; the files stand as its database attachments")
+		Console.WriteLine("  certificaat   choose a client certificate of the current user's store; prints its name and serial")
+		Console.WriteLine("  download <url> <file>   clsSimpleWebClient.getWebFile")
 
 	End Sub
 
@@ -228,5 +242,127 @@ Module modBackEnd
 	' 012 rdc vwe
 
 	' 012 mail
+#Region "012 mail"
+
+	''' <summary>The files given as database attachments to mailtekst, by attachment ID - 1: the suite's database.</summary>
+	Private varMailTekstBestanden As New List(Of String)
+
+	''' <summary>BackEnd mail: sends the files through SmtpMailer or ElektronischFactureren as the suite calls them, with
+	''' the SMTP host, port and login given; test: the SMTP test of the settings.</summary>
+	Private Function mtdMail(ByVal parArgs As String()) As Integer
+		Dim lokOpties As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 2)
+		Dim lokBestanden As List(Of String) = mtdZipArgsPlain(parArgs)
+		If lokBestanden.Count < 1 Then
+			Console.Error.WriteLine("mail simple|send|list|factuur|test host=.. port=.. [user=.. password=..] from=.. to=.. <file>...")
+			Return 2
+		End If
+		Dim lokWijze As String = lokBestanden(0).ToLowerInvariant
+		lokBestanden.RemoveAt(0)
+		Dim lokHost As String = mtdZipOption(lokOpties, "host", "127.0.0.1")
+		Dim lokPort As Integer = CInt(mtdZipOption(lokOpties, "port", "25"))
+		Dim lokUser As String = mtdZipOption(lokOpties, "user", "")
+		Dim lokPassword As String = mtdZipOption(lokOpties, "password", "")
+		Dim lokVan As String = mtdZipOption(lokOpties, "from", "")
+		Dim lokNaam As String = mtdZipOption(lokOpties, "naam", "Back end")
+		Dim lokAan As String = mtdZipOption(lokOpties, "to", "")
+		Dim lokCc As String = mtdZipOption(lokOpties, "cc", "")
+		Dim lokBcc As String = mtdZipOption(lokOpties, "bcc", "")
+		Dim lokOnderwerp As String = mtdZipOption(lokOpties, "subject", "")
+		Dim lokBericht As String = mtdZipOption(lokOpties, "body", "")
+		' pdf, xml and the standard attachments, which the suite joins with "/" (its paths are written with "\")
+		Dim lokPdf As String = If(lokBestanden.Count > 0, lokBestanden(0), "")
+		Dim lokXml As String = If(lokBestanden.Count > 1, lokBestanden(1), "")
+		Dim lokStandaard As String = If(lokBestanden.Count > 2, String.Join("/", lokBestanden.GetRange(2, lokBestanden.Count - 2).ConvertAll(Function(parBestand) parBestand.Replace("/", "\"))), "")
+		Dim lokFactureren As New torvoDex.ElektronischFactureren
+		Select Case lokWijze
+			Case "simple"
+				If lokBestanden.Count > 1 Then
+					Console.Error.WriteLine("SimpleSendMail takes one file")
+					Return 2
+				End If
+				Dim lokMailer As New torvoDex.SmtpMailer(lokHost, lokPort)
+				If lokUser <> "" Then lokMailer.SmtpHostAndLoginset(lokHost, lokUser, lokPassword)
+				lokMailer.AddressFrom = lokVan
+				lokMailer.SimpleSendMail(lokAan, lokOnderwerp, lokBericht, lokPdf)
+				Console.WriteLine("SimpleSendMail returned (it reports no send errors)")
+			Case "send"
+				lokFactureren.SendMail(lokNaam, lokVan, lokAan, lokCc, lokPort, lokHost, lokUser, lokPassword, lokOnderwerp, lokBericht, lokPdf, lokXml, lokStandaard, lokBcc <> "", lokBcc)
+				Console.WriteLine("Sent")
+			Case "list"
+				lokFactureren.SendMailAttachList(lokNaam, lokVan, lokAan, lokCc, lokPort, lokHost, lokUser, lokPassword, lokOnderwerp, lokBericht, lokBestanden, lokBcc <> "", lokBcc)
+				Console.WriteLine("Sent")
+			Case "factuur"
+				Dim lokResultaat As Boolean = lokFactureren.MailFactuur(lokAan, lokCc, lokOnderwerp, lokPdf, lokXml, lokStandaard, lokBericht, lokVan, lokNaam, lokPort, lokHost, lokUser, lokPassword, lokBcc <> "", lokBcc)
+				Console.WriteLine("Result: " & lokResultaat)
+				Return If(lokResultaat, 0, 1)
+			Case "test"
+				Dim lokResultaat As Boolean = lokFactureren.TestSmtpServer(lokVan, lokNaam, lokPort, lokHost, lokUser, lokPassword)
+				Console.WriteLine("Result: " & lokResultaat)
+				Return If(lokResultaat, 0, 1)
+			Case Else
+				Console.Error.WriteLine("mail simple|send|list|factuur|test ...")
+				Return 2
+		End Select
+		Return 0
+	End Function
+
+	''' <summary>BackEnd mailtekst: the message-template dialog with the given files as the template's attachments
+	''' in the suite's database (fetched into the temp folder when opened); prints the text and attachments it gives back.</summary>
+	Private Function mtdMailTekst(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 3 Then
+			Console.Error.WriteLine("mailtekst <type-name> <text> [<file>...]")
+			Return 2
+		End If
+		Dim lokMap As String = IO.Path.Combine(IO.Path.GetTempPath, "BackEnd-mailtekst")
+		Dim lokForm As New torvoDex.EmailBerichtTekstMetBijlageForm
+		AddHandler lokForm.evtOpenDatabaseAttachment, AddressOf mtdMailTekstBijlageOphalen
+		For lokIndex As Integer = 3 To parArgs.Length - 1
+			varMailTekstBestanden.Add(parArgs(lokIndex))
+			lokForm.mtdAddAttachmentInDatabase(varMailTekstBestanden.Count, IO.Path.Combine(lokMap, varMailTekstBestanden.Count & "-" & IO.Path.GetFileName(parArgs(lokIndex))), IO.Path.GetFileName(parArgs(lokIndex)), CInt(FileLen(parArgs(lokIndex))))
+		Next
+		Dim lokResultaat As Boolean = lokForm.mtdShowDialog(parArgs(1), parArgs(2))
+		Console.WriteLine("Result: " & lokResultaat)
+		Console.WriteLine("Text: " & lokForm.prpBerichtTekst)
+		For Each lokItem As torvoDex.clsAttachmentItem In lokForm.prpAttachmentItems
+			Console.WriteLine("Attachment: ID=" & lokItem.prpAttachmentID & " File=" & lokItem.prpFileName & " Size=" & lokItem.prpFileSize & " Toegevoegd=" & lokItem.prpToegevoegd & " Verwijderd=" & lokItem.prpVerwijderd)
+		Next
+		Return If(lokResultaat, 0, 1)
+	End Function
+
+	''' <summary>The suite's part when the dialog opens a database attachment: the file is fetched to the path the dialog has for it.</summary>
+	Private Sub mtdMailTekstBijlageOphalen(ByVal parAttachmetID As Integer, ByRef parAttachmentFile As String)
+		Dim lokDoel As String = IO.Path.Combine(IO.Path.GetTempPath, "BackEnd-mailtekst", parAttachmetID & "-" & IO.Path.GetFileName(varMailTekstBestanden(parAttachmetID - 1)))
+		IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(lokDoel))
+		IO.File.Copy(varMailTekstBestanden(parAttachmetID - 1), lokDoel, True)
+		parAttachmentFile = lokDoel
+	End Sub
+
+	''' <summary>BackEnd certificaat: frmCertificaatKeuze; the choice is handed on as the suite gets it (clsCertificaatKeuzeData).</summary>
+	Private Function mtdCertificaat() As Integer
+		Using lokForm As New torvoDex.frmCertificaatKeuze
+			lokForm.ShowDialog()
+			Dim lokKeuze As New torvoDex.clsCertificaatKeuzeData(lokForm.prpKeuze, lokForm.prpSerialNum)
+			Console.WriteLine("Keuze: " & lokKeuze.prpNaam)
+			Console.WriteLine("SerialNum: " & lokKeuze.prpSerieelNummer)
+			Return If(lokKeuze.prpSerieelNummer = "", 1, 0)
+		End Using
+	End Function
+
+	''' <summary>BackEnd download &lt;url&gt; &lt;file&gt;: clsSimpleWebClient.getWebFile ("" or the error's message).</summary>
+	Private Function mtdDownload(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 3 Then
+			Console.Error.WriteLine("download <url> <file>")
+			Return 2
+		End If
+		Dim lokFout As String = New torvoDex.clsSimpleWebClient().getWebFile(parArgs(1), parArgs(2))
+		If lokFout <> "" Then
+			Console.WriteLine("Error: " & lokFout)
+			Return 1
+		End If
+		Console.WriteLine("Downloaded: " & parArgs(2) & " (" & FileLen(parArgs(2)) & " bytes)")
+		Return 0
+	End Function
+
+#End Region
 
 End Module
