@@ -5,7 +5,9 @@ Imports System.Windows.Forms
 Imports torvoDex
 
 ''' <summary>012 mail, certificate and download: SmtpMailer and ElektronischFactureren against stubs/smtp (started
-''' here on a free port), the message-template dialog, frmCertificaatKeuze and clsSimpleWebClient.</summary>
+''' here on a free port), the message-template dialog, frmCertificaatKeuze and clsSimpleWebClient. They run alone:
+''' other tests' timers close any modal form that is open.</summary>
+<Collection("MailTests")>
 Public Class MailTests
 	Implements IDisposable
 
@@ -177,4 +179,8 @@ Public Class MailTests
 		End Using
 	End Sub
 
+End Class
+
+<CollectionDefinition("MailTests", DisableParallelization:=True)>
+Public Class MailTestsCollection
 End Class
