@@ -37,6 +37,8 @@ Module modBackEnd
 				' 011 periode
 
 				' 012 rdc vwe
+				Case "rdc"
+					Return mtdRdc(parArgs)
 
 				' 012 mail
 
@@ -74,6 +76,10 @@ Module modBackEnd
 		' 011 periode
 
 		' 012 rdc vwe
+		Console.WriteLine("  rdc <job> name=value...     012: one RDC job against HKCU\Software\Fendavel\V7\Url\<name> (stubs/webservices);")
+		Console.WriteLine("                              jobs: " & String.Join(" ", varRdcJobs.Keys))
+		Console.WriteLine("                              names: the properties of clsRdcXmlAlgemeen and of the job (prp may be left off),")
+		Console.WriteLine("                              gebrek=<aantal>:<Afkeurpunt|Reparatiepunt|...>:<code> (eki), file=<pdf> (pdf)")
 
 		' 012 mail
 
@@ -297,6 +303,139 @@ Module modBackEnd
 	' 011 periode
 
 	' 012 rdc vwe
+#Region "012 rdc"
+
+	''' <summary>The RDC jobs: the class the suite creates and the method it calls.</summary>
+	Private ReadOnly varRdcJobs As New Dictionary(Of String, String())(StringComparer.OrdinalIgnoreCase) From {
+		{"apk", {"clsRdcApkMelden", "mtdAPKMelden"}},
+		{"rdwapk", {"clsRdwDienstenXml", "mtdRdcApk"}},
+		{"ekigoed", {"clsRdcApkMeldenEKI", "mtdAPKMeldenGoed"}},
+		{"ekiaf", {"clsRdcApkMeldenEKI", "mtdAPKMeldenAf"}},
+		{"pincode", {"clsRdcApkPincodeWijzigen", "mtdWijzigenPincode"}},
+		{"steekproef", {"clsRdcApkSteekproefBevestig", "mtdSteekProefBevestiging"}},
+		{"voertuig", {"clsRdcApkRvVoertuigGegevens", "mtdRdcApkRvVoertuigGegevens"}},
+		{"roet", {"clsRdcApkRVRoetGegevens", "mtdRaadplegenRoetgegevensBasis"}},
+		{"pdf", {"clsRdcEkiPdfKeuringsRapport", "mtdEkiOpvragenKeuringsrapport"}},
+		{"autopas", {"clsRdcNapAutoPas", "mtdAutoPasAanvragen"}},
+		{"nap", {"clsRdcNapOpvoerKilometers", "mtdKilometersOpvoeren"}},
+		{"okr", {"clsRdcOkrOpvoeren", "mtdOkrOpvoeren"}},
+		{"orad", {"clsRdcOrxOrad", "mtdOnlineDemontageAanmelden"}},
+		{"orb", {"clsRdcOrxOrb", "mtdOnlineMeldenBedrijfsvooraad"}},
+		{"oreh", {"clsRdcOrxOreh", "mtdOnlineExportMelden"}},
+		{"tvi", {"clsRdcTviOpvragen", "mtdTechnischeVoertuigInformatie"}},
+		{"ww", {"clsRdcWwWijzigenWachtwoord", "mtdWwWijzigenWachtwoord"}}}
+
+	''' <summary>rdc &lt;job&gt; name=value...: fills clsRdcXmlAlgemeen and the job as the suite does, starts the job
+	''' and prints its error or its answer. Returns 0, or 3 when the job gives an error.</summary>
+	Private Function mtdRdc(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 2 OrElse Not varRdcJobs.ContainsKey(parArgs(1)) Then
+			Console.Error.WriteLine("rdc <job> name=value...; jobs: " & String.Join(" ", varRdcJobs.Keys))
+			Return 2
+		End If
+		Dim lokJob As Object = mtdRdcJobRun(parArgs(1), mtdArgsNameValues(parArgs, 2))
+		If TypeOf lokJob Is torvoDex.clsRdwDienstenXml Then
+			' mtdRdcApk hands nothing back: what it sent shows at the service.
+			Console.WriteLine("mtdRdcApk done")
+			Return 0
+		End If
+		Dim lokError As torvoDex.clsRdcXmlError = CType(CallByName(lokJob, "PrpRdcXmlError", CallType.Get), torvoDex.clsRdcXmlError)
+		If lokError IsNot Nothing Then
+			Console.WriteLine("Error " & lokError.prpErrorNumber & " (" & lokError.prpErrorCat.ToString & "): " & lokError.prpErrorMessage)
+			If lokError.prpCode <> "" Then Console.WriteLine("Code: " & lokError.prpCode)
+			If lokError.prpDetail <> "" Then Console.WriteLine("Detail: " & lokError.prpDetail)
+			If lokError.prpRDWMessage <> "" Then Console.WriteLine("RDW: " & lokError.prpRDWMessage)
+			Return 3
+		End If
+		mtdRdcAntwoordPrint(lokJob)
+		Return 0
+	End Function
+
+	''' <summary>Creates the job's class, sets each name=value on clsRdcXmlAlgemeen or on the job (with or
+	''' without its prp prefix) and calls the job's method; file= writes the PDF the pdf job got.
+	''' Gives the job object back.</summary>
+	Friend Function mtdRdcJobRun(ByVal parJob As String, ByVal parValues As Dictionary(Of String, String)) As Object
+		Dim lokAlgemeen As New torvoDex.clsRdcXmlAlgemeen
+		Dim lokJob As Object = Activator.CreateInstance(GetType(torvoDex.clsRdcXmlAlgemeen).Assembly.GetType("torvoDex." & varRdcJobs(parJob)(0)))
+		Dim lokRdw As New torvoDex.clsRdwGegevens
+		For Each lokPaar As KeyValuePair(Of String, String) In parValues
+			Select Case lokPaar.Key.ToLowerInvariant
+				Case "gebrek"
+					Dim lokDelen As String() = lokPaar.Value.Split(":"c)
+					CallByName(lokJob, "mtdVoertuigGebrekAdd", CallType.Method, CInt(lokDelen(0)), [Enum].Parse(GetType(torvoDex.enmGebrekSoort), lokDelen(1), True), lokDelen(2))
+				Case "file"
+				Case Else
+					If Not mtdRdcPropertySet(lokAlgemeen, lokPaar.Key, lokPaar.Value) AndAlso Not mtdRdcPropertySet(lokJob, lokPaar.Key, lokPaar.Value) _
+						AndAlso Not mtdRdcPropertySet(lokRdw, lokPaar.Key, lokPaar.Value) Then
+						Throw New ArgumentException("Unknown name: " & lokPaar.Key)
+					End If
+			End Select
+		Next
+		If TypeOf lokJob Is torvoDex.clsRdwDienstenXml Then
+			CType(lokJob, torvoDex.clsRdwDienstenXml).prpRdcXmlAlgemeen = lokAlgemeen
+			CType(lokJob, torvoDex.clsRdwDienstenXml).mtdRdcApk(lokRdw)
+		Else
+			CallByName(lokJob, varRdcJobs(parJob)(1), CallType.Method, lokAlgemeen)
+		End If
+		If parValues.ContainsKey("file") AndAlso CallByName(lokJob, "PrpRdcXmlError", CallType.Get) Is Nothing Then
+			CType(lokJob, torvoDex.clsRdcEkiPdfKeuringsRapport).mtdWritePdfKeuringsrapport(parValues("file"))
+		End If
+		Return lokJob
+	End Function
+
+	Private Function mtdRdcPropertySet(ByVal parObject As Object, ByVal parName As String, ByVal parValue As String) As Boolean
+		Dim lokFlags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase
+		Dim lokProperty As Reflection.PropertyInfo = parObject.GetType.GetProperty(parName, lokFlags)
+		If lokProperty Is Nothing Then lokProperty = parObject.GetType.GetProperty("prp" & parName, lokFlags)
+		Dim lokSlot As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(parName, "^(?:prp)?(\D+)(\d+)$", Text.RegularExpressions.RegexOptions.IgnoreCase)
+		If lokProperty Is Nothing AndAlso lokSlot.Success Then
+			' A numbered slot (afkeurcode1=...) of an indexed property such as prpAFKEURCODE(1 to 12).
+			lokProperty = parObject.GetType.GetProperty("prp" & lokSlot.Groups(1).Value, lokFlags)
+			If lokProperty Is Nothing OrElse lokProperty.GetIndexParameters.Length <> 1 Then Return False
+			lokProperty.SetValue(parObject, Convert.ChangeType(parValue, lokProperty.PropertyType, Globalization.CultureInfo.InvariantCulture), {CInt(lokSlot.Groups(2).Value)})
+			Return True
+		End If
+		If lokProperty Is Nothing OrElse Not lokProperty.CanWrite OrElse lokProperty.GetIndexParameters.Length > 0 Then Return False
+		If lokProperty.PropertyType.IsEnum Then
+			lokProperty.SetValue(parObject, [Enum].Parse(lokProperty.PropertyType, parValue, True), Nothing)
+		Else
+			lokProperty.SetValue(parObject, Convert.ChangeType(parValue, lokProperty.PropertyType, Globalization.CultureInfo.InvariantCulture), Nothing)
+		End If
+		Return True
+	End Function
+
+	''' <summary>Prints OK and each prpAntw* property of the job; a list as its count and its items.</summary>
+	Private Sub mtdRdcAntwoordPrint(ByVal parJob As Object)
+		Console.WriteLine("OK")
+		Dim lokFlags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase
+		For Each lokProperty As Reflection.PropertyInfo In parJob.GetType.GetProperties
+			If Not lokProperty.Name.StartsWith("prpAntw", StringComparison.OrdinalIgnoreCase) OrElse lokProperty.GetIndexParameters.Length > 0 Then Continue For
+			Dim lokWaarde As Object
+			Try
+				lokWaarde = lokProperty.GetValue(parJob, Nothing)
+			Catch ex As Exception
+				Continue For
+			End Try
+			If TypeOf lokWaarde Is torvoDex.clsRdcXmlAntwAlgemeen Then
+				lokWaarde = CType(lokWaarde, torvoDex.clsRdcXmlAntwAlgemeen).prpRDCNUMMER & " / " & CType(lokWaarde, torvoDex.clsRdcXmlAntwAlgemeen).prpREFERENTIE
+			End If
+			Console.WriteLine(lokProperty.Name & " = " & Convert.ToString(lokWaarde))
+			If Not lokProperty.Name.EndsWith("Count") Then Continue For
+			Dim lokItem As Reflection.MethodInfo = parJob.GetType.GetMethod(lokProperty.Name.Substring(0, lokProperty.Name.Length - 5), lokFlags, Nothing, {GetType(Integer)}, Nothing)
+			If lokItem Is Nothing Then Continue For
+			For lokIndex As Integer = 0 To CInt(lokWaarde) - 1
+				Console.WriteLine("  " & lokIndex & ": " & mtdRdcTekst(lokItem.Invoke(parJob, {lokIndex})))
+			Next
+		Next
+	End Sub
+
+	''' <summary>An item of a list: its text, or the prp properties of an answer object.</summary>
+	Private Function mtdRdcTekst(ByVal parItem As Object) As String
+		If parItem Is Nothing OrElse TypeOf parItem Is IConvertible Then Return Convert.ToString(parItem)
+		Return String.Join(", ", From lokProperty In parItem.GetType.GetProperties Where lokProperty.GetIndexParameters.Length = 0
+								 Select lokProperty.Name & "=" & Convert.ToString(lokProperty.GetValue(parItem, Nothing)))
+	End Function
+
+#End Region
 
 	' 012 mail
 

@@ -15,6 +15,16 @@ Public Class clsRdwDienstenXml
 	Private varRdcXmlAlgemeen As clsRdcXmlAlgemeen
 	Private varVweRvClient As nl.vwe.diensten.rv.cClient
 
+	''' <summary>The login mtdRdcApk hands on; the suite sets it before the call.</summary>
+	Public Property prpRdcXmlAlgemeen() As clsRdcXmlAlgemeen
+		Get
+			Return varRdcXmlAlgemeen
+		End Get
+		Set(ByVal value As clsRdcXmlAlgemeen)
+			varRdcXmlAlgemeen = value
+		End Set
+	End Property
+
 
 	''' <summary>
 	''' Only prpKenteken is copied from parRdwGegevens; prpRdwProvider and prpRdwDienst are not read
