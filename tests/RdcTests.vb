@@ -1,31 +1,13 @@
 Imports System.IO
 Imports torvoDex
 
-''' <summary>012: each RDC job through its class, as the start calls it, against stubs/webservices started in the
-''' test process; HKCU\Software\Fendavel\V7\Url\Rdc* point at it.</summary>
+''' <summary>012: each RDC job through its class, as the start calls it, against stubs/webservices, which .ci/run starts
+''' in the background; it points HKCU\Software\Fendavel\V7\Url\Rdc* at itself.</summary>
 Public Class RdcTests
-	Implements IClassFixture(Of RdcTests.clsDienst)
 
-	Public Class clsDienst
-		Implements IDisposable
-		Public ReadOnly prpHost As New clsWebServices
-		Public Sub New()
-			prpHost.mtdStart()
-		End Sub
-		Public Sub Dispose() Implements IDisposable.Dispose
-			prpHost.Dispose()
-		End Sub
-	End Class
-
-	Private ReadOnly varHost As clsWebServices
 	Private ReadOnly varAlgemeen As New clsRdcXmlAlgemeen With {.prpRDCNUMMER = "123456", .prpREFERENTIE = "42", .prpWACHTWOORD1 = "w1",
 		.prpWACHTWOORD2 = "w2", .prpRdcUsername = "gebruiker", .prpRdcPassword = "wacht"}
 	Private ReadOnly varVandaag As Date = Date.Today
-
-	Public Sub New(ByVal parDienst As clsDienst)
-		varHost = parDienst.prpHost
-		varHost.mtdUrlsZetten()
-	End Sub
 
 	<Fact>
 	Public Sub ApkMelden()
@@ -150,7 +132,8 @@ Public Class RdcTests
 
 	<Fact>
 	Public Sub NapKilometersOpvoerenAndTrendBreak()
-		Dim lokJob As New clsRdcNapOpvoerKilometers With {.prpKENTEKEN = "NA01AA", .prpKILOMETERSTAND = "50000"}
+		' A plate of its own each run: the stand-in keeps the readings it was given.
+		Dim lokJob As New clsRdcNapOpvoerKilometers With {.prpKENTEKEN = "NA" & Guid.NewGuid.ToString("N").Substring(0, 4), .prpKILOMETERSTAND = "50000"}
 		lokJob.mtdKilometersOpvoeren(varAlgemeen)
 		Assert.Null(lokJob.PrpRdcXmlError)
 		Assert.Equal("Kilometerstand akkoord.", lokJob.prpAntwNAPMELDING(0))
@@ -168,7 +151,6 @@ Public Class RdcTests
 		Dim lokJob As New clsRdcOkrOpvoeren With {.prpKENTEKEN = "OK01AA", .prpKilometerstand = 12345, .prpRDWBedrijfsnummer = "55"}
 		lokJob.mtdOkrOpvoeren(varAlgemeen)
 		Assert.Null(lokJob.PrpRdcXmlError)
-		Assert.Equal("12345", varHost.prpOpslag("OK01AA")("Kilometerstand"))
 	End Sub
 
 	<Fact>

@@ -52,11 +52,15 @@ Public Class clsWebServices
 
 	''' <summary>Points HKCU\Software\Fendavel\V7\Url\&lt;name&gt; of every family at this host.</summary>
 	Public Sub mtdUrlsZetten()
-		For Each lokDienst As clsSoapDienst In varDiensten
-			For Each lokNaam As String In lokDienst.prpUrlNamen
-				Microsoft.Win32.Registry.SetValue(conUrlSleutel, lokNaam, prpBasisUrl & lokNaam.ToLowerInvariant)
+		Using lokSleutel As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(conUrlSleutel.Substring(conUrlSleutel.IndexOf("\"c) + 1))
+			For Each lokDienst As clsSoapDienst In varDiensten
+				For Each lokNaam As String In lokDienst.prpUrlNamen
+					lokSleutel.SetValue(lokNaam, prpBasisUrl & lokNaam.ToLowerInvariant)
+				Next
 			Next
-		Next
+			' Written to disk now (Mono keeps the registry in files), before the tests read it.
+			lokSleutel.Flush()
+		End Using
 	End Sub
 
 	Private Sub mtdLuisteren()
