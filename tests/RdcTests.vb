@@ -182,7 +182,7 @@ Public Class RdcTests
 
 	<Fact>
 	Public Sub TviOpvragen()
-		Dim lokJob As New clsRdcTviOpvragen With {.prpKENTEKEN = "TV01AA", .prpMELDCODE = "8888"}
+		Dim lokJob As New clsRdcTviOpvragen With {.prpKENTEKEN = "TV01AA", .prpMELDCODE = "8888", .prpArtikelVraagVoertuigGegevens = True}
 		lokJob.mtdTechnischeVoertuigInformatie(varAlgemeen)
 		Assert.Null(lokJob.PrpRdcXmlError)
 		Assert.Contains("TV01AA", lokJob.prpAntwKENTEKEN)

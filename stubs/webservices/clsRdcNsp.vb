@@ -184,7 +184,7 @@ Public Class clsRdcNsp
 		Return If(parWaarde, "true", "false")
 	End Function
 
-	''' <summary>The vehicle scan: status OK with what the registry holds for the plate, or status Fout
+	''' <summary>The vehicle scan: status OK with the blocks asked for that the registry holds for the plate, or status Fout
 	''' with the fault list when the query names no plate. The SoftwareSupplier header is required.</summary>
 	Private Function mtdVoertuigscan(ByVal parKop As XElement, ByVal parVraag As XElement, ByVal parAntw As XElement) As XElement
 		If parKop Is Nothing OrElse Not parKop.Elements.Any(Function(parE) parE.Name.LocalName = "SoftwareSupplier") Then Throw mtdFout("SoftwareSupplier ontbreekt")
@@ -198,11 +198,16 @@ Public Class clsRdcNsp
 		End If
 		Dim lokOpslag As Dictionary(Of String, String) = mtdOpslag(lokKenteken)
 		parAntw.AddFirst(New XElement(lokNs + "Berichtstatus", New XElement(lokCommon + "ServiceStatus", "OK")))
-		parAntw.Add(New XElement(lokNs + "Voertuigscan", New XElement(lokNs + "Kentekengegevens",
-			New XElement(lokNs + "Kenteken", lokKenteken),
-			New XElement(lokNs + "Chassisnummer", mtdOf(lokOpslag, "Chassisnummer", "")),
-			New XElement(lokNs + "Voertuiggegevens", New XElement(lokNs + "Meldcode", mtdOf(lokOpslag, "Meldcode", mtdWaarde(parVraag, "Meldcode")))),
-			New XElement(lokNs + "Registratiegegevens", New XElement(lokNs + "APKVervaldatum", mtdOf(lokOpslag, "VervaldatumKeuring", Date.Today.ToString("yyyy-MM-dd")))))))
+		' The plate and chassis number always; the blocks the query asks for (Gegevens) as far as the register holds them.
+		Dim lokGevraagd As XElement = parVraag.Descendants(lokNs + "Gegevens").FirstOrDefault
+		Dim lokGegevens As New XElement(lokNs + "Kentekengegevens", New XElement(lokNs + "Kenteken", lokKenteken), New XElement(lokNs + "Chassisnummer", mtdOf(lokOpslag, "Chassisnummer", "")))
+		If lokGevraagd IsNot Nothing AndAlso lokGevraagd.Element(lokNs + "Voertuiggegevens") IsNot Nothing Then
+			lokGegevens.Add(New XElement(lokNs + "Voertuiggegevens", New XElement(lokNs + "Meldcode", mtdOf(lokOpslag, "Meldcode", mtdWaarde(parVraag, "Meldcode")))))
+		End If
+		If lokGevraagd IsNot Nothing AndAlso lokGevraagd.Element(lokNs + "Registratiegegevens") IsNot Nothing AndAlso lokOpslag.ContainsKey("VervaldatumKeuring") Then
+			lokGegevens.Add(New XElement(lokNs + "Registratiegegevens", New XElement(lokNs + "APKVervaldatum", lokOpslag("VervaldatumKeuring"))))
+		End If
+		parAntw.Add(New XElement(lokNs + "Voertuigscan", lokGegevens))
 		Return parAntw
 	End Function
 
