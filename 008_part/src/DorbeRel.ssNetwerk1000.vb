@@ -1,7 +1,8 @@
 ' DorbeRel.ssNetwerk1000: the maker's network library, written here from its callers (006, 008, 009).
 ' The Windows network (providers, domains, servers, shares) has no counterpart on this machine: the tree
-' classes clsNetRoot -> clsNetProvider -> clsNetDomain -> clsNetServer -> clsNetShare find no network here,
-' and the only computer known is this one. SQL Server does not run here either: the SQL side is MariaDB on
+' classes clsNetRoot -> clsNetProvider -> clsNetDomain -> clsNetServer / clsNetSqlServer find this machine
+' only: one provider ("Microsoft Windows-Netwerk"), its domain, this computer as its server (no shares) and,
+' when it answers, this computer's SQL server. SQL Server does not run here either: the SQL side is MariaDB on
 ' this machine (see DorbeRel.ssDbToegang1000); a backup is a dump of the database made with mariadb-dump,
 ' a restore loads such a dump with the mariadb client.
 Imports System.IO
@@ -52,6 +53,7 @@ Namespace DorbeRel.ssNetwerk1000
 	Public Class clsNetMethods
 
 		Private Const conDumpPasswordHeader As String = "-- wachtwoord: "
+		Friend Const conNetProviderName As String = "Microsoft Windows-Netwerk"
 
 		''' <summary>
 		''' The SQL servers found, from index 1 on (index 0 stays ""): this machine's server when it answers.
@@ -230,12 +232,12 @@ Namespace DorbeRel.ssNetwerk1000
 		End Function
 
 		''' <summary>
-		''' Finds the domain and computer of a server name. The network can't be searched here: only this
+		''' Finds the provider and domain of a server name. The network can't be searched here: only this
 		''' machine is found.
 		''' </summary>
-		Public Function mtdServerFind(ByVal parServerName As String, ByRef parDomainName As String, ByRef parServerNameFound As String) As Boolean
+		Public Function mtdServerFind(ByVal parServerName As String, ByRef parProviderName As String, ByRef parDomainName As String) As Boolean
 			If Not clsDbUtils.mtdServerIsLocal(mtdStringServerNameGet(parServerName)) Then Return False
-			Return mtdNetDomainLocalDataGet(parDomainName, parServerNameFound)
+			Return mtdNetDomainLocalDataGet(parProviderName, parDomainName)
 		End Function
 
 		''' <summary>
@@ -246,11 +248,11 @@ Namespace DorbeRel.ssNetwerk1000
 		End Function
 
 		''' <summary>
-		''' The domain (workgroup) and name of this computer.
+		''' The network provider and the domain (workgroup) of this computer, as the tree's path places them.
 		''' </summary>
-		Public Function mtdNetDomainLocalDataGet(ByRef parDomainName As String, ByRef parServerName As String) As Boolean
+		Public Function mtdNetDomainLocalDataGet(ByRef parProviderName As String, ByRef parDomainName As String) As Boolean
+			parProviderName = conNetProviderName
 			parDomainName = UCase(Environment.UserDomainName)
-			parServerName = UCase(Environment.MachineName)
 			Return True
 		End Function
 
@@ -327,13 +329,18 @@ Namespace DorbeRel.ssNetwerk1000
 				Return varNetResourceVb
 			End Get
 		End Property
+		Friend Shared Function mtdNetResourceNew(Of T As {clsNetResource, New})(ByVal parRemoteName As String) As T
+			mtdNetResourceNew = New T
+			mtdNetResourceNew.varNetResourceVb.tvrRemoteName = parRemoteName
+		End Function
 	End Class
 
-	''' <summary>The Windows network: no providers are found on this machine.</summary>
+	''' <summary>The Windows network: the one provider of this machine.</summary>
 	Public Class clsNetRoot
 		Private ReadOnly varNetProviders As New clsNetProviders
 		Public Function mtdNetProvidersRead() As Boolean
 			varNetProviders.Clear()
+			varNetProviders.Add(clsNetResource.mtdNetResourceNew(Of clsNetProvider)(clsNetMethods.conNetProviderName))
 			Return varNetProviders.Count > 0
 		End Function
 		Public ReadOnly Property prpNetProvidersGet() As clsNetProviders
@@ -351,6 +358,9 @@ Namespace DorbeRel.ssNetwerk1000
 		Inherits clsNetResource
 		Private ReadOnly varNetDomains As New clsNetList(Of clsNetDomain)
 		Public Function mtdNetDomainsRead() As Boolean
+			Dim lokProviderName As String = "", lokDomainName As String = ""
+			varNetDomains.Clear()
+			If New clsNetMethods().mtdNetDomainLocalDataGet(lokProviderName, lokDomainName) Then varNetDomains.Add(mtdNetResourceNew(Of clsNetDomain)(lokDomainName))
 			Return varNetDomains.Count > 0
 		End Function
 		Public ReadOnly Property prpNetDomainsGet() As clsNetList(Of clsNetDomain)
@@ -365,6 +375,8 @@ Namespace DorbeRel.ssNetwerk1000
 		Private ReadOnly varNetServers As New clsNetServers
 		Private ReadOnly varNetSqlServers As New clsNetList(Of clsNetSqlServer)
 		Public Function mtdNetServersRead() As Boolean
+			varNetServers.Clear()
+			varNetServers.Add(mtdNetResourceNew(Of clsNetServer)("\\" & UCase(Environment.MachineName)))
 			Return varNetServers.Count > 0
 		End Function
 		Public ReadOnly Property prpNetServersGet() As clsNetServers
@@ -373,6 +385,9 @@ Namespace DorbeRel.ssNetwerk1000
 			End Get
 		End Property
 		Public Function mtdNetSqlServersRead() As Boolean
+			varNetSqlServers.Clear()
+			Dim lokServerName As String = New clsDbUtils().mtdSqlServerNameLocalGet()
+			If lokServerName <> "" Then varNetSqlServers.Add(New clsNetSqlServer(lokServerName))
 			Return varNetSqlServers.Count > 0
 		End Function
 		Public ReadOnly Property prpNetSqlServersGet() As clsNetList(Of clsNetSqlServer)

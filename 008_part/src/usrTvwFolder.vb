@@ -711,9 +711,10 @@ Public Class usrTvwFolder
             With varTreeNodeVolledigNetwerk
                 .Tag = Nothing
                 .Nodes.Add(New System.Windows.Forms.TreeNode("Dummy", enmImagesIndex.encImagesIndexDummy, enmImagesIndex.encImagesIndexDummy))
-                .Expand()
             End With
             parTreeNode.Nodes.Insert(0, varTreeNodeVolledigNetwerk)
+            ' Expanded once in the tree: Mono expands a node outside a tree without BeforeExpand.
+            varTreeNodeVolledigNetwerk.Expand()
         Catch
         End Try
 
@@ -755,6 +756,8 @@ Public Class usrTvwFolder
 
                         .Nodes.Add(New System.Windows.Forms.TreeNode("Dummy", enmImagesIndex.encImagesIndexDummy, enmImagesIndex.encImagesIndexDummy))
 
+                        parTreeNode.Nodes.Add(varTreeNodeProvider)
+
                         ' A single provider is expanded straight away. Servers get the same
                         ' treatment below.
                         If varTvwNetRoot.prpNetProvidersGet.prpNetProviderCountGet() = 1 Then
@@ -762,8 +765,6 @@ Public Class usrTvwFolder
                         End If
 
                     End With
-
-                    parTreeNode.Nodes.Add(varTreeNodeProvider)
 
                 Next varNetProvider
             End If
@@ -848,10 +849,10 @@ Public Class usrTvwFolder
                     With varTreeNodeServer
                         .Tag = varNetServer
                         .Nodes.Add(New System.Windows.Forms.TreeNode("Dummy", enmImagesIndex.encImagesIndexDummy, enmImagesIndex.encImagesIndexDummy))
+                        parTreeNode.Nodes.Add(varTreeNodeServer)
                         If varNetDomain.prpNetServersGet.prpNetServerCountGet = 1 Then
                             .Expand()
                         End If
-                        parTreeNode.Nodes.Add(varTreeNodeServer)
                     End With
 
                 Next varNetServer
