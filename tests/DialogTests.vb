@@ -112,6 +112,42 @@ Public Class DialogTests
 	End Sub
 
 	''' <summary>
+	''' File open with SQL support: the SQL-servers button expands the tree to this machine's SQL server
+	''' (MariaDB, .ci/run), whose login is asked in frmSqlLoginSettings; a database picked in the list comes
+	''' back with its server and the SQL type.
+	''' </summary>
+	<Fact>
+	Public Sub SqlDatabaseChosenInTheTreeComesBackWithItsServer()
+		Dim lokServer As String = UCase(Environment.MachineName)
+		Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\FendaVel\v7\SQL\" & lokServer, False)
+		Using lokConnection As New MySqlConnector.MySqlConnection("Server=127.0.0.1;User ID=backend;Password=backend;SslMode=None")
+			lokConnection.Open()
+			Call New MySqlConnector.MySqlCommand("CREATE DATABASE IF NOT EXISTS backendtest_dialoog", lokConnection).ExecuteNonQuery()
+		End Using
+		Dim lokData As clsDlgFolder.vtpDlgClsData = mtdDataNew(clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileOpen)
+		lokData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
+		Dim lokDialog As New clsDlgFolder
+		lokDialog.prpDlgClsDataSet = lokData
+		mtdModalRun(Of frmDlgFolder)(AddressOf lokDialog.mtdDlgFormOpen,
+			Sub(f)
+				mtdModalRun(Of frmSqlLoginSettings)(AddressOf mtdCtl(Of Button)(f, "usrBtnSqlServers").PerformClick,
+					Sub(r)
+						mtdCtl(Of RadioButton)(r, "optSqlDefineAccount").Checked = True
+						mtdCtl(Of TextBox)(r, "txtGebruikersnaam").Text = "backend"
+						mtdCtl(Of TextBox)(r, "txtWachtwoord").Text = "backend"
+						mtdCtl(Of Button)(r, "Button1").PerformClick()
+					End Sub)
+				mtdCtl(Of ListView)(f, "usrLvwFile1").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "backendtest_dialoog").Selected = True
+				mtdCtl(Of Button)(f, "usrBtnFolderOk").PerformClick()
+			End Sub)
+		Assert.Equal(clsDlgFolder.enmDlgResult.encDlgResultOk, lokDialog.prpDlgClsDataExtraGet.vtvDlgClsDataExtraResult)
+		Assert.Equal(usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer, lokDialog.prpDlgClsDataGet.vtvDlgClsDataFolderSelectedType)
+		Assert.Equal(lokServer, lokDialog.prpDlgClsDataGet.vtvDlgClsDataFolderName)
+		Assert.Equal("backendtest_dialoog", lokDialog.prpDlgClsDataGet.vtvDlgClsDataFileExtName)
+		Assert.Equal(DorbeRel.quavoRix.enmDbType.encDbTypeSQL, lokDialog.prpDlgClsDataGet.vtvDlgDbLoginSettings.prpDbTypeGet)
+	End Sub
+
+	''' <summary>
 	''' A login of the MariaDB test server (.ci/run) saved in frmSqlLoginSettings is read back by
 	''' clsDbLoginSettings.
 	''' </summary>
