@@ -70,6 +70,7 @@ Public Class clsPrdObjectAccnt
         Dim vtvPrdDataAccntFileTypeXls As Boolean
         Dim vtvPrdDataAccntFileTypeDoc As Boolean
         Dim vtvPrdDataAccntFileTypeIni As Boolean
+        Dim vtvPrdDataAccntProgrammaVersie As Integer
 
         '*** Get
 

@@ -106,13 +106,13 @@ Public Class frmPrdForm
     ''' </summary>
     Private Sub mtdEvtButtonEnable(ByVal parEnable As Boolean, ByVal parPrdButton As enmCtrWizardButton) Handles varUsrPrdExportOfImport.evtButtonEnable, varUsrPrdBtwAangifteDoor.evtButtonEnable, varUsrPrdExportSelectieMap.evtButtonEnable, varUsrPrdExportOverzicht.evtButtonEnable, varUsrPrdExportVerwijderOude.evtButtonEnable, varUsrPrdExportHandmatigeBlokkering.evtButtonEnable, varUsrPrdImportSelectieBron.evtButtonEnable
         Select Case parPrdButton
-            Case enmCtrWizardButton.encBtnAnnuleren
+            Case enmCtrWizardButton.encCtrWizardButtonAnnuleren
                 prpbtnAnnulerenEnableSet = parEnable
-            Case enmCtrWizardButton.encBtnVolgende
+            Case enmCtrWizardButton.encCtrWizardButtonVolgende
                 prpbtnVolgendeEnableSet = parEnable
-            Case enmCtrWizardButton.encBtnVoltooien
+            Case enmCtrWizardButton.encCtrWizardButtonVoltooien
                 prpBtnVoltooienEnableSet = parEnable
-            Case enmCtrWizardButton.encBtnVorige
+            Case enmCtrWizardButton.encCtrWizardButtonVorige
                 prpbtnVorigeEnableSet = parEnable
         End Select
     End Sub
@@ -207,7 +207,7 @@ Public Class frmPrdForm
                 .Write(varByteArrayLenght)
                 .Write(varByteArray)
                 'Datum tbl_History
-                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatum, clsMtdString.enmDateTimeFormat.encClassic))
+                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD))
                 varByteArrayLenght = varByteArray.Length
                 .Write(varByteArrayLenght)
                 .Write(varByteArray)
@@ -219,7 +219,7 @@ Public Class frmPrdForm
                 'ExportId
                 .Write(varPrdData.vtvPrdDataExportId)
                 'Datum laatste export of import
-                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encClassic))
+                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD))
                 varByteArrayLenght = varByteArray.Length
                 .Write(varByteArrayLenght)
                 .Write(varByteArray)
@@ -423,7 +423,7 @@ Public Class frmPrdForm
             prpBtnAnnulerenVisibleSet = True
 
             Me.AcceptButton = btnVolgende
-            If varVoltooienEnable = True Then prpBtnFocusSet = enmCtrWizardButton.encBtnVolgende
+            If varVoltooienEnable = True Then prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
             Me.CancelButton = btnAnnuleren
 
             .Parent = Me
@@ -580,7 +580,7 @@ Public Class frmPrdForm
             Me.AcceptButton = btnVolgende
             Me.CancelButton = btnAnnuleren
 
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVolgende
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
 
             .Parent = Me
             .Name = "usrPrdExportDatum"
@@ -638,7 +638,7 @@ Public Class frmPrdForm
             Me.AcceptButton = btnVolgende
             Me.CancelButton = btnAnnuleren
 
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVolgende
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
 
             .Parent = Me
             .Name = "usrPrdExportSelectieMap"
@@ -721,11 +721,11 @@ Public Class frmPrdForm
             ' through evtButtonEnable.
             If varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdExportOpheffen Then
                 Me.AcceptButton = btnVorige
-                prpBtnFocusSet = enmCtrWizardButton.encBtnVorige
+                prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVorige
                 prpBtnVoltooienEnableSet = False
             Else
                 Me.AcceptButton = btnVoltooien
-                prpBtnFocusSet = enmCtrWizardButton.encBtnVoltooien
+                prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVoltooien
                 prpBtnVoltooienEnableSet = True
             End If
 
@@ -759,12 +759,12 @@ Public Class frmPrdForm
                 ' A date not later than 1-1-1900 means no block and is shown as "Geen". The
                 ' literal reads the same whichever way day and month are ordered.
                 If varHandmatigeBlokkeerdatumOorspr > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumOud = "Geen"
                 End If
                 If varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumNieuw = "Geen"
                 End If
@@ -876,10 +876,10 @@ Public Class frmPrdForm
                     ' File type and search pattern follow the role: .ssc for a client, .ssa for an
                     ' accountant.
                     If varPrdData.vtvPrdKlantOfAccnt = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntKlant Then
-                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeClassic
+                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeKlantExportAccess
                         varPcFileExt = "*.ssc"
                     Else
-                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeClassicAccnt
+                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntExportAccess
                         varPcFileExt = "*.ssa"
                     End If
 
@@ -891,7 +891,7 @@ Public Class frmPrdForm
                         ' For example, "D:\Export" and ExportId 7 give "D:\Export\Bedrijf -
                         ' Uitwisseling 7.ssc" for a client.
                         Select Case .mtdFrkTrgFileInfoSet(clsMtdString.mtdStringCharEndWith(varPrdData.vtvPrdDataExportDoelFolderName, "\") & varExportDoelFileExtNameNoPostfix, Nothing, "Periode uitwisseling")
-                            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoFailNotEnoughSpace
+                            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
                                 ' GetFiles returns an empty array when nothing matches, and UBound
                                 ' of an empty array is -1. So the user is only offered the removal
                                 ' step when the target folder holds at least one export of the
@@ -909,7 +909,7 @@ Public Class frmPrdForm
                             ' Every result at or above encFrkWriteInfoOkay counts as success. This
                             ' depends on the order of the enmFrkWriteInfo values, so reordering
                             ' that enum changes which outcomes move on to writing.
-                            Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoOkay
+                            Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
                                 'ga vergeten da er ruimte problemen waren.
                                 varPhsVerder = True
                                 varPhsDiagram.mtdPhsOver("PrdExportVoortgangComprimerenToVoortgangSchrijven")
@@ -1081,7 +1081,7 @@ Public Class frmPrdForm
 
             Me.AcceptButton = btnVoltooien
             prpBtnVoltooienTextSet = "&Sluiten"
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVoltooien
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVoltooien
 
             .Parent = Me
             .Name = "usrPrdExportOverzicht"
@@ -1110,12 +1110,12 @@ Public Class frmPrdForm
             ElseIf varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdBlokkeringAanbrengen Then
                 .mtdOmschrijving("Uitgevoerde actie:", "Oude datum", "Nieuwe datum", "")
                 If varHandmatigeBlokkeerdatumOorspr > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumOud = "Geen"
                 End If
                 If varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumNieuw = "Geen"
                 End If
@@ -1342,7 +1342,7 @@ Public Class frmPrdForm
             Me.AcceptButton = btnVoltooien
             Me.CancelButton = btnAnnuleren
 
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVoltooien
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVoltooien
 
             .Parent = Me
             .Name = "usrPrdImportOverzicht"

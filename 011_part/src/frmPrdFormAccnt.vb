@@ -169,7 +169,7 @@ Public Class frmPrdFormAccnt
             varBronFileNameNoPrefix = Path.GetFileNameWithoutExtension(varBronFolderFileExtName)
             ' The text passed is " - Uitwisseling " followed by the export id of the Get
             ' structure, replaced by an empty string.
-            varBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varBronFileNameNoPrefix, " - Uitwisseling " & varPrdDataAccntGet.vtvPrdDataAccntExportId, "", clsMtdString.enmDoNumberOfTimes.encDoNumberOfTimesDefault)
+            varBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varBronFileNameNoPrefix, " - Uitwisseling " & varPrdDataAccntGet.vtvPrdDataAccntExportId, "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
 
             '*** Ga verder, op basis van Action, voor import, export of else 
 
@@ -251,7 +251,7 @@ Public Class frmPrdFormAccnt
                 .Write(varArrayByteLength)
                 .Write(varByteName)
 
-                varByteName = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatDefaultDate))
+                varByteName = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD))
                 varArrayByteLength = varByteName.Length
                 .Write(varArrayByteLength)
                 .Write(varByteName)
@@ -265,7 +265,7 @@ Public Class frmPrdFormAccnt
 
                 .Write(varPrdDataAccntSet.vtvPrdDataAccntExportId)
 
-                varByteName = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatDefaultDate))
+                varByteName = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD))
                 varArrayByteLength = varByteName.Length
                 .Write(varArrayByteLength)
                 .Write(varByteName)
@@ -409,7 +409,7 @@ Public Class frmPrdFormAccnt
         usrLblStap3.Text = "- Ruimte op de export schijf maken"
         usrLblStap4.Text = "- De gegevens worden in de periode export geschreven"
         usrLblStap5.Text = "- De  periode export is gereed"
-        usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
 
         '*** Ga verder, Stap1 Write 1 krijgt altijd het stokje 
 
@@ -448,9 +448,9 @@ Public Class frmPrdFormAccnt
 
                 varDoelFileExtNameNoPostfix = varBronFileNameNoPrefix & " gecontroleerd.ssa"
                 .lblPrdFileExtName.Text = varDoelFileExtNameNoPostfix
-                .lblDatumExport.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatDefaultDate)
+                .lblDatumExport.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 .usrTxtWachtwoord.Text = varZipWachtwoord
-                .lblPeriodeTotEnMet.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatDefaultDate)
+                .lblPeriodeTotEnMet.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntSet.vtvPrdDataAccntExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 .lblPeriodeNummer.Text = varPrdDataAccntSet.vtvPrdDataAccntExportId.ToString
 
                 '*** Event handlers 
@@ -492,7 +492,7 @@ Public Class frmPrdFormAccnt
 
             '*** Leeg label 
 
-            usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
             '*** File bewaren, voorlopig 
 
@@ -529,7 +529,7 @@ Public Class frmPrdFormAccnt
 
         '*** Stap 2 = open tabblad 2 
 
-        usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
         usrPrdWrite2 = New usrPrdWrite2
 
         With usrPrdWrite2
@@ -567,7 +567,7 @@ Public Class frmPrdFormAccnt
 
                 '*** Zet start gegevens, file(s) en type 
 
-                If Not .mtdFrkSrcFileInfoSet(varZipWachtwoord, varPrdHeaderByteArray, Nothing, varZipFolderFileExtArray, clsFrkSupport.enmFrkFileType.encFrkFileTypePrd, conPrdPrgVersionNumber) Then
+                If Not .mtdFrkSrcFileInfoSet(varZipWachtwoord, varPrdHeaderByteArray, Nothing, varZipFolderFileExtArray, clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntExportAccess, conPrdPrgVersionNumber) Then
 
                     usrLblStap2.Text = "- Het instellen van de export-gegevens (1) is niet gelukt"
                     GoTo Error_Exit
@@ -580,7 +580,7 @@ Public Class frmPrdFormAccnt
 
                     ' The first matching Case wins, so TooSmall is handled here before the ">= Ok"
                     ' range below.
-                    Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoTooSmallTrgDriveSpace
+                    Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
 
                         ' Too little space can be recovered only when phase 1 listed files in the
                         ' target folder that can be deleted in phase 3. Otherwise it is an error.
@@ -602,7 +602,7 @@ Public Class frmPrdFormAccnt
                         End If
 
                     ' Every enmFrkWriteInfo value at or above Ok counts as success.
-                    Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoOk
+                    Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
 
                         '*** Voldoende plaats 
 
@@ -663,7 +663,7 @@ Error_Exit:
             '*** Update Fase 2 Begin en Einde np 
 
             usrLblStap2.Text = "- De gegevens worden gecomprimeerd"
-            usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
             '*** Event handlers
 
@@ -691,7 +691,7 @@ Error_Exit:
     ''' </summary>
     Private Sub mtdPhsPrdWritDoelDeleteBegin()
 
-        usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
         usrPrdWrite3 = New usrPrdWrite3
 
         With usrPrdWrite3
@@ -778,7 +778,7 @@ Error_Exit:
 
             '*** Handle state - software 1     
 
-            usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
             varPrdFilesToDelete = .usrLvwPrdDel.prpLvwFileSelectedArrayGet
             varWrite3SorteerMethode = .usrLvwPrdDel.prpLvwFileSorteerMethodeGet
             varWrite3SorteerKolom = .usrLvwPrdDel.prpLvwFileSorteerKolomGet
@@ -811,7 +811,7 @@ Error_Exit:
 
         '*** Phase update, per fase  
 
-        usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
         usrPrdWrite4 = New usrPrdWrite4
 
         With usrPrdWrite4
@@ -837,9 +837,9 @@ Error_Exit:
 
                 '*** Meld succes 
 
-                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
                 usrLblStap5.Text = "- De export is gereed"
-                usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+                usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
                 vtpPrdDataExtraAccnt.vtvPrdDataExtraAccntErrMsg = ""
                 vtpPrdDataExtraAccnt.vtvPrdDataExtraAccntResult = clsPrdObjectAccnt.enmPrdResultAccnt.encPrdResultAccntOk
 
@@ -847,7 +847,7 @@ Error_Exit:
 
                 '*** Meld falen - annuleren          
 
-                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
                 usrLblStap5.Text = "- Het maken van de export is afgebroken of is niet gelukt."
                 usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 vtpPrdDataExtraAccnt.vtvPrdDataExtraAccntErrMsg = "Het maken van de export is afgebroken of is niet gelukt."
@@ -895,8 +895,8 @@ Error_Exit:
 
             '*** Update status         
 
-            usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
-            usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
+            usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
             '*** Handle state        
 
@@ -996,7 +996,7 @@ Error_Exit:
             usrLblStap5.Text = "- De periode import is gereed"
         End If
 
-        usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)          '== Toon arrow naast het label nog aangezet is en alle andere uitzetten
+        usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)          '== Toon arrow naast het label nog aangezet is en alle andere uitzetten
 
         '*** Ga verder 
 
@@ -1083,7 +1083,7 @@ Error_Exit:
             varBronFolderFileExtName = usrPrdRead1.usrLvwPrdFrom.prpLvwFileSelectedArrayGet(0)
             varBronFolderName = usrPrdRead1.usrLvwPrdFrom.prpLvwFileFolderNameGet
             .mtdFrkTrgFileInfoSet(varBronFolderFileExtName, usrPrdRead1.usrTxtWachtwoord.Text)             '== Optellen - bij intialisatie is filepointercurrent = 0
-            varBronFileNameNoPrefix = Path.GetFileNameWithoutExtension(.prpFrkFileGet(clsFrkSupport.enmFrkFileType.encFrkFileTypeFrk).prpFrkFileExtNameGet)
+            varBronFileNameNoPrefix = Path.GetFileNameWithoutExtension(.prpFrkFileGet(clsFrkRead.enmFrkFile.encFrkFileBronZipDb).prpFrkFileExtNameGet)
             ' Database name inside the exchange file, passed to mtdBupRead in phase 3. For
             ' example, a frk file "Boeken.frk" gives "Boeken.mdb".
             varBronFileExtNameNoPreficArray(0) = varBronFileNameNoPrefix & ".mdb"
@@ -1122,7 +1122,7 @@ Error_Exit:
 
             '*** Update     
 
-            usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap1.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
             '*** Handle state      
 
@@ -1162,7 +1162,7 @@ Error_Exit:
     ''' </summary>
     Private Sub mtdPhsPrdReadDoelSelectBegin()
 
-        usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
 
         '***  Ga verder  
         usrPrdRead2 = New usrPrdRead2(varPrdDataAccntSet.vtvPrdDataAccntFolderAdmi)
@@ -1236,7 +1236,7 @@ Error_Exit:
 
             '*** Update Fase 2 Begin en Einde 
 
-            usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap2.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
             '*** Handle state 
 
@@ -1276,7 +1276,7 @@ Error_Exit:
 
         '** Update Fase 3 Begin en Einde  
 
-        usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
         usrPrdRead3 = New usrPrdRead3
 
         With usrPrdRead3
@@ -1329,7 +1329,7 @@ Error_Exit:
         '*** Update Fase 2 Begin en Einde       
 
         usrLblStap3.Text = "- De gegevens worden geïmporteerd"
-        usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+        usrLblStap3.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
         With usrPrdRead3
 
             '*** Handle status canceling 
@@ -1362,7 +1362,7 @@ Error_Exit:
         Dim varDoelPcFileNameArray(varZipFolderFileExtArray.GetLength(0)) As String
         varDoelPcFileNameArray(0) = varDoelPcFileName
 
-        usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+        usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
         usrPrdRead4 = New usrPrdRead4
 
         With usrPrdRead4
@@ -1385,9 +1385,9 @@ Error_Exit:
 
                 '*** Meld succes         
 
-                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
                 usrLblStap5.Text = "- Het terugzetten van de periode administratie is gereed."
-                usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusBestaand)
+                usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusActive)
                 vtpPrdDataExtraAccnt.vtvPrdDataExtraAccntErrMsg = ""
                 vtpPrdDataExtraAccnt.vtvPrdDataExtraAccntResult = clsPrdObjectAccnt.enmPrdResultAccnt.encPrdResultAccntOk
 
@@ -1395,7 +1395,7 @@ Error_Exit:
 
                 '*** Meld falen 
 
-                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+                usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
                 usrLblStap5.Text = "- Het terugzetten van de periode administratie is afgebroken of is niet gelukt."
                 usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 vtpPrdDataExtraAccnt.vtvPrdDataExtraAccntErrMsg = "Het terugzetten van de periode administratie is afgebroken of is niet gelukt."
@@ -1429,8 +1429,8 @@ Error_Exit:
 
             '*** Update fase 4 en 5        
 
-            usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
-            usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusLeeg)
+            usrLblStap4.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
+            usrLblStap5.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
             '*** Handle state     
 
@@ -1524,6 +1524,7 @@ Error_Exit:
         Set(ByVal Value As clsPrdObjectAccnt.vtpPrdDataAccnt)
 
             varPrdDataAccntSet = Value
+            varPrdDataAccntSet.vtvPrdDataAccntAction = Value.vtvPrdDataAccntVorgAction
 
         End Set
 

@@ -45,7 +45,7 @@ Public Function mtdPrdHeaderSplit(ByVal parHeaderDataByteArray() As Byte, _
         If InStr(parPrdFileNameAdmiHeader, "?") > 0 Then
           ' The file name is used as a header name, so a "?" from ASCII decoding is replaced with
           ' "x".
-          parPrdFileNameAdmiHeader = clsMtdString.mtdStringWordsReplace(parPrdFileNameAdmiHeader, "?", "x", clsMtdString.enmDoNumberOfTimes.encOne)
+          parPrdFileNameAdmiHeader = clsMtdString.mtdStringWordsReplace(parPrdFileNameAdmiHeader, "?", "x", clsMtdString.enmDoNumberOfTimes.encDoOnce)
         End If
         ' CDate parses with the current culture. Text it cannot read throws InvalidCastException
         ' and the method returns False.
@@ -102,7 +102,7 @@ Public Function mtdPrdHeaderSplit(ByVal parHeaderDataByteArray() As Byte,
       If parSrcPrgVersionNumber <= cntVersieSrcWaardeModel Then
         parPrdFileNameAdmiHeader = lokSubTextEncodingUnicode.GetString(.ReadBytes(.ReadInt32))
         If InStr(parPrdFileNameAdmiHeader, "?") > 0 Then
-          parPrdFileNameAdmiHeader = clsMtdString.mtdStringWordsReplace(parPrdFileNameAdmiHeader, "?", "x", clsMtdString.enmDoNumberOfTimes.encOne)
+          parPrdFileNameAdmiHeader = clsMtdString.mtdStringWordsReplace(parPrdFileNameAdmiHeader, "?", "x", clsMtdString.enmDoNumberOfTimes.encDoOnce)
         End If
         parPrdDataGet.vtvPrdDataAccntExportDatum = CDate(lokSubTextEncodingUnicode.GetString(.ReadBytes(.ReadInt32)))
         parPrdDataGet.vtvPrdDataAccntExportCode = lokSubTextEncodingUnicode.GetString(.ReadBytes(.ReadInt32))

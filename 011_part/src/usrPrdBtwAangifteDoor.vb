@@ -43,10 +43,10 @@ Public Class usrPrdBtwAangifteDoor
       optBtwAangifteDoor.Enabled = False
     End If
     If optBtwAangifteDoor.CheckedIndex = -1 Then
-      RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encButtonToekomst)
+      RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
       optBtwAangifteDoor.Focus()
     Else
-      RaiseEvent evtButtonFocusSet(frmCtrWizard.enmCtrWizardButton.encButtonToekomst)
+      RaiseEvent evtButtonFocusSet(frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
     End If
   End Sub
 #End Region
@@ -105,7 +105,7 @@ Public Class usrPrdBtwAangifteDoor
     End If
 
     If optBtwAangifteDoor.CheckedIndex <> -1 Then
-      RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encButtonToekomst)
+      RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
     End If
   End Sub
 #End Region

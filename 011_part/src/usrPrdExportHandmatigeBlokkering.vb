@@ -61,7 +61,7 @@ Public Class usrPrdExportHandmatigeBlokkering
     ' editor becomes the default Date, which differs from any real original date.
     blnEnable = Not (DateValue(CDate(edtHandmatigeBlokkeerDatum.Value).ToString).Equals(DateValue(varHandmatigeBlokkeerdatumOorspr.ToString)))
 
-    RaiseEvent evtButtonEnable(blnEnable, frmCtrWizard.enmCtrWizardButton.btnVolgende)
+    RaiseEvent evtButtonEnable(blnEnable, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
   End Sub
 

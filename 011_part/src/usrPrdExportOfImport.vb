@@ -154,12 +154,12 @@ Public Class usrPrdExportOfImport
                 optKeuze.CheckedIndex = -1
                 ' The wizard's Volgende button stays off while no available option is checked.
                 RaiseEvent evtButtonEnable(False, _
-                                           frmCtrWizard.enmCtrWizardButton.encCtrButtonVolgende)
+                                           frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
             Else
                 'enabled
                 RaiseEvent evtButtonEnable(True, _
-                                           frmCtrWizard.enmCtrWizardButton.encCtrButtonVolgende)
+                                           frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
             End If
 
@@ -235,7 +235,7 @@ Public Class usrPrdExportOfImport
 
                 If varPrdData.vtvPrdDataExportDatum > VarConstantZeroDate Then
                     lblInfoWaarde1.Text = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatum, _
-                                                                         clsMtdString.enmDateTimeFormat.encDateTime)
+                                                                         clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSDblPnt)
                 Else
                     lblInfoWaarde1.Text = ""
                 End If
@@ -244,7 +244,7 @@ Public Class usrPrdExportOfImport
 
                 If varPrdData.vtvPrdDataExportDatumOpgeheven > VarConstantZeroDate Then
                     lblInfoWaarde2.Text = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatumOpgeheven, _
-                                                                         clsMtdString.enmDateTimeFormat.encDateTime)
+                                                                         clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSDblPnt)
                 Else
                     lblInfoWaarde2.Text = ""
                 End If
@@ -258,7 +258,7 @@ Public Class usrPrdExportOfImport
 
                 If varPrdData.vtvPrdDataImportDatum > VarConstantZeroDate Then
                     lblInfoWaarde1.Text = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataImportDatum, _
-                                                                         clsMtdString.enmDateTimeFormat.encDateTime)
+                                                                         clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSDblPnt)
                 Else
                     lblInfoWaarde1.Text = ""
                 End If
@@ -268,7 +268,7 @@ Public Class usrPrdExportOfImport
 
                 If varPrdData.vtvPrdDataImportDatumTotEnMet > VarConstantZeroDate Then
                     lblInfoWaarde2.Text = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataImportDatumTotEnMet, _
-                                                                         clsMtdString.enmDateTimeFormat.encDateTime)
+                                                                         clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSDblPnt)
                 Else
                     lblInfoWaarde2.Text = ""
                 End If

@@ -35,8 +35,8 @@ Partial Public Class usrPrdExportSelectieMap : Inherits System.Windows.Forms.Use
         End If
 
         vbrDlgFolderClsData.vtvDlgClsDataDialogTitle = "Selectie map waarin de periode export(s) staan"
-        vbrDlgFolderClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportEnable
-        vbrDlgFolderClsData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeOpen
+        vbrDlgFolderClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
+        vbrDlgFolderClsData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileOpen
         vbrDlgFolderClsData.vtvDlgClsDataFileHideAttributes = usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem
         vbrDlgFolderClsData.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideSystem Or usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideHidden
         vbrDlgFolderClsData.vtvDlgClsDataExtEnable = False
@@ -93,7 +93,7 @@ Partial Public Class usrPrdExportSelectieMap : Inherits System.Windows.Forms.Use
             MsgBox("Alle opties moeten leeg zijn voordat de opties verborgen kunnen worden.", MsgBoxStyle.Information, "Periode uitwisseling")
         Else
             ' Focus leaves the editors before the frame holding them is hidden.
-            RaiseEvent evtButtonFocusSet(frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonBack)
+            RaiseEvent evtButtonFocusSet(frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVorige)
             Me.btnExtraOpties.Text = mtdExtraOptieTekst(enmPrdExtraOptiesTekst.encPrdExtraOptiesTekstTonen)
             Me.fmeExtraOpties.Visible = False
         End If
@@ -118,8 +118,8 @@ Partial Public Class usrPrdExportSelectieMap : Inherits System.Windows.Forms.Use
     Private Sub mtdCheckWachtwoord()
         If Me.varWachtWoordGeldig <> (Me.edtWachtwoord.Text = Me.edtWachtwoordBevestig.Text) Then
             Me.varWachtWoordGeldig = Not Me.varWachtWoordGeldig
-            RaiseEvent evtButtonEnable(Me.varWachtWoordGeldig, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonForward)
-            RaiseEvent evtButtonEnable(Me.varWachtWoordGeldig, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonBack)
+            RaiseEvent evtButtonEnable(Me.varWachtWoordGeldig, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
+            RaiseEvent evtButtonEnable(Me.varWachtWoordGeldig, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVorige)
         End If
     End Sub
 

@@ -24,7 +24,7 @@ Public Class usrPrdExportVerwijderOude
     Private Sub mtdNew()
 
         With usrLvwPrdDel
-            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssc", usrLvwFile.enmLvwFileAttHide.Both)
+            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssc", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem)
         End With
     End Sub
 
@@ -62,7 +62,7 @@ Public Class usrPrdExportVerwijderOude
             ' clsFrkWrite no event is raised and the button keeps its state.
             varPrtInfo = varFrkWrite.mtdFrkTrgFileInfoSet(usrLvwPrdDel.prpLvwFileSelectedArrayGet)
             'event naar usrCtr
-            RaiseEvent evtButtonEnable(varPrtInfo >= clsFrkWrite.enmFrkWriteInfo.TrgFragment, frmCtrWizard.enmCtrWizardButton.BtnNext)
+            RaiseEvent evtButtonEnable(varPrtInfo > clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
         End If
 

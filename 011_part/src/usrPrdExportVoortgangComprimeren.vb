@@ -36,8 +36,8 @@ Public Class usrPrdExportVoortgangComprimeren
                                        parZipWachtwoord,
                                        "",
                                        "Periode uitwisseling",
-                                       clsZipFile.enmZipThreadControl.enmZipSingleThread,
-                                       clsZipFile.enmZipOverwrite.enmZipEerstOudersDaarnaNieuwers,
+                                       clsZipFile.enmZipThreadControl.encZipThreadControlOwner,
+                                       clsZipFile.enmZipOverwrite.encZipOverwriteSilent,
                                        System.IO.Path.GetTempPath,
                                        ".ssy",
                                        parZipFolderFileExtArray)

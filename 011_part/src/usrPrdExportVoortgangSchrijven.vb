@@ -47,7 +47,7 @@ Public Class usrPrdExportVoortgangSchrijven
         varFrkWrite = parFrkWrite
 
         ' Folder Write
-        If varFrkWrite.mtdFrkTrgFileWrite() <> clsFrkWrite.enmFrkWriteInfo.OK Then
+        If varFrkWrite.mtdFrkTrgFileWrite() <> clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot Then
             ' Failure
             Return False
         Else

@@ -70,14 +70,14 @@ Public Class usrPrdImportSelectieBron
 			' item.
 			LvwDataSelect.MultiSelect = False
 			' The list shows only *.ssa files.
-			.mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssa", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideToegangEnVerborgen)
+			.mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssa", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem)
 		End With
 
 		'initialiseer de tree op "Mijn documenten" en horizontale folders
 		With (tvwFolderSelect)
-			.mtdTvwFolderDataSet(usrTvwFolder.enmTvwSqlSupport.encTvwSqlNone, _
-														usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideToegangEnVerborgen, _
-														usrTvwFolder.enmTvwSqlSupportAttach.encTvwAttachNevergroupOnly, _
+			.mtdTvwFolderDataSet(usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot, _
+														usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideHidden Or usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideSystem, _
+														usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttachNot, _
 														Nothing)
 		End With
 
@@ -205,9 +205,9 @@ Public Class usrPrdImportSelectieBron
 
 		'if a file is checked, enable the button, if no file is checked, disable the button
 		If LvwDataSelect.CheckedItems.Count = 0 And e.NewValue = CheckState.Checked Then
-			RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+			RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 		ElseIf LvwDataSelect.CheckedItems.Count = 1 And e.NewValue = CheckState.Unchecked Then
-			RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+			RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
     End If
 
     'initialize lblSelectieMelding
@@ -281,17 +281,17 @@ Public Class usrPrdImportSelectieBron
     ' and Next is enabled.
     Select Case varFileResult
 
-      Case clsFrkRead.enmFrkFileResult.encFrkFileResultPasswordNeeded
+      Case clsFrkRead.enmFrkFileResult.encFrkFileResultErrorWrongPassword
         edtWachtwoord.Visible = True
         lblWachtwoord.Visible = True
         ' An empty box asks the user to fill in the password. A filled box means the typed
         ' password was rejected.
         lblSelectieMelding.Text = "Wachtwoord " & CStr(IIf(edtWachtwoord.Text = "", "invullen", "onjuist"))
         lblSelectieMelding.Visible = True
-        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
 
         'disable the button
-        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
         'exit the sub
         Exit Sub
@@ -310,9 +310,9 @@ Public Class usrPrdImportSelectieBron
       'initialize lblSelectieMelding
       lblSelectieMelding.Text = "De geselecteerde file kan niet geïmporteerd worden"
       lblSelectieMelding.Visible = True
-      lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+      lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
       'desActiveer knop
-      RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+      RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
       'exit the sub
       Exit Sub
@@ -325,22 +325,22 @@ Public Class usrPrdImportSelectieBron
     If varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdActionExportDeelA Then
       ' A DeelA export action accepts only a DeelA export file. Every other action accepts only a
       ' DeelB upload approval file.
-      If varFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypePrdDeelAExport Then
+      If varFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypeKlantExportAccess Then
         lblSelectieMelding.Text = "De geselecteerde file is niet door uw cliënt geëxporteerd"
         lblSelectieMelding.Visible = True
-        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
         'desActiveer knop
-        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         'exit with an error
         Exit Sub
       End If
     Else
-      If varFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypePrdDeelBUploadGoedkeuring Then
+      If varFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntExportAccess Then
         lblSelectieMelding.Text = "De geselecteerde file is niet door uw accountant geëxporteerd"
         lblSelectieMelding.Visible = True
-        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
         'desActiveer knop
-        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         'exit with an error
         Exit Sub
       End If
@@ -365,9 +365,9 @@ Public Class usrPrdImportSelectieBron
         ' importing is blocked until an upgrade.
         lblSelectieMelding.Text = "Om de gecontroleerde periode in te kunnen lezen dient u minimaal " & clsMtdString.mtdStringVersieNummer(varHeader.vtvPrdDataMinVersieUitwisseling) & " te installeren."
         lblSelectieMelding.Visible = True
-        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
         'desActiveer knop
-        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         'exit with an error
         Exit Sub
 
@@ -379,7 +379,7 @@ Public Class usrPrdImportSelectieBron
       If varHeader.vtvPrdDataMinVersieUitwisseling < varPrdData.vtvPrdDataMinVersieUitwisseling Then
         lblSelectieMelding.Text = "Tip: Uw accountant dient minimaal " & clsMtdString.mtdStringVersieNummer(varPrdData.vtvPrdDataMinVersieUitwisseling) & " te installeren om een volgende periode te kunnen controleren."
         lblSelectieMelding.Visible = True
-        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNote)
+        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusTip)
       End If
 
       '-----------------------------------------------------------------------------------------------
@@ -392,9 +392,9 @@ Public Class usrPrdImportSelectieBron
         ' refused.
         lblSelectieMelding.Text = "Er kan niet geïmporteerd worden, omdat het gekozen bestand niet bij de actuele uitwisseling hoort."
         lblSelectieMelding.Visible = True
-        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+        lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
         'desActiveer knop
-        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         'exit with an error
         Exit Sub
 
@@ -409,7 +409,7 @@ Public Class usrPrdImportSelectieBron
     lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
     'activeer knop
-    RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonNext)
+    RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
   End Sub
 

@@ -38,8 +38,8 @@ Public Class usrPrdImportVoortgangDecomprimeren
     mtdPrdZup = varZipFile.mtdZupFiles(parZipFolderFileExtArray, _
                                        parZipWachtwoord, _
                                        "Periode uitwisseling", _
-                                       clsZipFile.enmZipThreadControl.Asynchronized, _
-                                       clsZipFile.enmZipOverwrite.Always, _
+                                       clsZipFile.enmZipThreadControl.encZipThreadControlDyna, _
+                                       clsZipFile.enmZipOverwrite.encZipOverwriteSilent, _
                                        lblAdmFolderName.Text, _
                                        parZupFileArray, _
                                        ".mdb", _

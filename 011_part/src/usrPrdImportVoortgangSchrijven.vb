@@ -33,7 +33,7 @@ Partial Public Class usrPrdImportVoortgangSchrijven
         Dim varRead As Integer = CInt(varFrkRead.mtdFrkSrcFileRead( _
                                         varTmpPath, _
                                         parPrdAdmiFileExtArray, _
-                                        clsFrkRead.enmFrkTrgFileExtUsage.F, _
+                                        clsFrkRead.enmFrkTrgFileExtUsage.encFrkTrgFileExtIgnore, _
                                         parMsgBoxTitle, _
                                         parZipFolderFileExtArray, _
                                         Nothing))

@@ -74,7 +74,7 @@ Public Class usrPrdOverzicht
 
         ' Unticking disables Next again. This runs only on a change, so Next's state before the
         ' first tick is left to the wizard.
-        RaiseEvent evtButtonEnable(chkWaarschuwingGelezen.Checked, frmCtrWizard.enmCtrWizardButton.cmdNext)
+        RaiseEvent evtButtonEnable(chkWaarschuwingGelezen.Checked, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
     End Sub
 #End Region

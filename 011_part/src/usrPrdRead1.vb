@@ -48,21 +48,20 @@ Public Class usrPrdRead1
 
         '-- Specificaties voor de listview instellen
         With usrLvwPrdFrom
-            ' The hide flags are added together. This equals a bitwise Or only while each value is
-            ' a distinct bit.
-            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, StrFileExt, usrLvwFile.enmLvwFileAttHide.encLvwFileHideDirectory + usrLvwFile.enmLvwFileAttHide.encLvwFileHideReadonly + usrLvwFile.enmLvwFileAttHide.encLvwFileHideSystem)
+            ' The hide flags are combined with Or, which keeps the enum type for the overload.
+            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, StrFileExt, usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideDirectory Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideReadOnly Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem)
         End With
 
         '-- Specificaties voor de dialoog instellen
         With usrDlgFolderPrdRead
             '-- vaste waarden instellen
             DlgClsData.vtvDlgClsDataDialogTitle = "Selectie map waarin de periode(s) staan"
-            DlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNo
-            DlgClsData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgFolderBrowse
+            DlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
+            DlgClsData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFolderSelect
             ' Read back from the list just set above, so the dialog hides the same file types.
             ' This line must stay after that call.
             DlgClsData.vtvDlgClsDataFileHideAttributes = usrLvwPrdFrom.prpLvwFileAttHideGet
-            DlgClsData.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.encTvwFolderHideDirectory + usrTvwFolder.enmTvwFolderAttHide.encTvwFolderHideReadonly + usrTvwFolder.enmTvwFolderAttHide.encTvwFolderHideSystem
+            DlgClsData.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideDirectory + usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideReadOnly + usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideSystem
             DlgClsData.vtvDlgClsDataExtEnable = False
             DlgClsData.vtvDlgClsDataExtIndex = 0
             DlgClsData.vtvDlgClsDataExtRange = "Import-files (" + StrFileExt + ")|" + StrFileExt
@@ -122,17 +121,17 @@ Public Class usrPrdRead1
         ' A wrong password gets its own message so the user knows to retype it rather than pick
         ' another file; every failure leaves the Next button disabled.
         Select Case EnmFrkBoudsResult
-            Case clsFrkRead.enmFrkFileResult.encFrkFileReadResultCodeWrong
+            Case clsFrkRead.enmFrkFileResult.encFrkFileResultErrorWrongPassword
                 usrLblFoutmelding.Text = "Foutief wachtwoord ingevuld"
                 usrLblFoutmelding.Visible = True
-                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusAlert)
+                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 Exit Sub
             ' This case must stay after the wrong-password case, because a wrong password also
             ' differs from Ok and would otherwise get the general message.
-            Case Is <> clsFrkRead.enmFrkFileResult.encFrkFileReadResultOk
+            Case Is <> clsFrkRead.enmFrkFileResult.encFrkFileResultOk
                 usrLblFoutmelding.Text = "De geselecteerde file kan niet geïmporteerd worden"
                 usrLblFoutmelding.Visible = True
-                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusAlert)
+                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 Exit Sub
         End Select
 
@@ -140,17 +139,17 @@ Public Class usrPrdRead1
         If varPrdDataAccntSet.vtvPrdDataAccntAction = clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntImport Then
             ' On import the file must be a client period. Otherwise it must be an accountant
             ' period.
-            If EnmFrkFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypeClientPeriod Then
+            If EnmFrkFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypeKlantExportAccess Then
                 usrLblFoutmelding.Text = "De geselecteerde file is niet door uw cliënt geëxporteerd"
                 usrLblFoutmelding.Visible = True
-                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusAlert)
+                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 Exit Sub
             End If
         Else
-            If EnmFrkFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntPeriod Then
+            If EnmFrkFileType <> clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntExportAccess Then
                 usrLblFoutmelding.Text = "De geselecteerde file is niet door uw accountant geëxporteerd"
                 usrLblFoutmelding.Visible = True
-                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusAlert)
+                usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 Exit Sub
             End If
         End If
@@ -158,8 +157,8 @@ Public Class usrPrdRead1
         '-- Split
         If mtdPrdHeaderSplit(CnvGegBytArr, BytCnvFrkHeader, varDoelPcFileName, varPrdDataAccntGet) = True Then
             '-- Vul de userform
-            lblPeriodeTotEnMet.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntGet.vtvPrdDataAccntExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatDateTime)
-            lblDatumExport.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntGet.vtvPrdDataAccntExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatDateTime)
+            lblPeriodeTotEnMet.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntGet.vtvPrdDataAccntExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSDblPnt)
+            lblDatumExport.Text = clsMtdString.mtdStringDateTime(varPrdDataAccntGet.vtvPrdDataAccntExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSDblPnt)
             lblPeriodeNummer.Text = varPrdDataAccntGet.vtvPrdDataAccntExportId.ToString
 
             If varPrdDataAccntSet.vtvPrdDataAccntAction = clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntImport Then
@@ -168,7 +167,7 @@ Public Class usrPrdRead1
                 If varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling < varPrdDataAccntSet.vtvPrdDataAccntMinVersieUitwisseling Then
                     usrLblFoutmelding.Text = "Tip: Uw cliënt dient minimaal " + clsMtdString.mtdStringVersieNummer(varPrdDataAccntSet.vtvPrdDataAccntMinVersieUitwisseling) + " te installeren om de door u gecontroleerde periode weer in te kunnen lezen."
                     usrLblFoutmelding.Visible = True
-                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                     usrBtnPrdRead1ToRead2Of3.Enabled = True
                 End If
             Else
@@ -177,7 +176,7 @@ Public Class usrPrdRead1
                 If varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling > varPrdDataAccntSet.vtvPrdDataAccntProgrammaVersie Then
                     usrLblFoutmelding.Text = "Om de gecontroleerde periode in te kunnen lezen dient u minimaal " + clsMtdString.mtdStringVersieNummer(varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling) + " te installeren."
                     usrLblFoutmelding.Visible = True
-                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusAlert)
+                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                     Exit Sub
                 End If
 
@@ -185,7 +184,7 @@ Public Class usrPrdRead1
                 If varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling < varPrdDataAccntSet.vtvPrdDataAccntMinVersieUitwisseling Then
                     usrLblFoutmelding.Text = "Tip: Uw accountant dient minimaal " + clsMtdString.mtdStringVersieNummer(varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling) + " te installeren om een volgende periode te kunnen controleren."
                     usrLblFoutmelding.Visible = True
-                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusWarning)
+                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 End If
 
                 ' The file must belong to the current exchange. The comparison ignores case, so
@@ -193,7 +192,7 @@ Public Class usrPrdRead1
                 If LCase(varPrdDataAccntGet.vtvPrdDataAccntExportCode) <> LCase(varPrdDataAccntSet.vtvPrdDataAccntExportCode) Then
                     usrLblFoutmelding.Text = "Er kan niet geïmporteerd worden, omdat het gekozen bestand niet bij de actuele uitwisseling hoort."
                     usrLblFoutmelding.Visible = True
-                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusAlert)
+                    usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                     Exit Sub
                 End If
             End If

@@ -34,12 +34,12 @@ Partial Class usrPrdRead2
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.grpBupRead2 = New System.Windows.Forms.GroupBox
-        Me.usrDlgFolderAdmiRead = New DorbeRel.Controls.SystemSteunen.Folder1000.usrDlgFolder
-        Me.usrLvwPrdReadAdmi = New DorbeRel.Controls.SystemSteunen.ListView1000.usrLvwFile
-        Me.usrBtnPrdRead2Verversen = New DorbeRel.Controls.SystemSteunen.usrBtn
-        Me.usrBtnPrdRead2Sluiten = New DorbeRel.Controls.SystemSteunen.usrBtn
-        Me.usrBtnPrdRead2ToRead3 = New DorbeRel.Controls.SystemSteunen.usrBtn
-        Me.usrBtnPrdRead2ToRead1 = New DorbeRel.Controls.SystemSteunen.usrBtn
+        Me.usrDlgFolderAdmiRead = New usrDlgFolder
+        Me.usrLvwPrdReadAdmi = New usrLvwFile
+        Me.usrBtnPrdRead2Verversen = New usrBtn
+        Me.usrBtnPrdRead2Sluiten = New usrBtn
+        Me.usrBtnPrdRead2ToRead3 = New usrBtn
+        Me.usrBtnPrdRead2ToRead1 = New usrBtn
         Me.Label1 = New System.Windows.Forms.Label
         Me.grpBupRead2.SuspendLayout()
         Me.SuspendLayout()

@@ -44,16 +44,16 @@ Public Class usrPrdRead2
 
         With usrLvwPrdReadAdmi
             ' The list starts on its own current folder, showing only *.mdb files.
-            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.mdb", usrLvwFile.enmLvwFileAttHide.HideRestOfFileAttributes)
+            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.mdb", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem)
         End With
 
         With usrDlgFolderAdmiRead
             vlsDlgClsData.vtvDlgClsDataDialogTitle = "Selectie administratie map"
-            vlsDlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.disabled
-            vlsDlgClsData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.disabled
+            vlsDlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
+            vlsDlgClsData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFolderSelect
             ' The dialog copies the list's file-hide attributes, so the list must be set up first.
             vlsDlgClsData.vtvDlgClsDataFileHideAttributes = usrLvwPrdReadAdmi.prpLvwFileAttHideGet
-            vlsDlgClsData.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.HideRestOfFolderAttributes
+            vlsDlgClsData.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideHidden Or usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideSystem
             vlsDlgClsData.vtvDlgClsDataExtEnable = False
             vlsDlgClsData.vtvDlgClsDataExtIndex = 0
             vlsDlgClsData.vtvDlgClsDataExtRange = "Administratie-files (*.mdb)|*.mdb"

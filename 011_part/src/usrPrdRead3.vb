@@ -21,7 +21,7 @@ Public Class usrPrdRead3
         'temp path unzippen
         Dim varSysPathTempFolder As String = System.IO.Path.GetTempPath
 
-        If varFrkRead.mtdFrkSrcFileRead(varSysPathTempFolder, parPrdAdmiFileExtArray, clsFrkRead.enmFrkTrgFileExtUsage.enmSaveFileExtName _
+        If varFrkRead.mtdFrkSrcFileRead(varSysPathTempFolder, parPrdAdmiFileExtArray, clsFrkRead.enmFrkTrgFileExtUsage.encFrkTrgFileExtIgnore _
          , parMsgBoxTitle, parZipFolderFileExtArray, Nothing) >= 1 Then
             Return True
         Else

@@ -36,8 +36,8 @@ Public Class usrPrdRead4
         mtdPrdZup = varZipFile.mtdZupFiles(parZipFolderFileExtArray _
                                 , parZipWachtwoord _
                                 , "Periode uitwisseling" _
-                                , clsZipFile.enmZipThreadControl.Wait _
-                                , clsZipFile.enmZipOverwrite.Yes _
+                                , clsZipFile.enmZipThreadControl.encZipThreadControlOwner _
+                                , clsZipFile.enmZipOverwrite.encZipOverwriteSilent _
                                 , lblAdmReadFolderName.Text _
                                 , parZupFileArray _
                                 , ".mdb" _

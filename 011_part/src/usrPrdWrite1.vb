@@ -36,17 +36,17 @@ Public Class usrPrdWrite1
 
         'Leegmaken evt. bestaande data in listview usrLvwPrdTo
         With usrLvwPrdTo
-            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, vllExportWildcardFilter, 6)
+            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, vllExportWildcardFilter, CType(6, usrLvwFile.enmLvwFileAttHide))
         End With
 
         'Instellen folder dialog usrDlgFolderPrdWrite
         With usrDlgFolderPrdWrite
 
             vllDlgExportFolder.vtvDlgClsDataDialogTitle = "Selectie map waarin de periode export(s) staan"
-            vllDlgExportFolder.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.enmTvwSqlNon
-            vllDlgExportFolder.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.enmDlgOpen
+            vllDlgExportFolder.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
+            vllDlgExportFolder.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileOpen
             vllDlgExportFolder.vtvDlgClsDataFileHideAttributes = usrLvwPrdTo.prpLvwFileAttHideGet
-            vllDlgExportFolder.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.enmTvwFolderHideSystem
+            vllDlgExportFolder.vtvDlgClsDataFolderHideAttributes = usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideSystem
             vllDlgExportFolder.vtvDlgClsDataExtEnable = False                                               'True: Extended dialog met filter van file's en evt. migratie
             vllDlgExportFolder.vtvDlgClsDataExtIndex = 0
             ' Yields "Export-files (*.ssa)|*.ssa", the description|pattern filter format.

@@ -16,8 +16,8 @@ Partial Public Class usrPrdWrite2
     Public WithEvents Label3 As System.Windows.Forms.Label
     Public WithEvents Label4 As System.Windows.Forms.Label
     Public WithEvents lblPrdComprimeerAdmi As System.Windows.Forms.Label
-    Public WithEvents usrBtnPrdWrite2ToWrite1 As brilariaControls1000.Usercontrols.usrBtn
-    Public WithEvents usrBtnPrdWrite2Sluiten As brilariaControls1000.Usercontrols.usrBtn
+    Public WithEvents usrBtnPrdWrite2ToWrite1 As usrBtn
+    Public WithEvents usrBtnPrdWrite2Sluiten As usrBtn
     Public WithEvents grpPrdWrite2 As System.Windows.Forms.GroupBox
 #End Region
 
@@ -32,8 +32,8 @@ Partial Public Class usrPrdWrite2
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.grpPrdWrite2 = New System.Windows.Forms.GroupBox()
-        Me.usrBtnPrdWrite2Sluiten = New brilariaControls1000.Usercontrols.usrBtn()
-        Me.usrBtnPrdWrite2ToWrite1 = New brilariaControls1000.Usercontrols.usrBtn()
+        Me.usrBtnPrdWrite2Sluiten = New usrBtn()
+        Me.usrBtnPrdWrite2ToWrite1 = New usrBtn()
         Me.grpVoortgang = New System.Windows.Forms.GroupBox()
         Me.pgbZipMinor = New System.Windows.Forms.ProgressBar()
         Me.pgbZipMajor = New System.Windows.Forms.ProgressBar()

@@ -61,8 +61,8 @@ Partial Public Class usrPrdWrite2
                parZipWachtwoord, _
                "", _
                "Periode uitwisseling", _
-               clsZipFile.enmZipThreadControl.Foreground, _
-               clsZipFile.enmZipOverwrite.Never, _
+               clsZipFile.enmZipThreadControl.encZipThreadControlOwner, _
+               clsZipFile.enmZipOverwrite.encZipOverwriteNot, _
                System.IO.Path.GetTempPath, _
                ".ssy", _
                parZipFolderFileExtArray)

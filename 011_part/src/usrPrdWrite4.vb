@@ -19,7 +19,7 @@ Public Class usrPrdWrite4
         varFrkWrite = parFrkWrite
 
         ' Any result other than writeOK returns the default False.
-        If varFrkWrite.mtdFrkTrgFileWrite = clsFrkWrite.enmFrkWriteInfo.writeOK Then
+        If varFrkWrite.mtdFrkTrgFileWrite = clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot Then
             mtdPrdWrite = True
         End If
 
