@@ -128,6 +128,7 @@ Public Class frmPrdForm
         Set(ByVal value As clsPrdObject.vtpPrdData)
             'de structure varPrdData moet hier geinitialiseerd worden om het volgende fout berichten te vermijden : VariableAlIuitgedeclareerd      
             varPrdData = value
+            If Not varPrdData.vtvPrdIsHerExport Then mtdnew()
         End Set
     End Property
 
@@ -147,11 +148,11 @@ Public Class frmPrdForm
         RaiseEvent evtFormLoad()
 
         ' Derives names from the source temp file. For "C:\Temp\Bedrijf.mdb" the folder becomes
-        ' "C:\Temp\" and the name "Bedrijf". The two calls below each remove at most one " -
-        ' Uitwisseling " from that name.
+        ' "C:\Temp\" and the name "Bedrijf". The first call below removes " - Uitwisseling "
+        ' with the ExportId, the second one more bare " - Uitwisseling " from that name.
         varExportBronFolderName = clsMtdString.mtdStringCharEndWith(IO.Path.GetDirectoryName(varPrdData.vtvPrdDataExportBronTempFolderFileExtName), "\")
         varExportBronFileNameNoPrefix = IO.Path.GetFileNameWithoutExtension(varPrdData.vtvPrdDataExportBronTempFolderFileExtName)
-        varExportBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varExportBronFileNameNoPrefix, " - Uitwisseling ", "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
+        varExportBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varExportBronFileNameNoPrefix, " - Uitwisseling " & CStr(varPrdData.vtvPrdDataExportId), "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
         varExportBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varExportBronFileNameNoPrefix, " - Uitwisseling ", "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
         ' The manual block date as it was when the form opened. It is kept apart because the
         ' blocking step overwrites varPrdData, and the overview and result pages show old and new
@@ -971,6 +972,7 @@ Public Class frmPrdForm
             .prpFrkWriteSet = varExportFrkWrite
 
             .lblPrdSpaceRequired.Text = varExportFrkWrite.prpFrkTrgFileSizeGet.ToString("N0")
+            .usrLvwPrdDel.mtdLvwFileDataSet("*" & IO.Path.GetExtension(varExportDoelFileExtNameNoPostfix))
             .usrLvwPrdDel.mtdLvwFileDataSet(varPrdData.vtvPrdDataExportDoelFolderName, varVerwijderOudeSorteerMethode, varVerwijderOudeSorteerKolom)
 
             .lblPrdSpaceAvailable.Text = .usrLvwPrdDel.prpLvwFileDriveSpaceFreeGet.ToString("N0")
@@ -1411,8 +1413,8 @@ Public Class frmPrdForm
                 varPrdDataExtra.vtvPrdDataExtraErrMsg = "Het maken van de import is afgebroken of is niet gelukt."
                 varPrdDataExtra.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultError
                 clsMtdFile.mtdFileDelete(varImportZipFolderFileExtArray)
-                varPhsVerder = True
-                varPhsDiagram.mtdPhsOver("PrdImportVoortgangSchrijvenToVoortgangDecomprimeren")
+                varPhsVerder = False
+                varPhsDiagram.mtdPhsOver("PrdImportVoortgangSchrijvenToOverzicht")
             End If
 
         End With
@@ -1488,7 +1490,6 @@ Public Class frmPrdForm
         varUsrPrdImportOverzicht.Parent = Nothing
         varUsrPrdImportOverzicht = Nothing
         mtdFormClose()
-        mtdFormClosed(Me, Nothing)
     End Sub
 
 #End Region

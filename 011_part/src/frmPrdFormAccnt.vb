@@ -167,9 +167,9 @@ Public Class frmPrdFormAccnt
             ' The folder always ends with a backslash, so file names can be appended directly.
             varBronFolderName = clsMtdString.mtdStringCharEndWith(Path.GetDirectoryName(varBronFolderFileExtName), "\")
             varBronFileNameNoPrefix = Path.GetFileNameWithoutExtension(varBronFolderFileExtName)
-            ' The text passed is " - Uitwisseling " followed by the export id of the Get
+            ' The text passed is " - Uitwisseling " followed by the export id of the Set
             ' structure, replaced by an empty string.
-            varBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varBronFileNameNoPrefix, " - Uitwisseling " & varPrdDataAccntGet.vtvPrdDataAccntExportId, "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
+            varBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varBronFileNameNoPrefix, " - Uitwisseling " & varPrdDataAccntSet.vtvPrdDataAccntExportId, "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
 
             '*** Ga verder, op basis van Action, voor import, export of else 
 

@@ -28,7 +28,7 @@ Partial Public Class usrPrdExportSelectieMap : Inherits System.Windows.Forms.Use
         Dim varPrdObject As New clsPrdObject
         Dim strExtensie As String
 
-        If parPrdDataSet.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdActionGeen Then
+        If parPrdDataSet.vtvPrdKlantOfAccnt = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntKlant Then
             strExtensie = "*.ssc"
         Else
             strExtensie = "*.ssa"

@@ -13,6 +13,10 @@ Public Class usrPrdImportSelectieBron
 	Public Event evtButtonEnable(ByVal parEnable As Boolean, ByVal parButton As frmCtrWizard.enmCtrWizardButton)
 
 	Private varPrdData As clsPrdObject.vtpPrdData
+	''' <summary>
+	''' The period data with the header of the last file that passed every check.
+	''' </summary>
+	Private varPrdDataGet As clsPrdObject.vtpPrdData
 	Private varBronFolder As String
 	Private varImportBronFileNameExt As String
 	Private varImportBronFileName As String
@@ -56,6 +60,7 @@ Public Class usrPrdImportSelectieBron
 													 ByVal parBronFileNameExt As String)
 
 		varPrdData = parPrdData
+		varPrdDataGet = parPrdData
 		varBronFolder = parBronFolder
 		varImportBronFileNameExt = parBronFileNameExt
 
@@ -260,7 +265,7 @@ Public Class usrPrdImportSelectieBron
     Dim varclsFrkRead As New clsFrkRead
 
     'inialize variables
-    varHeader = Nothing
+    varHeader = varPrdData
 
     'save the password
     varWachtWoord = edtWachtwoord.Text
@@ -408,6 +413,7 @@ Public Class usrPrdImportSelectieBron
     lblSelectieMelding.Visible = False
     lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
 
+    varPrdDataGet = varHeader
     'activeer knop
     RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
@@ -485,8 +491,8 @@ Public Class usrPrdImportSelectieBron
     Public ReadOnly Property prpPrdDataGet() As clsPrdObject.vtpPrdData
 
         Get
-            ' This returns the period data given to the constructor.
-            prpPrdDataGet = varPrdData
+            ' This returns the period data with the header of the checked file.
+            prpPrdDataGet = varPrdDataGet
         End Get
 
     End Property

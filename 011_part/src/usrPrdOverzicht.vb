@@ -72,9 +72,9 @@ Public Class usrPrdOverzicht
 #Region " Private Sub chkWaarschuwingGelezen_CheckedChanged(...) Handles chkWaarschuwingGelezen.CheckedChanged "
     Private Sub chkWaarschuwingGelezen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWaarschuwingGelezen.CheckedChanged
 
-        ' Unticking disables Next again. This runs only on a change, so Next's state before the
+        ' Unticking disables Voltooien again. This runs only on a change, so its state before the
         ' first tick is left to the wizard.
-        RaiseEvent evtButtonEnable(chkWaarschuwingGelezen.Checked, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
+        RaiseEvent evtButtonEnable(chkWaarschuwingGelezen.Checked, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien)
 
     End Sub
 #End Region

@@ -24,7 +24,7 @@ Public Class usrPrdWrite3
 	Private Sub mtdNew()
 		'init file listviews
 		With usrLvwPrdDel
-			.mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssc", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden)
+			.mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssa", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden)
 		End With
 	End Sub
 
