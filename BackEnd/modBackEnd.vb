@@ -35,6 +35,10 @@ Module modBackEnd
 				' 009 map
 
 				' 011 periode
+				Case "periode"
+					Return mtdPeriode(parArgs)
+				Case "periode-accountant"
+					Return mtdPeriodeAccountant(parArgs)
 
 				' 012 rdc vwe
 
@@ -72,6 +76,12 @@ Module modBackEnd
 		' 009 map
 
 		' 011 periode
+		Console.WriteLine("  periode [action=geen|exportdeelb] [bron=<prepared .mdb>] [doel=<folder>] [map=<period folder>] [id=..] [code=..] [password=..]")
+		Console.WriteLine("          [exportdatum=..] [totenmet=..] [importdatum=..] [importtotenmet=..] [boek=True] [btw=klant|accountant] [herexport=False] [versie=..] [minversie=..]")
+		Console.WriteLine("      client period wizard (pass 1: export, import, release, block, cancel export; pass 2: write the .ssc)")
+		Console.WriteLine("  periode-accountant import [map=<folder of .ssc>] [admin=<administration folder>]")
+		Console.WriteLine("  periode-accountant export db=<administration .mdb> code=.. [id=..] [map=<target folder>] [exportdatum=..] [totenmet=..] [minversie=..]")
+		Console.WriteLine("      accountant period wizard: read a client's .ssc, or write the checked period as .ssa")
 
 		' 012 rdc vwe
 
@@ -295,6 +305,99 @@ Module modBackEnd
 	' 009 map
 
 	' 011 periode
+#Region "011 periode"
+
+	''' <summary>BackEnd periode: fills clsPrdObject.vtpPrdData as the suite does, opens the client wizard (mtdPrdFormOpen)
+	''' and prints the data and result it gives back. action=geen is pass 1 (the user chooses the action; an import is done
+	''' there); action=exportdeelb is pass 2, which packs the prepared temp database bron= into doel=. map= is kept as the
+	''' period folder, as the wizard keeps the folder last chosen. Dates are written yyyy-MM-dd; none is 1-1-1900.</summary>
+	Private Function mtdPeriode(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		Dim lokPrdData As New clsPrdObject.vtpPrdData
+		With lokPrdData
+			.vtvPrdDataAction = If(mtdZipOption(lokOptions, "action", "geen").ToLowerInvariant = "exportdeelb", clsPrdObject.enmPrdAction.encPrdActionExportDeelB, clsPrdObject.enmPrdAction.encPrdActionGeen)
+			.vtvPrdKlantOfAccnt = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntKlant
+			.vtvPrdKlantHeeftBoek = CBool(mtdZipOption(lokOptions, "boek", "True"))
+			.vtvPrdIsHerExport = CBool(mtdZipOption(lokOptions, "herexport", "False"))
+			.vtvPrdBtwAangifteDoor = CType([Enum].Parse(GetType(clsPrdObject.enmPrdKlantOfAccnt), "encPrdKlantOfAccnt" & mtdZipOption(lokOptions, "btw", "Accountant"), True), clsPrdObject.enmPrdKlantOfAccnt)
+			.vtvPrdDataProgrammaVersie = CInt(mtdZipOption(lokOptions, "versie", "21005003"))
+			.vtvPrdDataMinVersieUitwisseling = CInt(mtdZipOption(lokOptions, "minversie", "21005000"))
+			.vtvPrdDataExportBronTempFolderFileExtName = If(lokOptions.ContainsKey("bron"), lokOptions("bron"), Nothing)
+			.vtvPrdDataExportDoelFolderName = mtdZipOption(lokOptions, "doel", "")
+			.vtvPrdDataExportZipWachtwoord = mtdZipOption(lokOptions, "password", "")
+			.vtvPrdDataExportCode = mtdZipOption(lokOptions, "code", "")
+			.vtvPrdDataExportId = CInt(mtdZipOption(lokOptions, "id", "1"))
+			.vtvPrdDataExportDatum = mtdPeriodeDatum(lokOptions, "exportdatum", "1900-01-01")
+			.vtvPrdDataExportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "totenmet", Today.ToString("yyyy-MM-dd"))
+			.vtvPrdDataExportDatumOpgeheven = mtdPeriodeDatum(lokOptions, "opgeheven", "1900-01-01")
+			.vtvPrdDataExportHandmatigeBlokkeerDatum = mtdPeriodeDatum(lokOptions, "blokkeerdatum", "1900-01-01")
+			.vtvPrdDataImportDatum = mtdPeriodeDatum(lokOptions, "importdatum", "1900-01-01")
+			.vtvPrdDataImportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "importtotenmet", "1900-01-01")
+			.vtvPrdDataImportFolderFileExtName = ""
+			.vtvPrdDataImportFoutmelding = ""
+		End With
+		Dim lokPrdObject As New clsPrdObject
+		lokPrdObject.prpPrdDataSet = lokPrdData
+		If lokOptions.ContainsKey("map") Then lokPrdObject.mtdPrdDataWritePeriodeMapToRegistry(lokOptions("map"))
+		lokPrdObject.mtdPrdFormOpen()
+		mtdPeriodeFieldsPrint(lokPrdObject.prpPrdDataGet)
+		mtdPeriodeFieldsPrint(lokPrdObject.prpPrdDataExtraGet)
+		Return If(lokPrdObject.prpPrdDataExtraGet.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultError, 1, 0)
+	End Function
+
+	''' <summary>BackEnd periode-accountant import|export: fills clsPrdObjectAccnt.vtpPrdDataAccnt as the suite does, shows
+	''' frmPrdFormAccnt and prints what evtFormClosed gives back. map= is kept as the folder of the exchange files.</summary>
+	Private Function mtdPeriodeAccountant(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		If parArgs.Length < 2 OrElse (parArgs(1).ToLowerInvariant <> "import" AndAlso parArgs(1).ToLowerInvariant <> "export") Then
+			Console.Error.WriteLine("Usage: BackEnd periode-accountant import|export [name=value...]")
+			Return 2
+		End If
+		Dim lokPrdData As New clsPrdObjectAccnt.vtpPrdDataAccnt
+		With lokPrdData
+			.vtvPrdDataAccntVorgAction = If(parArgs(1).ToLowerInvariant = "import", clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntImport, clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntExport)
+			.vtvPrdDataAccntFolderFileExtName = If(lokOptions.ContainsKey("db"), lokOptions("db"), Nothing)
+			.vtvPrdDataAccntFolderAdmi = mtdZipOption(lokOptions, "admin", "")
+			.vtvPrdDataAccntProgrammaVersie = CInt(mtdZipOption(lokOptions, "versie", "21005003"))
+			.vtvPrdDataAccntMinVersieUitwisseling = CInt(mtdZipOption(lokOptions, "minversie", "21005000"))
+			.vtvPrdDataAccntExportCode = If(lokOptions.ContainsKey("code"), lokOptions("code"), Nothing)
+			.vtvPrdDataAccntExportId = CInt(mtdZipOption(lokOptions, "id", "1"))
+			.vtvPrdDataAccntExportDatum = mtdPeriodeDatum(lokOptions, "exportdatum", Today.ToString("yyyy-MM-dd"))
+			.vtvPrdDataAccntExportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "totenmet", Today.ToString("yyyy-MM-dd"))
+		End With
+		If lokOptions.ContainsKey("map") Then
+			Dim lokPrdObject As New clsPrdObject
+			lokPrdObject.mtdPrdDataWritePeriodeMapToRegistry(lokOptions("map"))
+		End If
+		Dim lokGet As New clsPrdObjectAccnt.vtpPrdDataAccnt
+		Dim lokExtra As New clsPrdObjectAccnt.vtpPrdDataExtraAccnt
+		Using lokForm As New frmPrdFormAccnt
+			AddHandler lokForm.evtFormClosed, Sub(parGet As clsPrdObjectAccnt.vtpPrdDataAccnt, parExtra As clsPrdObjectAccnt.vtpPrdDataExtraAccnt)
+												  lokGet = parGet
+												  lokExtra = parExtra
+											  End Sub
+			lokForm.prpPrdDataAccntSet = lokPrdData
+			lokForm.ShowDialog()
+		End Using
+		mtdPeriodeFieldsPrint(lokGet)
+		mtdPeriodeFieldsPrint(lokExtra)
+		Return If(lokExtra.vtvPrdDataExtraAccntResult = clsPrdObjectAccnt.enmPrdResultAccnt.encPrdResultAccntError, 1, 0)
+	End Function
+
+	Private Function mtdPeriodeDatum(ByVal parOptions As Dictionary(Of String, String), ByVal parName As String, ByVal parDefault As String) As Date
+		Return Date.ParseExact(mtdZipOption(parOptions, parName, parDefault), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
+	End Function
+
+	''' <summary>Prints each field of a period structure as name: value (dates as yyyy-MM-dd).</summary>
+	Private Sub mtdPeriodeFieldsPrint(ByVal parStructure As Object)
+		For Each lokField As Reflection.FieldInfo In parStructure.GetType.GetFields
+			Dim lokValue As Object = lokField.GetValue(parStructure)
+			If TypeOf lokValue Is Date Then lokValue = CDate(lokValue).ToString("yyyy-MM-dd")
+			Console.WriteLine(lokField.Name & ": " & If(lokValue Is Nothing, "", lokValue.ToString))
+		Next
+	End Sub
+
+#End Region
 
 	' 012 rdc vwe
 

@@ -128,7 +128,8 @@ Public Class frmPrdForm
         Set(ByVal value As clsPrdObject.vtpPrdData)
             'de structure varPrdData moet hier geinitialiseerd worden om het volgende fout berichten te vermijden : VariableAlIuitgedeclareerd      
             varPrdData = value
-            If Not varPrdData.vtvPrdIsHerExport Then mtdnew()
+            ' Pass 1 of a first export starts from the default; pass 2 and a re-export keep the choice made.
+            If varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdActionGeen And Not varPrdData.vtvPrdIsHerExport Then mtdnew()
         End Set
     End Property
 

@@ -351,6 +351,9 @@ Namespace Infragistics.Win.UltraWinEditors
 
 		Private Sub mtdButtonClick(ByVal sender As Object, ByVal e As EventArgs)
 			If varBusy Then Return
+			' Mono checks a clicked option button before Click, AutoCheck or not: that mark is taken off so that
+			' CheckedIndex sees the change and raises ValueChanged.
+			DirectCast(sender, RadioButton).Checked = False
 			CheckedIndex = varButtons.IndexOf(DirectCast(sender, RadioButton))
 		End Sub
 
