@@ -155,6 +155,9 @@ Public Class usrPrdImportSelectieBron
 		If varHorizontalFolder > 0 Then
 			varFolder = Mid(varFolder, varHorizontalFolder)
 		End If
+		' A rooted path of this machine has no ":", and its node texts do not join into it: the folder node's
+		' DirectoryInfo gives it.
+		If varHorizontalFolder < 0 AndAlso TypeOf e.Node.Tag Is IO.DirectoryInfo Then varFolder = CType(e.Node.Tag, IO.DirectoryInfo).FullName
 
 		'for desktop select the actual directory
 		If varFolder.ToUpper = "BUREAUBLAD" Then
