@@ -264,6 +264,8 @@ Namespace Infragistics.Win.UltraWinEditors
 
 		Public Sub New()
 			varItems = New ValueListItemsCollection(Me)
+			' Mono's fonts make the items taller than the designer's size holds: the last ones are scrolled to.
+			AutoScroll = True
 		End Sub
 
 		Public ReadOnly Property Items As ValueListItemsCollection
