@@ -24,7 +24,20 @@ Namespace DorbeRel.Scripting
 
 		Public Function GetDriveName(ByVal Path As String) As String Implements FileSystemObject.GetDriveName
 			If String.IsNullOrEmpty(Path) Then Return ""
+			If Path.StartsWith("/") Then Return mtdMountPointGet(Path)
 			Return If(System.IO.Path.GetPathRoot(Path), "").TrimEnd("\"c, "/"c) & If(Path.StartsWith("/"), "/", "")
+		End Function
+
+		''' <summary>A rooted path's drive on this machine is the mount point that holds it: the longest one its path
+		''' begins with.</summary>
+		Private Function mtdMountPointGet(ByVal parPath As String) As String
+			Dim lokPath As String = parPath.Replace("\"c, "/"c).TrimEnd("/"c) & "/"
+			Dim lokBest As String = "/"
+			For Each lokDrive As DriveInfo In DriveInfo.GetDrives()
+				Dim lokRoot As String = lokDrive.Name.TrimEnd("/"c) & "/"
+				If lokRoot.Length > lokBest.Length AndAlso lokPath.StartsWith(lokRoot, StringComparison.Ordinal) Then lokBest = lokRoot
+			Next
+			Return If(lokBest = "/", lokBest, lokBest.TrimEnd("/"c))
 		End Function
 
 		Public Function GetDrive(ByVal DriveSpec As String) As Drive Implements FileSystemObject.GetDrive
