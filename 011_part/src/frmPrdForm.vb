@@ -908,7 +908,7 @@ Public Class frmPrdForm
                                 Else
                                     varUsrPrdExportVoortgangComprimeren.prpFoutmelding = "De disk in drive " & varExportDoelDriveName & " bevat momenteel te weinig vrije ruimte."
                                 End If
-                            ' Every result at or above encFrkWriteInfoOkay counts as success. This
+                            ' Every result above encFrkWriteInfoErrorFileFitNot (a number of target files) counts as success. This
                             ' depends on the order of the enmFrkWriteInfo values, so reordering
                             ' that enum changes which outcomes move on to writing.
                             Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot

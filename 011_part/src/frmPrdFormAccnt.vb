@@ -601,7 +601,7 @@ Public Class frmPrdFormAccnt
 
                         End If
 
-                    ' Every enmFrkWriteInfo value at or above Ok counts as success.
+                    ' Every enmFrkWriteInfo value above ErrorFileFitNot (a number of target files) counts as success.
                     Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
 
                         '*** Voldoende plaats 

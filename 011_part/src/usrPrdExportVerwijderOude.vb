@@ -58,7 +58,7 @@ Public Class usrPrdExportVerwijderOude
         'berekening van de benodigde ruimte
         If varFrkWrite IsNot Nothing Then
 
-            ' Next is enabled only when the returned info is TrgFragment or higher; without a
+            ' Next is enabled only when the returned info is a number of target files; without a
             ' clsFrkWrite no event is raised and the button keeps its state.
             varPrtInfo = varFrkWrite.mtdFrkTrgFileInfoSet(usrLvwPrdDel.prpLvwFileSelectedArrayGet)
             'event naar usrCtr
