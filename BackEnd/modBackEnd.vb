@@ -33,6 +33,8 @@ Module modBackEnd
 					Return mtdBank(parArgs)
 
 				' 009 map
+				Case "map"
+					Return mtdMap(parArgs)
 
 				' 011 periode
 				Case "periode"
@@ -74,6 +76,7 @@ Module modBackEnd
 		Console.WriteLine("  bank verwijder <file> <account> <kind>              remove the account's lines from a statement file")
 
 		' 009 map
+		Console.WriteLine("  map [<folder>] [open|save [<file>]]   folder/file dialog (clsDlgFolder): the chosen folder, file and result")
 
 		' 011 periode
 		Console.WriteLine("  periode [action=geen|exportdeelb] [bron=<prepared .mdb>] [doel=<folder>] [map=<period folder>] [id=..] [code=..] [password=..]")
@@ -303,6 +306,75 @@ Module modBackEnd
 #End Region
 
 	' 009 map
+#Region "009 map"
+
+	''' <summary>
+	''' BackEnd map: the folder/file dialog through clsDlgFolder as the suite calls it. The folder chosen on
+	''' OK is kept in the registry under the key "BackEnd" and is the start folder next time.
+	''' </summary>
+	Private Function mtdMap(ByVal parArgs As String()) As Integer
+		Dim lokData As New clsDlgFolder.vtpDlgClsData
+		lokData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFolderSelect
+		If parArgs.Length > 2 Then
+			Select Case parArgs(2).ToLowerInvariant
+				Case "open"
+					lokData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileOpen
+				Case "save"
+					lokData.vtvDlgClsDataDialogType = clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileSave
+				Case Else
+					Console.Error.WriteLine("map [<folder>] [open|save [<file>]]")
+					Return 2
+			End Select
+			lokData.vtvDlgClsDataExtEnable = True
+			lokData.vtvDlgClsDataExtRange = "Administraties (*.mdb)|*.mdb|Alle bestanden (*.*)|*.*"
+			If parArgs.Length > 3 Then lokData.vtvDlgClsDataFileExtName = parArgs(3)
+		End If
+		lokData.vtvDlgClsDataFolderRegistry = "BackEnd"
+		If parArgs.Length > 1 Then
+			' a folder as the suite gives it: ending in "\", which the dialog joins file names to
+			lokData.vtvDlgClsDataFolderName = If(parArgs(1).Length > 1, parArgs(1).TrimEnd("/"c), parArgs(1))
+			lokData.vtvDlgClsDataFolderName = clsMtdString.mtdStringCharEndWith(lokData.vtvDlgClsDataFolderName, "\")
+		End If
+		lokData.vtvDlgClsDataFileExistsSave = clsDlgFolder.enmDlgFileExistsSave.encDlgFileExistsSaveMessage
+		lokData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
+		lokData.vtvDlgDbLoginSettings = New DorbeRel.ssDbToegang1000.clsDbLoginSettingsClass
+
+		Dim lokDialog As New clsDlgFolder
+		lokDialog.prpDlgClsDataSet = lokData
+		Dim lokTimer As New System.Windows.Forms.Timer With {.Interval = 500}
+		AddHandler lokTimer.Tick, Sub() mtdMapActivate(lokTimer)
+		lokTimer.Start()
+		lokDialog.mtdDlgFormOpen()
+		lokTimer.Dispose()
+
+		Dim lokExtra As clsDlgFolder.vtpDlgClsDataExtra = lokDialog.prpDlgClsDataExtraGet
+		lokData = lokDialog.prpDlgClsDataGet
+		Console.WriteLine("Result: " & lokExtra.vtvDlgClsDataExtraResult.ToString)
+		If lokExtra.vtvDlgClsDataExtraErrMsg <> "" Then Console.WriteLine("Error: " & lokExtra.vtvDlgClsDataExtraErrMsg)
+		Console.WriteLine("Folder: " & lokData.vtvDlgClsDataFolderName)
+		Console.WriteLine("File: " & lokData.vtvDlgClsDataFileExtName)
+		Console.WriteLine("Type: " & lokData.vtvDlgClsDataFolderSelectedType.ToString)
+		Return If(lokExtra.vtvDlgClsDataExtraResult = clsDlgFolder.enmDlgResult.encDlgResultOk, 0, 1)
+	End Function
+
+	''' <summary>
+	''' Mono raises Form.Activated only when a window manager activates the window, and the dialog fills
+	''' its tree then; under a bare Xvfb none does. Once the dialog shows and is still not active, the
+	''' start does the window manager's part (the dialog acts on its first activation only).
+	''' </summary>
+	Private Sub mtdMapActivate(ByVal parTimer As System.Windows.Forms.Timer)
+		For Each lokForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+			If TypeOf lokForm Is frmDlgFolder AndAlso lokForm.Visible Then
+				parTimer.Stop()
+				If System.Windows.Forms.Form.ActiveForm IsNot lokForm Then
+					GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lokForm, {EventArgs.Empty})
+				End If
+				Exit For
+			End If
+		Next
+	End Sub
+
+#End Region
 
 	' 011 periode
 #Region "011 periode"
