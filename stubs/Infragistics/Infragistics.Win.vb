@@ -264,6 +264,8 @@ Namespace Infragistics.Win.UltraWinEditors
 
 		Public Sub New()
 			varItems = New ValueListItemsCollection(Me)
+			' Mono's fonts make the items taller than the designer's size holds: the last ones are scrolled to.
+			AutoScroll = True
 		End Sub
 
 		Public ReadOnly Property Items As ValueListItemsCollection
@@ -351,6 +353,9 @@ Namespace Infragistics.Win.UltraWinEditors
 
 		Private Sub mtdButtonClick(ByVal sender As Object, ByVal e As EventArgs)
 			If varBusy Then Return
+			' Mono checks a clicked option button before Click, AutoCheck or not: that mark is taken off so that
+			' CheckedIndex sees the change and raises ValueChanged.
+			DirectCast(sender, RadioButton).Checked = False
 			CheckedIndex = varButtons.IndexOf(DirectCast(sender, RadioButton))
 		End Sub
 
