@@ -1,7 +1,7 @@
 Imports torvoDex
 
-''' <summary>012: each VWE job through its class against the stand-in stubs/webservices (HKCU\Software\Fendavel\V7\Url\Vwe*
-''' point at it).</summary>
+''' <summary>012: each VWE job through its class, as the start calls it, against stubs/webservices, which .ci/run starts in
+''' the background; it points HKCU\Software\Fendavel\V7\Url\Vwe* at itself.</summary>
 Public Class VweTests
 
 	''' <summary>A registration of its own per test, so the stand-in's register and odometer history start empty for it.</summary>

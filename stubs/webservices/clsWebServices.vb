@@ -27,6 +27,7 @@ Public Class clsWebServices
 		varDiensten.Add(New clsRdcNsp(Me))
 		varDiensten.Add(New clsRdcGateway(Me))
 		varDiensten.Add(New clsRdcAccXml(Me))
+		varDiensten.Add(New clsVweDiensten(Me))
 	End Sub
 
 	Public ReadOnly Property prpBasisUrl As String

@@ -10,42 +10,19 @@ Public Module modVweDiensten
 
 #Region "Verzoek en antwoord"
 
-	Private Const conVweNamespaceBegin As String = "http://www.xmlMode.net/"
-	Private ReadOnly varSoapNs As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
-	Private ReadOnly varSlot As New Object
+	Public Const conVweNamespaceBegin As String = "http://www.xmlMode.net/"
 	''' <summary>The service namespace of the request being answered.</summary>
 	Private varNs As XNamespace
 	Private varTransactieNummer As Long = 1000
 
-	''' <summary>The SOAP response envelope for a VWE request, or "" when the request is not a VWE one.
-	''' parStatus becomes 200, or 500 with a SOAP fault for an operation this stand-in doesn't know.</summary>
-	Public Function mtdVweAntwoord(ByVal parPad As String, ByVal parSoapAction As String, ByVal parVerzoek As String, ByRef parStatus As Integer) As String
-		Dim lokDocument As XDocument
-		Try
-			lokDocument = XDocument.Parse(parVerzoek)
-		Catch ex As Exception
-			Return ""
-		End Try
-		Dim lokBody As XElement = lokDocument.Root.Element(varSoapNs + "Body")
-		If lokBody Is Nothing OrElse lokBody.Elements.FirstOrDefault Is Nothing Then Return ""
-		Dim lokWrapper As XElement = lokBody.Elements.First
-		If Not lokWrapper.Name.NamespaceName.StartsWith(conVweNamespaceBegin, StringComparison.OrdinalIgnoreCase) Then Return ""
-		Dim lokIn As XElement = lokWrapper.Elements.FirstOrDefault
-		Dim lokUit As XElement
-		SyncLock varSlot
-			varNs = lokWrapper.Name.Namespace
-			lokUit = If(lokIn Is Nothing, Nothing, mtdAntwoordMaak(lokWrapper.Name.LocalName.ToLowerInvariant, lokIn))
-		End SyncLock
-		Dim lokInhoud As XElement
-		If lokUit Is Nothing Then
-			parStatus = 500
-			lokInhoud = New XElement(varSoapNs + "Fault", New XElement("faultcode", "soap:Client"), New XElement("faultstring", "Onbekende bewerking: " & lokWrapper.Name.ToString))
-		Else
-			parStatus = 200
-			lokInhoud = New XElement(lokWrapper.Name.Namespace + (lokWrapper.Name.LocalName & "Response"), lokUit)
-		End If
-		Dim lokEnvelope As New XElement(varSoapNs + "Envelope", New XAttribute(XNamespace.Xmlns + "soap", varSoapNs.NamespaceName), New XElement(varSoapNs + "Body", lokInhoud))
-		Return "<?xml version=""1.0"" encoding=""utf-8""?>" & lokEnvelope.ToString(SaveOptions.DisableFormatting)
+	''' <summary>The body's answer (&lt;op&gt;Response) to the VWE request parVraag (&lt;op&gt; in http://www.xmlMode.net/&lt;service&gt;/);
+	''' an operation that no job calls is a SOAP fault. The host calls it one request at a time.</summary>
+	Public Function mtdVweAntwoord(ByVal parVraag As XElement) As XElement
+		Dim lokIn As XElement = parVraag.Elements.FirstOrDefault
+		varNs = parVraag.Name.Namespace
+		Dim lokUit As XElement = If(lokIn Is Nothing, Nothing, mtdAntwoordMaak(parVraag.Name.LocalName.ToLowerInvariant, lokIn))
+		If lokUit Is Nothing Then Throw New clsSoapFout("soap:Client", "Onbekende bewerking: " & parVraag.Name.ToString)
+		Return New XElement(parVraag.Name.Namespace + (parVraag.Name.LocalName & "Response"), lokUit)
 	End Function
 
 	''' <summary>The xml_out_* element for one request, or Nothing for an unknown operation.</summary>
