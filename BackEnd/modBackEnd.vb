@@ -99,13 +99,15 @@ Module modBackEnd
 		Console.WriteLine("      accountant period wizard: read a client's .ssc, or write the checked period as .ssa")
 
 		' 012 rdc vwe
-		Console.WriteLine("  vwe <job> name=value...   VWE job: " & String.Join("|", mtdVweJobs.Keys))
-		Console.WriteLine("      names: vweinlognaam, vwewachtwoord, vweextranetnummer, vweeasykeycode, vwesessionkey, vwereferentie, certificateserialcode,")
-		Console.WriteLine("      the job's properties (kenteken=..) and methods (addReparatiepunt=1,AB12); URL from HKCU\Software\Fendavel\V7\Url\Vwe*")
 		Console.WriteLine("  rdc <job> name=value...     012: one RDC job against HKCU\Software\Fendavel\V7\Url\<name> (stubs/webservices);")
 		Console.WriteLine("                              jobs: " & String.Join(" ", varRdcJobs.Keys))
 		Console.WriteLine("                              names: the properties of clsRdcXmlAlgemeen and of the job (prp may be left off),")
 		Console.WriteLine("                              gebrek=<aantal>:<Afkeurpunt|Reparatiepunt|...>:<code> (eki), file=<pdf> (pdf)")
+		Console.WriteLine("  vwe <job> name=value...     012: one VWE job against HKCU\Software\Fendavel\V7\Url\Vwe<service>[Key] (stubs/webservices);")
+		Console.WriteLine("                              jobs: " & String.Join(" ", mtdVweJobs.Keys))
+		Console.WriteLine("                              names: vweinlognaam, vwewachtwoord, vweextranetnummer, vweeasykeycode, vwesessionkey,")
+		Console.WriteLine("                              vwereferentie, certificateserialcode (clsVweXmlAlgemeen); the job's properties (prp may")
+		Console.WriteLine("                              be left off) and its methods in the order given: addReparatiepunt=2,505 (apk2), mtdAddAdvies=..")
 
 		' 012 mail
 		Console.WriteLine("  mail simple|send|list|factuur|test host=.. port=.. [user=.. password=..] from=.. [naam=..] to=a;b [cc=..] [bcc=..] [subject=..] [body=..] <file>...")
