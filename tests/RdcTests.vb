@@ -80,7 +80,7 @@ Public Class RdcTests
 		Dim lokJob As New clsRdcApkRvVoertuigGegevens With {.prpKENTEKEN = "VG01AA", .prpMELDCODE = "4444", .prpKINummerMelding = "KI1"}
 		lokJob.mtdRdcApkRvVoertuigGegevens(varAlgemeen)
 		Assert.Null(lokJob.PrpRdcXmlError)
-		Assert.Equal({"VG01AA", "4444", "KI1", "G2"}, {lokJob.prpAntwKENTEKEN, lokJob.prpantwMeldcode, lokJob.prpantwKINummerMelding, lokJob.prpantwClassificatieToegevoegdObject})
+		Assert.Equal({"VG01AA", "4444", "KI1"}, {lokJob.prpAntwKENTEKEN, lokJob.prpantwMeldcode, lokJob.prpantwKINummerMelding})
 	End Sub
 
 	<Fact>

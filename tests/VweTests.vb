@@ -149,23 +149,23 @@ Public Class VweTests
 	End Sub
 
 	<Fact>
-	Public Sub RvGivesTechnicalAndSootData()
-		Dim lokRv As New clsVweRV With {.prpKenteken = "VB-123-X", .prpMeldcode = "5678"}
+	Public Sub RvGivesWhatAReportStored()
+		mtdApkMelden("P-RV")
+		Dim lokRv As New clsVweRV With {.prpKenteken = varKenteken, .prpMeldcode = "1234"}
 		lokRv.mtdVweVoertuigGegevens(mtdAlgemeen)
 		Assert.Null(lokRv.PrpVweXmlError)
-		Assert.Equal("D", lokRv.prpAntwTechGeg.prpBrandstofcode)
-		Assert.Equal(2, lokRv.prpAntwTechGeg.prpAssenCount)
-		Assert.Equal(1, lokRv.prpAntwRoetmeetCount)
 		Assert.Equal("00", lokRv.prpAntwStatuscode)
+		Assert.Equal("1234", lokRv.prpAntwTechGeg.prpMeldcode)
+		Assert.Equal(Today.AddYears(1), lokRv.prpAntwTechGeg.prpVervaldatumapk)
 	End Sub
 
 	<Fact>
-	Public Sub TviGivesTheVehicleOfTheRegister()
-		Dim lokTvi As New clsVweTviOpvragen With {.prpKenteken = "12-ABC-3", .prpMeldcode = "1234"}
+	Public Sub TviGivesWhatAReportStored()
+		mtdApkMelden("P-TVI")
+		Dim lokTvi As New clsVweTviOpvragen With {.prpKenteken = varKenteken, .prpMeldcode = "1234"}
 		lokTvi.mtdVweVoertuigGegevens(mtdAlgemeen)
 		Assert.Null(lokTvi.PrpVweXmlError)
-		Assert.Equal("~Volkswagen", lokTvi.prpAntwMerk)
-		Assert.Equal(2, lokTvi.prpAntwByzonderhedenCount)
+		Assert.Equal("~Opel", lokTvi.prpAntwMerk)
 	End Sub
 
 	<Fact>

@@ -73,16 +73,9 @@ Public Class clsRdcNsp
 				Dim lokOpslag As Dictionary(Of String, String) = mtdOpslag(mtdVerplicht(parVraag, "Kenteken"))
 				mtdVerplicht(parVraag, "Meldcode")
 				lokAntw.SetElementValue(lokNs + "Chassisnummer", mtdOf(lokOpslag, "Chassisnummer", ""))
-				lokAntw.SetElementValue(lokNs + "VoertuigsoortRDW", "P")
-				lokAntw.SetElementValue(lokNs + "Brandstofcode", "B")
-				lokAntw.SetElementValue(lokNs + "VervaldatumKeuring", mtdOf(lokOpslag, "VervaldatumKeuring", lokVandaag))
-				lokAntw.Add(New XElement(lokNs + "UitgebreideVoertuigGegevens",
-					New XElement(lokNs + "EegVoertuigCategorie", "M1"),
-					New XElement(lokNs + "Cilinders", "4"),
-					New XElement(lokNs + "MassaLeegVoertuig", "1100"),
-					New XElement(lokNs + "MassaBedrijfsklaar", "1200"),
-					New XElement(lokNs + "MaximumMassaVoertuigTechnisch", "1650")),
-					New XElement(lokNs + "ToegevoegdObject", New XElement(lokNs + "ClassificatieToegevoegdObject", "G2")))
+				If lokOpslag.ContainsKey("VervaldatumKeuring") Then lokAntw.SetElementValue(lokNs + "VervaldatumKeuring", lokOpslag("VervaldatumKeuring"))
+				' The two blocks the answer always holds; the registry knows no more of a vehicle than what requests stored.
+				lokAntw.Add(New XElement(lokNs + "UitgebreideVoertuigGegevens"), New XElement(lokNs + "ToegevoegdObject"))
 				lokMelding = "Gegevens van " & mtdWaarde(parVraag, "Kenteken")
 			Case "opvragenAPKrapport"
 				Dim lokOpslag As Dictionary(Of String, String) = mtdOpslag(mtdVerplicht(parVraag, "Kenteken"))

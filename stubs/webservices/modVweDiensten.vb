@@ -367,22 +367,9 @@ Public Module modVweDiensten
 
 #Region "Voertuigregister"
 
-	''' <summary>The vehicles this stand-in knows, each a set of named values; a request that reports a vehicle
-	''' adds to it. It starts with two test vehicles.</summary>
-	Private ReadOnly varVoertuigen As Dictionary(Of String, Dictionary(Of String, String)) = mtdVoertuigenBegin()
-
-	Private Function mtdVoertuigenBegin() As Dictionary(Of String, Dictionary(Of String, String))
-		Dim lokRegister As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
-		For Each lokRegel As String In {"kenteken=12-ABC-3|meldcode=1234|merk=Volkswagen|modeltype=Golf 1.4|soort=Personenauto|inrichting=hatchback|chassisnummer=WVWZZZ1KZ6W000001|kleur=Grijs|brandstof=Benzine|brandstofcode=B|motorcode=BCA|aantalcilinders=4|aantaldeuren=5|aantalwielen=4|aantalassen=2|wielbasis=258|cilinderinhoud=1390|vermogen=55|massaledig=1150|laadvermogen=500|maxmassa=1650|emissiecode=E4|eegvoertuigcategorie=M1|datumeerstetoelating=2006-03-15|vervaldatumapk=2027-03-15|brutobpm=4200|roetuitstoot=0|bijzonderheden=Trekhaak;Schuifdak", _
-										"kenteken=VB-123-X|meldcode=5678|merk=Ford|modeltype=Transit 2.2 TDCi|soort=Bedrijfsauto|inrichting=gesloten opbouw|chassisnummer=WF0XXXTTGXEY00002|kleur=Wit|brandstof=Diesel|brandstofcode=D|motorcode=CYR6|aantalcilinders=4|aantaldeuren=4|aantalwielen=4|aantalassen=2|wielbasis=350|cilinderinhoud=2198|vermogen=92|massaledig=2050|laadvermogen=1450|maxmassa=3500|emissiecode=E5|eegvoertuigcategorie=N1|datumeerstetoelating=2014-09-01|vervaldatumapk=2026-09-01|brutobpm=0|roetuitstoot=0,45|bijzonderheden=Laadklep"}
-			Dim lokVoertuig As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-			For Each lokPaar As String In lokRegel.Split("|"c)
-				lokVoertuig(lokPaar.Split("="c)(0)) = lokPaar.Split("="c)(1)
-			Next
-			lokRegister(lokVoertuig("kenteken")) = lokVoertuig
-		Next
-		Return lokRegister
-	End Function
+	''' <summary>The vehicles this stand-in knows, each a set of named values; it starts empty and a request that
+	''' reports a vehicle adds to it.</summary>
+	Private ReadOnly varVoertuigen As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
 
 	''' <summary>Keeps every filled value of a request's vehicle block in the register (a number 0 or the empty date
 	''' is a field the sender left unset).</summary>
