@@ -210,14 +210,14 @@ Public Class clsBupObject
   ''' </summary>
   Friend Function mtdBupDataReadBackupMapFromRegistry() As String
     'in registry "Software\FendaVel\v7\Folder\BackupBup\Folder"
-    Return clsMtdRegistry.mtdRegistryValueGet(clsMtdRegistry.enmBaseRegistryKey.encbrkCurrentUser, _
+    Return clsMtdRegistry.mtdRegistryValueGet(clsMtdRegistry.enmBaseRegistryKey.encCUR_USER, _
                                               "Software\FendaVel\v7\", _
                                               "Folder\BackupBup\", _
                                               "Folder", _
                                               Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
   End Function
   Friend Sub mtdBupDataWriteBackupMapToRegistry(ByVal parBackupMap As String)
-    clsMtdRegistry.mtdRegistryValueSet(clsMtdRegistry.enmBaseRegistryKey.encbrkCurrentUser, _
+    clsMtdRegistry.mtdRegistryValueSet(clsMtdRegistry.enmBaseRegistryKey.encCUR_USER, _
                                        "Software\FendaVel\v7\", _
                                        "Folder\BackupBup\", _
                                        "Folder", _
@@ -236,10 +236,10 @@ Public Class clsBupObject
     'Backuparray vullen, welke folders moeten worden opgenomen in de backup
     '------------------------------------------------
     Select Case varBupData.vtvBupDataFolderSelectedType
-      Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderAdmSelected
+      Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
         lvlLocalSqlBackup = False
 
-      Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderDbSelected
+      Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
         lvlLocalSqlBackup = True
         lvlFolderFileExtNameSqlTempFile = mtdBupSqlDbToSqlFile(parBupDataInternMaken)
 
@@ -250,7 +250,7 @@ Public Class clsBupObject
     If lvlFolderFileExtNameSqlTempFile = "" Then ' Zonder fouten naar een sql-file kon worden gebackupt
       'Zippen van backup-directory
       '------------------------------------------------
-      If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderDbSelected Then
+      If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
         ' For databases, the .sql dumps in the temp folder are zipped instead of the
         ' administration folders.
         lvlFrkWriteDelete = mtdBupZip(parBupDataInternMaken.vtvBupMakenFileExtNameSqlTempFile, _
@@ -282,10 +282,10 @@ Public Class clsBupObject
         ' The writer is kept in the caller's structure, because mtdBupWrite performs the actual
         ' write in a later step. Assigning it to varFrkWrite hooks up its progress events.
         parBupDataInternMaken.vtvBupMakenFrkWrite = varFrkWrite
-        If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderDbSelected Then
-          lvlFrkFileType = clsFrkSupport.enmFrkFileType.encFrkFileSql
+        If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
+          lvlFrkFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql
         Else
-          lvlFrkFileType = clsFrkSupport.enmFrkFileType.encFrkFileAdmi
+          lvlFrkFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpAccess
         End If
 
         If parBupDataInternMaken.vtvBupMakenFrkWrite.mtdFrkSrcFileInfoSet(parBupDataInternMaken.vtvBupMakenWachtwoord, _
@@ -302,7 +302,7 @@ Public Class clsBupObject
                                                                                            "FendaVel V8 Back-up")
 
           Select Case lvlFrkWriteInfo
-            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoInsufficienFreeSpace
+            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
               ' Lack of space is not an error when backups are already present in the backup
               ' folder, because that folder is reused.
               If parBupDataInternMaken.vtvBupMakenBupsInBupFolderAanwezig = True Then
@@ -316,16 +316,16 @@ Public Class clsBupObject
                 parBupDataInternMaken.vtvBupMakenBackUpFoutBericht = "- De disk in drive " & parBupDataInternMaken.vtvBupMakenDriveLetter & " bevat momenteel te weinig vrije ruimte."
               End If
             ' This range test depends on the order of enmFrkWriteInfo: every value at or above
-            ' encFrkWriteInfoFileanmeDeleted counts as a written backup. Reordering that enum
+            ' encFrkWriteInfoErrorFileFitNot counts as a written backup. Reordering that enum
             ' changes which results count as success. The insufficient-space case above is tested
             ' first, so it wins if its value also falls in this range.
-            Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoFileanmeDeleted
+            Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
               'Backup geschreven
               parPhsVerder = True
               Exit Sub
             ' This value lies below the success range. It is the end condition when the data does
             ' not fit on one CD.
-            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoEndOfNoDataCd 'Er passen niet alle gegevens op 1 CD-write. Eindeloopconditie gevonden
+            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorTrgNrOfDisks 'Er passen niet alle gegevens op 1 CD-write. Eindeloopconditie gevonden
               parBupDataInternMaken.vtvBupMakenBackUpFoutBericht = "- Het instellen van de back-up gegevens (2) is niet gelukt"
               MsgBox( _
                 "Drive " & parBupDataInternMaken.vtvBupMakenDriveLetter & " bevat onvoldoende vrije ruimte." & vbNewLine & _
@@ -388,8 +388,8 @@ Public Class clsBupObject
     lvlZipFile = varZipFile.mtdZipFiles(parZupFolderFileExtArray, _
                                         parZipWachtwoord, "", _
                                         "FendaVel V8 Back-up", _
-                                        clsZipFile.enmZipThreadControl.encZTCTerminateTrd, _
-                                        clsZipFile.enmZipOverwrite.encZOOverWriteDiskNever, _
+                                        clsZipFile.enmZipThreadControl.encZipThreadControlDyna, _
+                                        clsZipFile.enmZipOverwrite.encZipOverwriteNot, _
                                         varTempFolderManager.prpTempFolder, _
                                         ".ssy", _
                                         parZipFolderFileExtArray)
@@ -403,7 +403,7 @@ Public Class clsBupObject
       mtdBupWrite = False
     Else
       varFrkWrite = parBupDataInternMaken.vtvBupMakenFrkWrite
-      If varFrkWrite.mtdFrkTrgFileWrite() = clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoBlankDurationLong Then
+      If varFrkWrite.mtdFrkTrgFileWrite() = clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot Then
         mtdBupWrite = True
       Else
         mtdBupWrite = False
@@ -426,7 +426,7 @@ Public Class clsBupObject
 
 
     lvlApplicationExtName = clsMtdString.mtdStringCharEndWith(Application.StartupPath, "\") & "ssBackup6.exe"
-    If clsMtdFile.mtdFileExtNameCheck(lvlApplicationExtName) <> clsMtdFile.enmFileExtName.encBestand Then
+    If clsMtdFile.mtdFileExtNameCheck(lvlApplicationExtName) <> clsMtdFile.enmFileExtName.encFileExtNameExists Then
       MsgBox("Deze back-up, die met FendaVel versie 6 gemaakt is, kan niet terug gezet worden omdat het " & vbNewLine & _
              "programma ssBackup6.exe niet in de map " & clsMtdString.mtdStringCharEndWith(Application.StartupPath, "\") & " staat.", _
              MsgBoxStyle.Information, _
@@ -443,7 +443,7 @@ Public Class clsBupObject
   End Sub
 
   Public Function mtdBupTerugzettenVanBronNaarTempFile(ByRef parBupDataInternTerugZetten As vtpBupDataInternTerugZetten, ByVal parMsgBoxTitle As String) As Boolean
-    Dim lvlFrkReadResult As clsFrkRead.enmFrkReadInfo
+    Dim lvlFrkReadResult As clsFrkRead.enmFrkReadResult
 
     ' varFrkRead is WithEvents, so read progress from this reader is forwarded through
     ' evtFrkReadProgress.
@@ -458,15 +458,15 @@ Public Class clsBupObject
     'Write file terugzetten van bron naar doel
     lvlFrkReadResult = varFrkRead.mtdFrkSrcFileRead(varTempFolderManager.prpTempFolder, _
                                                     parBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray, _
-                                                    clsFrkRead.enmFrkTrgFileExtUsage.encFrkTrgFileExtSelected, _
+                                                    clsFrkRead.enmFrkTrgFileExtUsage.encFrkTrgFileExtIgnore, _
                                                     parMsgBoxTitle, _
                                                     parBupDataInternTerugZetten.vtvBupTerugzettenZipFolderFileExtArray, _
                                                     Nothing)
 
-    ' This depends on the order of enmFrkReadInfo: every result below
-    ' encFrkReadInfoEndOfReadMultipleOk is a failure. Partly written zip files in the temp folder
+    ' This depends on the order of enmFrkReadResult: every result at or below
+    ' encFrkReadResultErrorNoData (all negative) is a failure. Partly written zip files in the temp folder
     ' are removed, and the caller gets False.
-    If lvlFrkReadResult < clsFrkRead.enmFrkReadInfo.encFrkReadInfoEndOfReadMultipleOk Then
+    If lvlFrkReadResult <= clsFrkRead.enmFrkReadResult.encFrkReadResultErrorNoData Then
       'Fout tijdens schrijven
       'Admibestanden (geheel of gedeeltelijk) verwijderen. (sql-backup erbij)
       clsMtdFile.mtdFileDelete(parBupDataInternTerugZetten.vtvBupTerugzettenZipFolderFileExtArray)
@@ -490,22 +490,22 @@ Public Class clsBupObject
 
     With parBupDataInternTerugZetten
       Select Case parFolderSelectedType
-        Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderAdmSelected
+        Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
           lvlUnZipResult = varZipFile.mtdZupFiles(.vtvBupTerugzettenZipFolderFileExtArray, _
                                                   .vtvBupTerugzettenWachtwoord, _
                                                   "FendaVel V8 Back-up", _
-                                                  clsZipFile.enmZipThreadControl.encZTCTerminateTrd, _
-                                                  clsZipFile.enmZipOverwrite.encZOOverWriteDiskIfNewer, _
+                                                  clsZipFile.enmZipThreadControl.encZipThreadControlDyna, _
+                                                  clsZipFile.enmZipOverwrite.encZipOverwriteSilent, _
                                                   .vtvBupTerugzettenDoelFolderName, _
                                                   Nothing, _
                                                   ".mdb", _
                                                   lvlZupFolderFileExtArray)
-        Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderDbSelected
+        Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
           lvlUnZipResult = varZipFile.mtdZupFiles(.vtvBupTerugzettenZipFolderFileExtArray, _
                                                   .vtvBupTerugzettenWachtwoord, _
                                                   "FendaVel V8 Back-up", _
-                                                  clsZipFile.enmZipThreadControl.encZTCTerminateTrd, _
-                                                  clsZipFile.enmZipOverwrite.encZOOverWriteDiskIfNewer, _
+                                                  clsZipFile.enmZipThreadControl.encZipThreadControlDyna, _
+                                                  clsZipFile.enmZipOverwrite.encZipOverwriteSilent, _
                                                   varTempFolderManager.prpTempFolder, _
                                                   Nothing, _
                                                   ".sql", _
@@ -602,7 +602,7 @@ Public Class clsBupObject
       'Registry ?
       '-----------
       If parDlgClsData.vtvDlgClsDataFolderRegistry <> "" Then
-        parDlgClsData.vtvDlgClsDataFolderName = clsMtdRegistry.mtdRegistryValueGet(clsMtdRegistry.enmBaseRegistryKey.encbrkCurrentUser, _
+        parDlgClsData.vtvDlgClsDataFolderName = clsMtdRegistry.mtdRegistryValueGet(clsMtdRegistry.enmBaseRegistryKey.encCUR_USER, _
                                                                                    "Software\FendaVel\v7\", _
                                                                                    parDlgClsData.vtvDlgClsDataFolderRegistry, _
                                                                                    "Folder", _

@@ -354,7 +354,7 @@ Public Class frmBackup
                 ' First visit: the selection is built from the caller's folder and administration
                 ' name.
                 Dim varArray() As String = New String(0) {}
-                If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolder Then
+                If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder Then
 
                     ' The drive backslash is only doubled when the folder does not already contain
                     ' ":\\"; otherwise a second Replace would give ":\\\". In that case element 0
@@ -440,7 +440,7 @@ Public Class frmBackup
 
                 ' For a network folder the stored folder is passed through mtdStringCharEndRemove
                 ' with "\"; other folder types are stored as selected.
-                Case usrTvwFolder.enmTvwFolderSelectedType.encTvwNetwerkFolder
+                Case usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
                     varBupData.vtvBupDataFolderAdmi = clsMtdString.mtdStringCharEndRemove(varBupDataInternMaken.vtvBupMakenBronFolder, "\")
                 Case Else
                     varBupData.vtvBupDataFolderAdmi = varBupDataInternMaken.vtvBupMakenBronFolder
@@ -495,7 +495,7 @@ Public Class frmBackup
         '***********************************************************************
         ' Maak instantie van de USR en laat het op het juiste plaatsje zien.
         '***********************************************************************
-        varUsrBupF2SelecteerDoelMap = New usrBupSelecteerDoelMap(varBupDataInternMaken.vtvBupMakenDoelFolder, usrBupF0MakenOfTerugZetten.enmBupKeuzeBackup.encBupKeuzeBackupMaken, clsFrkSupport.enmFrkFileType.encFrkFileMicrosoftAccess)
+        varUsrBupF2SelecteerDoelMap = New usrBupSelecteerDoelMap(varBupDataInternMaken.vtvBupMakenDoelFolder, usrBupF0MakenOfTerugZetten.enmBupKeuzeBackup.encBupKeuzeBackupMaken, clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpAccess)
 
         varUsrBupF2SelecteerDoelMap.prpBupMakenNaamBackupSet = _
                 varBupDataInternMaken.vtvBupMakenBackupName
@@ -587,7 +587,7 @@ Public Class frmBackup
             varBupObject.mtdBupDataWriteBackupMapToRegistry(varBupDataInternMaken.vtvBupMakenDoelFolder)
             varBupDataInternMaken.vtvBupMakenWachtwoord = .prpWachtWoord
             clsMtdDrive.mtdDriveInfoGet(varBupDataInternMaken.vtvBupMakenDoelFolder, varBupDataInternMaken.vtvBupMakenDriveLetter, _
-                                        clsMtdDrive.enmDriveType.encDriveUnknown, False, False, 0L, 0L)
+                                        clsMtdDrive.enmDriveType.encDriveTypeUnknownType, False, False, 0L, 0L)
             .Parent = Nothing
         End With ' Einde set parameters
 
@@ -660,7 +660,7 @@ Public Class frmBackup
                 .prpBronNaamSet = Me.varBupDataInternMaken.vtvBupMakenAdministratieNaam
             End If
 
-            .prpBeschrijvingSet = "Set gemaakt op " & clsMtdString.mtdStringDateTime(Now(), clsMtdString.enmDateTimeFormat.eenDatum) & _
+            .prpBeschrijvingSet = "Set gemaakt op " & clsMtdString.mtdStringDateTime(Now(), clsMtdString.enmDateTimeFormat.encDateTimeFormatDMY) & _
                                   " om " & Hour(Now()) & ":" & Minute(Now())
             ' The content line shows the number of selected administrations, for example "3".
             .prpInhoudSet = Me.varBupDataInternMaken.vtvBupMakenFolderFileExtNameAdmiesToZip.Length.ToString
@@ -679,7 +679,7 @@ Public Class frmBackup
         '***********************************************************************
         ' Voltooien button  
         '***********************************************************************
-        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVoltooien
+        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien
     End Sub
 
 #End Region
@@ -1069,7 +1069,7 @@ Public Class frmBackup
         Me.prpBtnVorigeVisibleSet = False
         Me.prpBtnVoltooienVisibleSet = True
         Me.prpBtnVoltooienTextSet = "&Sluiten"
-        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVoltooien
+        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien
         Me.AcceptButton = btnVolgende
         Me.CancelButton = btnAnnuleren
 
@@ -1123,7 +1123,7 @@ Public Class frmBackup
                 .prpBronNaamSet = Me.varBupDataInternMaken.vtvBupMakenAdministratieNaam
             End If
 
-            .prpBeschrijvingSet = "Set gemaakt op " & clsMtdString.mtdStringDateTime(Now(), clsMtdString.enmDateTimeFormat.eenDatum) & _
+            .prpBeschrijvingSet = "Set gemaakt op " & clsMtdString.mtdStringDateTime(Now(), clsMtdString.enmDateTimeFormat.encDateTimeFormatDMY) & _
                                   " om " & Hour(Now()) & ":" & Minute(Now())
             .prpInhoudSet = Me.varBupDataInternMaken.vtvBupMakenFolderFileExtNameAdmiesToZip.Length.ToString
             .prpDoelNaamSet = Me.varBupDataInternMaken.vtvBupMakenBackupName
@@ -1307,15 +1307,15 @@ Public Class frmBackup
                         varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.mtdFrkTrgFileInfoSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord)
 
                         'Ontwikkeling 2-12-2007 Actie 89379 vanwege wijzingen. waarbij sql-server versie 6 en 7 back-ups voor administraties afgewezen moeten worden.
-                        If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileMicrosoftSQLServer Then
+                        If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
                             Dim varClsMbDbUtils As DorbeRel.ssDbToegang1000.clsDbUtils = New DorbeRel.ssDbToegang1000.clsDbUtilsClass
                             ' Reloads the SQL Server login settings from the registry for the
                             ' server name already held in vtvBupDbLoginSettings, before the SQL
                             ' branch names the administration.
                             varBupData.vtvBupDbLoginSettings.mtdDbSQLLoginSettingsFromRegistryReadNET(varBupData.vtvBupDbLoginSettings.prpDbtSQLServerNameGet)
-                            varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkSupport.enmFrkSystemType.encBak).prpFrkFileExtNameGet) & ".sql"
+                            varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkRead.enmFrkFile.encFrkFileBronZipDb).prpFrkFileExtNameGet) & ".sql"
                         Else
-                            varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkSupport.enmFrkSystemType.encBak).prpFrkFileExtNameGet) & ".mdb"
+                            varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkRead.enmFrkFile.encFrkFileBronZipDb).prpFrkFileExtNameGet) & ".mdb"
                         End If
 
                         varPhsDiagram.mtdPhsOver("BupReadBronSelectToBupReadDoelSelect")
@@ -1365,10 +1365,10 @@ Public Class frmBackup
 
         ' Records the folder type from the source file type, which mtdPhsBupReadBronAdminsBegin
         ' uses on a revisit to pick ".sql" or ".mdb".
-        If varUsrBupF10SelecteerBronBestand.prpSrcFileTypeGet = clsFrkSupport.enmFrkFileType.encFrkFileMicrosoftSQLServer Then
-            varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwNetwerkFolder
+        If varUsrBupF10SelecteerBronBestand.prpSrcFileTypeGet = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
+            varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
         Else
-            varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolder
+            varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
         End If
 
         '***********************************************************************
@@ -1410,7 +1410,7 @@ Public Class frmBackup
 
         ' If the file cannot be read, the user starts at backup selection instead, and nothing
         ' below is filled.
-        If varResult <> clsFrkRead.enmFrkFileResult.encFrkFileOk Then
+        If varResult <> clsFrkRead.enmFrkFileResult.encFrkFileResultOk Then
             varPhsDiagram.mtdPhsFaseInitial("BupReadBronSelect")
             Exit Sub
         End If
@@ -1433,14 +1433,14 @@ Public Class frmBackup
             varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead = New clsFrkRead
             varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.mtdFrkTrgFileInfoSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord)
 
-            If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileMicrosoftSQLServer Then
+            If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
                 ' For SQL Server the folder type is set to network folder.
                 ' mtdPhsBupReadBronAdminsBegin and the unzip step read this type.
-                varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwNetwerkFolder
-                varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkSupport.enmFrkSystemType.encBak).prpFrkFileExtNameGet) & ".sql"
+                varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
+                varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkRead.enmFrkFile.encFrkFileBronZipDb).prpFrkFileExtNameGet) & ".sql"
             Else
-                varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolder
-                varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkSupport.enmFrkSystemType.encBak).prpFrkFileExtNameGet) & ".mdb"
+                varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
+                varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray(0) = System.IO.Path.GetFileNameWithoutExtension(varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.prpFrkFileGet(clsFrkRead.enmFrkFile.encFrkFileBronZipDb).prpFrkFileExtNameGet) & ".mdb"
 
                 varArray = New String(0) {}
                 varArray(0) = Replace(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, ":\", ":\\")
@@ -1525,7 +1525,7 @@ Public Class frmBackup
                 '[AANPASSING] Sql-server versie 6 geen admi selectie.
                 '[AANPASSING] Ophalen van de admins van een backup bestand gaat verschillend is er een file gegeven of directory.   
 
-                If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileMicrosoftSQLServer Then
+                If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
                     varUsrBupF11AdminsInBackupSelect.LvwFrkAdmisSelect.mtdLvwFrkDataSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord, ".sql")
                 Else
                     varUsrBupF11AdminsInBackupSelect.LvwFrkAdmisSelect.mtdLvwFrkDataSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord, ".mdb")
@@ -1537,7 +1537,7 @@ Public Class frmBackup
 
             Else
                 varUsrBupF11AdminsInBackupSelect.LvwFrkAdmisSelect.Sorting = varBupDataInternTerugZetten.vtvBupTerugzettenBronSortOrder
-                If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwNetwerkFolder Then
+                If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
                     varUsrBupF11AdminsInBackupSelect.LvwFrkAdmisSelect.mtdLvwFrkDataSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord, ".sql")
                 Else
                     varUsrBupF11AdminsInBackupSelect.LvwFrkAdmisSelect.mtdLvwFrkDataSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord, ".mdb")
@@ -1562,9 +1562,9 @@ Public Class frmBackup
 
                 ' The focus goes to Volgende when the phase is entered moving forward, and to
                 ' Vorige otherwise.
-                Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVolgende
+                Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende
             Else
-                Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVorige
+                Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVorige
             End If
 
             '***********************************************************************
@@ -1704,7 +1704,7 @@ Public Class frmBackup
         If varUsrBupF12SelecteerDoelMap.prpDoelLoginSettingsGet IsNot Nothing Then
             ' Only Access targets are checked. The folder must already exist and must not carry
             ' the ReadOnly attribute.
-            If varUsrBupF12SelecteerDoelMap.prpDoelLoginSettingsGet.prpDbTypeGet = DorbeRel.quavoRix.enmDbType.encDbtAccess Then
+            If varUsrBupF12SelecteerDoelMap.prpDoelLoginSettingsGet.prpDbTypeGet = DorbeRel.quavoRix.enmDbType.encDbTypeJET Then
                 ' Is het pad aanwezig
                 If Not System.IO.Directory.Exists(varUsrBupF12SelecteerDoelMap.prpDoelFolderNameGet) Then
                     MsgBox("Het terugzetten van MDB back-ups kan alleen naar een bestaande folder.", MsgBoxStyle.Information, "FendaVel")
@@ -1746,7 +1746,7 @@ Public Class frmBackup
 
         ' Driveletter selecteren (Letter van c.q. A t/m Z).
         clsMtdDrive.mtdDriveInfoGet(Me.varBupDataInternTerugZetten.vtvBupTerugzettenDoelFolderName, Me.varBupDataInternTerugZetten.vtvBupTerugzettenDoelDriveLetter, _
-                                    clsMtdDrive.enmDriveType.encDriveUnknown, False, False, 0L, 0L)
+                                    clsMtdDrive.enmDriveType.encDriveTypeUnknownType, False, False, 0L, 0L)
 
         With varUsrBupF12SelecteerDoelMap
 
@@ -1863,7 +1863,7 @@ Public Class frmBackup
         '***********************************************************************
         ' Voltooien button  
         '***********************************************************************
-        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVoltooien
+        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien
 
     End Sub
     Private Sub mtdBupReadOverzichtEnVoltooienToBupReadDoelAction( _
@@ -2095,7 +2095,7 @@ Public Class frmBackup
 
         Me.prpBtnVoltooienTextSet = "&Sluiten"
 
-        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVoltooien
+        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien
 
         Me.AcceptButton = btnVolgende
         Me.CancelButton = btnAnnuleren
@@ -2158,7 +2158,7 @@ Public Class frmBackup
                 .prpDoelNaamSet = Replace(Me.varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, ":\\", ":\")
 
                 'Opmaken van de op te slaan titel grid
-                .prpBeschrijvingSet = "Teruggezet op " & clsMtdString.mtdStringDateTime(Now(), clsMtdString.enmDateTimeFormat.eenDatum) & _
+                .prpBeschrijvingSet = "Teruggezet op " & clsMtdString.mtdStringDateTime(Now(), clsMtdString.enmDateTimeFormat.encDateTimeFormatDMY) & _
                                       " om " & Hour(Now()) & ":" & Minute(Now())
                 If Me.varBupDataInternTerugZetten.vtvBupTerugzettenBupBevat1Admi Then
                     .prpInhoudSet = "1 Administratie"
@@ -2478,16 +2478,16 @@ Public Class frmBackup
         With Me
             Select Case parBupButton
 
-                Case Is = frmCtrWizard.enmCtrWizardButton.encAnnuleren
+                Case Is = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonAnnuleren
                     .prpbtnAnnulerenEnableSet = parEnable
-                Case Is = frmCtrWizard.enmCtrWizardButton.encVolgende
+                Case Is = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende
                     .prpbtnVolgendeEnableSet = parEnable
                     ' Als er niet naar volgende fase gegaan kan worden 
                     ' Dan wordt er dus voltooid bedoeld.
-                Case Is = frmCtrWizard.enmCtrWizardButton.encVoltooien
+                Case Is = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien
                     .prpBtnVoltooienEnableSet = parEnable
-                    .prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVoltooien
-                Case Is = frmCtrWizard.enmCtrWizardButton.encVorige
+                    .prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVoltooien
+                Case Is = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVorige
                     .prpbtnVorigeEnableSet = parEnable
 
             End Select
@@ -2501,7 +2501,7 @@ Public Class frmBackup
     Private Sub varUsrBupF1SelecteerBronBestand_evtSetFocusBtnVolgende() _
                     Handles varUsrBupF1SelecteerBronBestand.evtSetFocusBtnVolgende
 
-        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encVolgende
+        Me.prpBtnFocusSet = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende
 
     End Sub
 #End Region
@@ -2513,7 +2513,7 @@ Public Class frmBackup
                                                             ByVal parBupButton As frmCtrWizard.enmCtrWizardButton) Handles varUsrBupF10SelecteerBronBestand.evtButtonEnable
 
         ' Only the Volgende button is handled; other buttons in this event are ignored.
-        If parBupButton = frmCtrWizard.enmCtrWizardButton.encVolgende Then Me.prpbtnVolgendeEnableSet = parEnable
+        If parBupButton = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende Then Me.prpbtnVolgendeEnableSet = parEnable
 
     End Sub
     Private Sub varUsrBupF10SelecteerBronBestand_evtButtonVolgendeDisable( _
@@ -2529,7 +2529,7 @@ Public Class frmBackup
                                                             ByVal parEnable As Boolean, _
                                                             ByVal parBupButton As frmCtrWizard.enmCtrWizardButton) Handles varUsrBupF11AdminsInBackupSelect.evtButtonEnable
 
-        If parBupButton = frmCtrWizard.enmCtrWizardButton.encVolgende Then Me.prpbtnVolgendeEnableSet = parEnable
+        If parBupButton = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende Then Me.prpbtnVolgendeEnableSet = parEnable
 
     End Sub
 

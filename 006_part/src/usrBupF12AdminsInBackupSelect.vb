@@ -19,13 +19,13 @@ Public Class usrBupF12AdminsInBackupSelect
         ' Old count 0 plus a check gives 1 and enables Volgende; old count 1 minus an uncheck
         ' gives 0 and disables it.
         If LvwFrkAdmisSelect.CheckedItems.Count = 0 And e.NewValue = CheckState.Checked Then
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encWizardButtonVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf LvwFrkAdmisSelect.CheckedItems.Count = 1 And e.NewValue = CheckState.Unchecked Then
-            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encWizardButtonVolgende)
+            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf LvwFrkAdmisSelect.CheckedItems.Count = 1 And e.NewValue = CheckState.Checked Then
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encWizardButtonVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf LvwFrkAdmisSelect.CheckedItems.Count > 1 Then
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encWizardButtonVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         End If
 
     End Sub

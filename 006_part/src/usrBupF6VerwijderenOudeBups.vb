@@ -64,7 +64,7 @@ Public Class usrBupF6VerwijderenOudeBups
             varFrkWriteResult = varFrkWrite.mtdFrkTrgFileInfoSet(LvwBupDel.prpLvwFileSelectedArrayGet)
 
             'button bijwerken
-            RaiseEvent evtButtonEnable(varFrkWriteResult >= clsFrkWrite.enmFrkWriteInfo.clsOk, frmCtrWizard.enmCtrWizardButton.clsNext)
+            RaiseEvent evtButtonEnable(varFrkWriteResult > clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         End If
 
         LvwBupDel.Focus()

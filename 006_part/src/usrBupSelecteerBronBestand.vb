@@ -74,16 +74,16 @@ Public Class usrBupSelecteerBronBestand
         varBronFolder = parBackupBronFolder
         edtWachtwoord.Visible = False
         lblWachtwoord.Visible = False
-        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+        RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
         With LvwDataSelect
             ' Making a backup allows several items: .mdb files of a folder or the databases of a
             ' SQL server. Restore allows one .ssb, .mdb or .sbk file.
             If parBackupMakenOfTerug = usrBupF0MakenOfTerugZetten.enmBupKeuzeBackup.encBupKeuzeBackupMaken Then
                 LvwDataSelect.MultiSelect = True
-                If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.vntFolderIsSelected Then
+                If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder Then
                     'Is het een folder dan alleen de database(s) in de folder zoals gezien in de explorer weergeven
-                    .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.mdb", usrLvwFile.enmLvwFileAttHide.vntAttAll)
+                    .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.mdb", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideNone)
                 Else
                     ' Een SQL-server is geselecteerd en daarvan alle databases weergeven.
                     .mtdLvwSqlDatabaseDataSet(varBupData.vtvBupDataFolderAdmi, varBupData.vtvBupDbLoginSettings)
@@ -91,7 +91,7 @@ Public Class usrBupSelecteerBronBestand
             Else
                 'Alleen een te backuppen en terug te zetten bestand mag geselecteerd worden.
                 LvwDataSelect.MultiSelect = False
-                .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssb;*.mdb;*.sbk", usrLvwFile.enmLvwFileAttHide.vntAttAll)
+                .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssb;*.mdb;*.sbk", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideNone)
             End If
         End With
 
@@ -100,7 +100,7 @@ Public Class usrBupSelecteerBronBestand
                 btnAllesSelecteren.Visible = True
                 btnNietsSelecteren.Visible = True
                 btnSQLservers.Visible = True
-                .mtdTvwFolderDataSet(varBupData.vtvBupDataSqlSupport, usrTvwFolder.enmTvwFolderAttHide.vntAttAll, usrTvwFolder.enmTvwSqlSupportAttach.vntSupportUpdate, varBupData.vtvBupDbLoginSettings)
+                .mtdTvwFolderDataSet(varBupData.vtvBupDataSqlSupport, usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideNone, usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttach, varBupData.vtvBupDbLoginSettings)
             Else
                 btnAllesSelecteren.Visible = False
                 btnNietsSelecteren.Visible = False
@@ -109,7 +109,7 @@ Public Class usrBupSelecteerBronBestand
                 LvwDataSelect.Height = tvwFolderSelect.Height
                 btnSQLservers.Visible = False
                 ' When restoring, the tree offers no SQL servers.
-                .mtdTvwFolderDataSet(usrTvwFolder.enmTvwSqlSupport.vntSupportNone, usrTvwFolder.enmTvwFolderAttHide.vntAttAll, usrTvwFolder.enmTvwSqlSupportAttach.vntSupportToolTip, varBupData.vtvBupDbLoginSettings)
+                .mtdTvwFolderDataSet(usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot, usrTvwFolder.enmTvwFolderAttHide.encTvwFolderAttHideNone, usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttachNot, varBupData.vtvBupDbLoginSettings)
             End If
         End With
 
@@ -118,7 +118,7 @@ Public Class usrBupSelecteerBronBestand
     Private Sub usrBupSelecteerBronBestand_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If varKeuzeBackup = usrBupF0MakenOfTerugZetten.enmBupKeuzeBackup.encBupKeuzeBackupMaken Then
             ' Voor de database backupspecificaties bij SQL serverselectie alle SQL-servers zichtbaar maken op het netwerk
-            If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.vntSqlServerIsSelected Then
+            If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Then
                 tvwFolderSelect.mtdTvwExpandSqlServers()
             Else
                 tvwFolderSelect.mtdTvwExpand(varBronFolder)
@@ -149,7 +149,7 @@ Public Class usrBupSelecteerBronBestand
 
     Private Sub tvwFolderSelect_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvwFolderSelect.AfterSelect
         ' The type read here is the one stored by the evtTvwFolderSelected handler.
-        If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.vntFolderIsSelected Then
+        If varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder Then
             Dim tmpFolderName As String
             If TypeOf e.Node.Tag Is System.IO.DirectoryInfo Then
                 tmpFolderName = CType(e.Node.Tag, System.IO.DirectoryInfo).FullName
@@ -163,13 +163,13 @@ Public Class usrBupSelecteerBronBestand
             LvwDataSelect.mtdLvwFileDataSet(tmpFolderName, LvwDataSelect.prpLvwFileExtShowGet)
             mtdBupDataUpdate()
 
-        ElseIf varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.vntSqlServerIsSelected Or varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.vntSqlServerAdminIsSelected Then
+        ElseIf varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer Or varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlFolder Then
             ' Login settings are loaded first because the database list is filled using
             ' varBupData.vtvBupDbLoginSettings.
             mtdLoginDbSettingsLoad(e.Node.Text)
             LvwDataSelect.mtdLvwSqlDatabaseDataSet(e.Node.Text, varBupData.vtvBupDbLoginSettings)
             mtdBupDataUpdate()
-        ElseIf varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.vntComputerIsSelected Then
+        ElseIf varBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeNone Then
             ' A computer node empties the list.
             Call LvwDataSelect.mtdLvwFileDataSet("", "")
             mtdBupDataUpdate()
@@ -222,8 +222,8 @@ Public Class usrBupSelecteerBronBestand
 
         If tmpBupFile = "" Then
             lblSelectieMelding.Text = ""
-            lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.vntLblVault)
-            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
+            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf mtdLvwCheckedItemStringFind(Me.LvwDataSelect, "- teruggezet") Then
             lblSelectieMelding.Text = "De naam van een van de geselecteerde administratie(s) bevat de term 'teruggezet'."
             ' The F2 rename hint is left out when the parent of the selected node has text ending
@@ -231,15 +231,15 @@ Public Class usrBupSelecteerBronBestand
             If Not CType(tvwFolderSelect.SelectedNode, TreeNode).Parent.Text.EndsWith("<SQL-servers>") Then
                 lblSelectieMelding.Text &= conNaamWijzigenText
             End If
-            lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.vntLblWarning)
-            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusTip)
+            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
         Else
             ' Hidden while the selection is valid; 341 shows it again on the next call.
             lblSelectieMelding.Visible = False
-            lblSelectieMelding.Text = tmpBupFile & " " & clsMtdString.mtdStringDateTime(Now, clsMtdString.enmDateTimeFormat.vntDateTimeBackupFile) & " Bestand 1 van 1 .ssb"
-            lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.vntLblVault)
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            lblSelectieMelding.Text = tmpBupFile & " " & clsMtdString.mtdStringDateTime(Now, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMDHMSEnkPnt) & " Bestand 1 van 1 .ssb"
+            lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusNone)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         End If
 
     End Sub
@@ -314,16 +314,16 @@ Public Class usrBupSelecteerBronBestand
         ' Knop Volgende verstelbaar (Enable) maken.
         If LvwDataSelect.CheckedItems.Count = 0 And e.NewValue = CheckState.Checked Then
             ' Als geen enkele checkbox een vinkje heeft en er wordt een vinkje geplaatst.
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf LvwDataSelect.CheckedItems.Count = 1 And e.NewValue = CheckState.Unchecked Then
             ' Een laatste enkele vinkje wordt verwijderd
-            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf LvwDataSelect.CheckedItems.Count = 1 And e.NewValue = CheckState.Checked Then
             ' De tweede enkele vinkje wordt toegevoegd.
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         ElseIf LvwDataSelect.CheckedItems.Count > 1 Then
             ' Als er meer dan 2 zijn angevinkt en er wordt nog een andere gewijzigd
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
         End If
 
         ' mtdBupDataUpdate raises evtButtonEnable again in every branch, and for a restore
@@ -383,7 +383,7 @@ Public Class usrBupSelecteerBronBestand
             varBupAdmFile = True
             ' Geselecteerd bronbestand is een administratie
             lblSelectieMelding.Text = "Het terug te zetten bestand is een administratie."
-            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
         ElseIf System.IO.Path.GetExtension(tempFileName).ToLower = ".sbk" Then
             ' Geselecteerd bronbestand is een versie 6 backup dus zeer eenvoudig terug te zetten
@@ -398,7 +398,7 @@ Public Class usrBupSelecteerBronBestand
             Select Case frkSrcFileInfo.mtdFrkSrcFileInfoRead(tempFileName, varWachtWoord, varSrcFileType _
                , tmpNewBupDataID, varTrgNrOfFiles, Nothing, tmpNewBupDataFrkOptions)
 
-                Case clsFrkRead.enmFrkFileResult.vntFrkCryptoVaultWrongKey
+                Case clsFrkRead.enmFrkFileResult.encFrkFileResultErrorWrongPassword
                     ' Wachtwoord ingeven aangezien de backupspecificatie versleuteld aftastbaar is.
                     edtWachtwoord.Visible = True
                     lblWachtwoord.Visible = True
@@ -410,24 +410,24 @@ Public Class usrBupSelecteerBronBestand
                         edtWachtwoord.Focus()
                     End If
 
-                Case clsFrkRead.enmFrkFileResult.vntFrkCryptoResultOK
+                Case clsFrkRead.enmFrkFileResult.encFrkFileResultOk
                     Select Case varSrcFileType
-                        Case clsFrkSupport.enmFrkFileType.vntFrkFileAdm
-                            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+                        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpAccess
+                            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
-                        Case clsFrkSupport.enmFrkFileType.vntFrkFileAdmiBup
+                        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpAccess
                             ' A backup of administrations can only be restored with SQL database
                             ' support.
-                            If varBupData.vtvBupDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.vntSupportSqlDatabases Then
-                                RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+                            If varBupData.vtvBupDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport Then
+                                RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
                             Else
-                                RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+                                RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
                                 lblSelectieMelding.Text = "Deze back-up kan niet terug gezet worden omdat u geen SQL ondersteuning hebt. "
-                                lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.vntLblWarning)
+                                lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusTip)
                             End If
 
-                        Case clsFrkSupport.enmFrkFileType.vntFrkFileSsb
-                            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encBupVolgende)
+                        Case clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql
+                            RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
                     End Select
             End Select
         End If

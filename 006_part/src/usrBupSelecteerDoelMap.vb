@@ -43,15 +43,15 @@ Public Class usrBupSelecteerDoelMap
 
             VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataFolderDefaultInitial = ""
             VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataFolderName = parDoelFolderNaam
-            VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNone
-            VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupportAttach = usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttachNone
+            VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
+            VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupportAttach = usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttachNot
 
             Me.usrDlgFolder.prpDlgUsrDataSet = VertUsrData
         Else
             Dim VertUsrData As usrDlgFolder.vtpDlgUsrData
             VertUsrData = Me.usrDlgFolder.prpDlgUsrDataGet
 
-            If parBupReadSourceFileType = clsFrkSupport.enmFrkFileType.encFileSqlServer Then
+            If parBupReadSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
                 Me.usrDlgFolder.Visible = False
                 varSqlServerTerugZetStand = True
                 Call mtdFillLocalServerList()
@@ -62,8 +62,8 @@ Public Class usrBupSelecteerDoelMap
             Else
                 UsrLocalServerList.Visible = False
                 Me.usrDlgFolder.Visible = True
-                VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNone
-                VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupportAttach = usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttachNone
+                VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
+                VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataSqlSupportAttach = usrTvwFolder.enmTvwSqlSupportAttach.encTvwSqlSupportAttachNot
                 ' For other restores the picker starts at the JET folder of the stored settings.
                 parDoelFolderNaam = varBupData.vtvBupDbLoginSettings.prpJETFolderGet()
             End If
@@ -73,9 +73,9 @@ Public Class usrBupSelecteerDoelMap
             VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataFolderDefaultInitial = ""
             VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgDbLoginSettings = varBupData.vtvBupDbLoginSettings
             varSQLLoginSettings = varBupData.vtvBupDbLoginSettings
-            If parBupReadSourceFileType = clsFrkSupport.enmFrkFileType.encFileSqlServer Then
+            If parBupReadSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
                 ' A SQL Server restore always uses the native SQL type.
-                CType(VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgDbLoginSettings, clsDbLoginSettings).prpDbTypeSet() = enmDbType.encDbTypeSqlNative
+                CType(VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgDbLoginSettings, clsDbLoginSettings).prpDbTypeSet() = enmDbType.encDbTypeSQL
             End If
             VertUsrData.vtvDlgUsrDataDlgClsData.vtvDlgClsDataFolderName = parDoelFolderNaam
 
@@ -266,7 +266,7 @@ Public Class usrBupSelecteerDoelMap
 
         ' The settings are rebuilt when they are missing, have no type, or belong to another
         ' server. The name comparison is case-sensitive, so both sides are lower-cased.
-        If varBupData.vtvBupDbLoginSettings Is Nothing OrElse varBupData.vtvBupDbLoginSettings.prpDbTypeGet() = enmDbType.encDbTypeNone OrElse _
+        If varBupData.vtvBupDbLoginSettings Is Nothing OrElse varBupData.vtvBupDbLoginSettings.prpDbTypeGet() = enmDbType.encDbTypeJET OrElse _
                 varBupData.vtvBupDbLoginSettings.prpDbtSQLServerNameGet <> parServerName Then
             Dim valLoginSettings As clsDbLoginSettings
             valLoginSettings = New clsDbLoginSettings
