@@ -159,6 +159,7 @@ Public Class clsBupObject
         'Indien er echter fouten optreden dan de variabele varBupData pas later (bij het maken van een backup) controleren.
         .mtdBupDataOvernemen()
         .prpBupObjectSet = Me
+        varBupDataExtra.vtvBupDataExtraResult = enmBupResult.encBupResultCancelled
         .ShowDialog()
       End With
     End If

@@ -24,7 +24,7 @@ Public Class frmBackup
     Private WithEvents varUsrBupF3WachtwoordInstellen As usrBupF3WachtwoordInstellen
     Private varUsrBupF4Overzicht As usrBupOverzicht
     Private varUsrBupF5En6En7StatusBackup As usrBupStatus
-    Private varUsrBupF6VerwijderenOudeBups As usrBupF6VerwijderenOudeBups
+    Private WithEvents varUsrBupF6VerwijderenOudeBups As usrBupF6VerwijderenOudeBups
     Private varUsrBupResultaat As usrBupResultaat
     Private WithEvents varUsrBupF10SelecteerBronBestand As usrBupSelecteerBronBestand
     Private WithEvents varUsrBupF11AdminsInBackupSelect As usrBupF12AdminsInBackupSelect
@@ -586,6 +586,7 @@ Public Class frmBackup
             varBupDataInternMaken.vtvBupMakenDoelFolder = .prpDoelFolderNameGet
             varBupObject.mtdBupDataWriteBackupMapToRegistry(varBupDataInternMaken.vtvBupMakenDoelFolder)
             varBupDataInternMaken.vtvBupMakenWachtwoord = .prpWachtWoord
+            varBupDataInternMaken.vtvBupMakenBupsInBupFolderAanwezig = System.IO.Directory.Exists(varBupDataInternMaken.vtvBupMakenDoelFolder) AndAlso System.IO.Directory.GetFiles(varBupDataInternMaken.vtvBupMakenDoelFolder, conBupExtBupFileAll).Length > 0
             clsMtdDrive.mtdDriveInfoGet(varBupDataInternMaken.vtvBupMakenDoelFolder, varBupDataInternMaken.vtvBupMakenDriveLetter, _
                                         clsMtdDrive.enmDriveType.encDriveTypeUnknownType, False, False, 0L, 0L)
             .Parent = Nothing
@@ -1050,6 +1051,8 @@ Public Class frmBackup
 #Region "Resultaat backup begin"
 
     Private Sub mtdPhsBupWriteResultaatBegin()
+        varBupDataExtra.vtvBupDataExtraErrMsg = varBupDataInternMaken.vtvBupMakenBackUpFoutBericht
+        varBupDataExtra.vtvBupDataExtraResult = If(varBupDataInternMaken.vtvBupMakenBackUpFoutBericht = System.String.Empty, clsBupObject.enmBupResult.encBupResultOk, clsBupObject.enmBupResult.encBupResultError)
 
         '***********************************************************************
         'Algemene instellingen van de vensters
@@ -1261,6 +1264,7 @@ Public Class frmBackup
 
                 'Herteken
                 Me.Refresh()
+                varBupDataExtra.vtvBupDataExtraResult = clsBupObject.enmBupResult.encBupResultOk
 
                 '-ga naar doel selecteer of administratie selecteer.
                 'Voor dat dit gebeurd moeten alle gegevens geïmporteerd worden
@@ -1449,7 +1453,7 @@ Public Class frmBackup
                 varBupDataInternTerugZetten.vtvBupTerugzettenBronFolderName = varArray(0)
             End If
         Else
-            varPhsDiagram.mtdPhsOver("BupReadBronSelectToBupReadBronAdmins")
+            varPhsDiagram.mtdPhsOver("BupReadDoelSelectToBupReadBronAdmins")
         End If
 
     End Sub
@@ -1845,6 +1849,7 @@ Public Class frmBackup
                     .prpDoelLocatieSet = System.IO.Path.GetDirectoryName(varBupDataInternTerugZetten.vtvBupTerugzettenDoelFolderName)
                     .prpDoelNaamSet = varBupDataInternTerugZetten.vtvBupTerugzettenBackupName
                     .prpInhoudSet = "Er zijn " & Me.varBupDataInternTerugZetten.vtvBupTerugzettenAdmiFileExtArray.Length & " administraties geselecteerd."
+                    varBupData.vtvBupDataDoelFolderAdmi = System.IO.Path.GetDirectoryName(varBupDataInternTerugZetten.vtvBupTerugzettenDoelFolderName)
                 End If
             End If
 
@@ -1873,6 +1878,7 @@ Public Class frmBackup
         'Geef aanleiding tot afsluiting met yes selectie van admi. terug te zetten.
         If varBupAdmFile Then
             'Volgende fase selectie van
+            varBupDataExtra.vtvBupDataExtraResult = clsBupObject.enmBupResult.encBupResultOk
 
             mtdFormClose()
 
@@ -1969,7 +1975,8 @@ Public Class frmBackup
             'indien OK  dan de volgende fase uitvoeren
             varPhsDiagram.mtdPhsOver("BupReadDoelActionToBupReadDoelDecomp")
         Else
-            varPhsDiagram.mtdPhsOver("BupReadDoelDecompToBupReadResultaat")
+            varPhsDiagram.mtdPhsOver("BupReadDoelActionToBupReadResultaat")
+            varBupDataInternMaken.vtvBupMakenBackUpFoutBericht = "Het lezen van de back-up is niet gelukt. "
         End If
     End Sub
 #End Region
@@ -2073,6 +2080,8 @@ Public Class frmBackup
 
 #Region "Lees resultaat backup begin"
     Private Sub mtdPhsBupReadResultaatBegin()
+        varBupDataExtra.vtvBupDataExtraErrMsg = varBupDataInternMaken.vtvBupMakenBackUpFoutBericht
+        varBupDataExtra.vtvBupDataExtraResult = If(varBupDataInternMaken.vtvBupMakenBackUpFoutBericht = System.String.Empty, clsBupObject.enmBupResult.encBupResultOk, clsBupObject.enmBupResult.encBupResultError)
 
         Me.prpPicBupKeuzeVisible = True
         '***********************************************************************
@@ -2174,7 +2183,7 @@ Public Class frmBackup
                 'Instellingen laten aanpassen.
                 '-------------------------------------------------------------
 
-                If varBupData.vtvBupDataStartFase = "DOEL" Then
+                If varBupData.vtvBupDataStartFase = "DOEL" AndAlso varBupDataInternTerugZetten.vtvBupTerugzettenBupBevat1Admi Then
                     'het originele gestelde bestand verkrijgen van de frkwritecomp. deze staat bovenaan.
 
                     varBupData.vtvBupDataStartFase = "BACKUP"
@@ -2439,6 +2448,7 @@ Public Class frmBackup
 
             ' Terugzetten Backup. Van terugzetten naar uitpakken
             .mtdPhsOverAdd("BupReadDoelAction", "BupReadDoelActionToBupReadDoelDecomp", "BupReadDoelDecomp")
+            .mtdPhsOverAdd("BupReadDoelAction", "BupReadDoelActionToBupReadResultaat", "BupReadResultaat")
 
             ' Terugzetten Backup. Van uitpakken naar resultaat
             .mtdPhsOverAdd("BupReadDoelDecomp", "BupReadDoelDecompToBupReadResultaat", "BupReadResultaat")
@@ -2531,6 +2541,9 @@ Public Class frmBackup
 
         If parBupButton = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende Then Me.prpbtnVolgendeEnableSet = parEnable
 
+    End Sub
+    Private Sub varUsrBupF6VerwijderenOudeBups_evtButtonEnable(ByVal parEnable As Boolean, ByVal parBupButton As frmCtrWizard.enmCtrWizardButton) Handles varUsrBupF6VerwijderenOudeBups.evtButtonEnable
+        If parBupButton = frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende Then Me.prpbtnVolgendeEnableSet = parEnable
     End Sub
 
 #End Region

@@ -18,6 +18,7 @@ Public Class usrBupOverzicht
 
         'Deze aanroep is vereist door de Windows Form-ontwerper.
         InitializeComponent()
+        mtdNew(parKeuzeBackup)
 
     End Sub
 

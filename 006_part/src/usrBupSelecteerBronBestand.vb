@@ -378,7 +378,8 @@ Public Class usrBupSelecteerBronBestand
         End If
 
         ' Extensions are compared case-insensitively through ToLower. A .mdb enables Next without
-        ' reading the file.
+        ' reading the file. Only an .sbk leaves the version 6 flag set.
+        varBupVersie6 = False
         If System.IO.Path.GetExtension(tempFileName).ToLower = ".mdb" Then
             varBupAdmFile = True
             ' Geselecteerd bronbestand is een administratie
