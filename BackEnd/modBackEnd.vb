@@ -27,6 +27,8 @@ Module modBackEnd
 					Return mtdZipList(parArgs)
 
 				' 006 backup
+				Case "backup"
+					Return mtdBackup(parArgs)
 
 				' 007 bank
 
@@ -61,6 +63,8 @@ Module modBackEnd
 		Console.WriteLine("  ziplist <archive>   the archive's items (name, date, sizes, attributes) and comment")
 
 		' 006 backup
+		Console.WriteLine("  backup [<admin-folder>] [admin=<name>] [sql=<server> user=.. password=..]   backup wizard (make or restore)")
+		Console.WriteLine("  backup <backup-folder> DOEL <backup-file> [sql=<server> user=.. password=..]   the wizard restoring that backup")
 
 		' 007 bank
 
@@ -218,6 +222,57 @@ Module modBackEnd
 #End Region
 
 	' 006 backup
+#Region "006 backup"
+
+	''' <summary>BackEnd backup: fills clsBupObject.vtpBupData as the suite does (administration folder and name,
+	''' start phase, SQL support and login), opens the wizard and prints what it gives back. With sql=&lt;server&gt;
+	''' the login is also stored in the registry, as the suite's login dialog does, and the tree offers SQL
+	''' servers; with sql= and no folder the wizard starts at that server's databases.</summary>
+	Private Function mtdBackup(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		Dim lokPlain As List(Of String) = mtdZipArgsPlain(parArgs)
+		Dim lokBupData As New clsBupObject.vtpBupData
+		lokBupData.vtvBupDataFolderAdmi = ""
+		lokBupData.vtvBupDataAdministratieNaam = mtdZipOption(lokOptions, "admin", "")
+		lokBupData.vtvBupDataStartFase = "BACKUP"
+		lokBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
+		lokBupData.vtvBupDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
+		If lokPlain.Count > 0 Then lokBupData.vtvBupDataFolderAdmi = lokPlain(0).TrimEnd("/"c, "\"c) & "\"
+		If lokPlain.Count > 2 AndAlso lokPlain(1).ToUpperInvariant = "DOEL" Then
+			lokBupData.vtvBupDataStartFase = "DOEL"
+			lokBupData.vtvBupDataAdministratieNaam = lokPlain(2)
+		End If
+		If lokOptions.ContainsKey("sql") Then
+			Dim lokLogin As New DorbeRel.ssDbToegang1000.clsDbLoginSettings
+			lokLogin.mtdDbSQLLoginSettingsSetAndWriteNET(mtdZipOption(lokOptions, "user", ""), mtdZipOption(lokOptions, "password", ""), lokOptions("sql"))
+			lokBupData.vtvBupDbLoginSettings = lokLogin
+			lokBupData.vtvBupDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
+			If lokPlain.Count = 0 Then
+				lokBupData.vtvBupDataFolderAdmi = lokOptions("sql")
+				lokBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeSqlServer
+			End If
+		End If
+		Dim lokBupObject As New clsBupObject
+		lokBupObject.mtdBupDataLetCom(lokBupData)
+		lokBupObject.mtdBupFormOpen()
+		With lokBupObject.prpBupDataGet
+			Console.WriteLine("FolderAdmi: " & .vtvBupDataFolderAdmi)
+			Console.WriteLine("AdministratieNaam: " & .vtvBupDataAdministratieNaam)
+			Console.WriteLine("DoelFolderAdmi: " & .vtvBupDataDoelFolderAdmi)
+			Console.WriteLine("StartFase: " & .vtvBupDataStartFase)
+			Console.WriteLine("FolderSelectedType: " & .vtvBupDataFolderSelectedType.ToString)
+			Console.WriteLine("AdmFile: " & .vtvBupDataAdmFile)
+		End With
+		With lokBupObject.prpBupDataExtraGet
+			Console.WriteLine("Result: " & .vtvBupDataExtraResult.ToString)
+			Console.WriteLine("ErrMsg: " & .vtvBupDataExtraErrMsg)
+			Console.WriteLine("TerugGezetteDoelFolderFileExtName: " & .vtvBupDataExtraTerugGezetteDoelFolderFileExtName)
+			If .vtvBupDataExtraTerugZettenDbLoginSettings IsNot Nothing Then Console.WriteLine("TerugZettenSqlServer: " & .vtvBupDataExtraTerugZettenDbLoginSettings.prpDbtSQLServerNameGet)
+			Return If(.vtvBupDataExtraResult = clsBupObject.enmBupResult.encBupResultError, 1, 0)
+		End With
+	End Function
+
+#End Region
 
 	' 007 bank
 
