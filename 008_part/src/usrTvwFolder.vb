@@ -373,6 +373,9 @@ Public Class usrTvwFolder
                         ' A local path is placed under the Deze Computer node, so "C:\DATA\"
                         ' becomes "DEZE COMPUTER\C:\DATA\". This only matches when that node's
                         ' registry-supplied text upper-cases to DEZE COMPUTER.
+                        ' A rooted path of this machine goes through its root node "/": "/HOME/X/"
+                        ' becomes "DEZE COMPUTER\/\HOME\X\".
+                        If parFolderName.StartsWith("/") Then parFolderName = "/\" & Mid(parFolderName, 2).Replace("/", "\")
                         parFolderName = mtdStringWordsReplace("DEZE COMPUTER\" & parFolderName, "\\", "\", 1)
                     End If
 
@@ -595,17 +598,17 @@ Public Class usrTvwFolder
             For Each varDriveName In varDriveNames
                 Call clsMtdDrive.mtdDriveInfoGet(varDriveName, , varDriveType)
                 Select Case varDriveType
-                    Case enmDriveType.encCD
+                    Case enmDriveType.encDriveTypeCDRom
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveCD, enmImagesIndex.encImagesIndexDriveCD)
-                    Case enmDriveType.encNetwork
+                    Case enmDriveType.encDriveTypeRemote
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveNetwerk, enmImagesIndex.encImagesIndexDriveNetwerk)
-                    Case enmDriveType.encRamDisk
+                    Case enmDriveType.encDriveTypeRamDisk
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveRam, enmImagesIndex.encImagesIndexDriveRam)
-                    Case enmDriveType.encRemovable
+                    Case enmDriveType.encDriveTypeRemovable
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveRemovable, enmImagesIndex.encImagesIndexDriveRemovable)
-                    Case enmDriveType.encFixed
+                    Case enmDriveType.encDriveTypeFixed
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveLokaal, enmImagesIndex.encImagesIndexDriveLokaal)
-                    Case enmDriveType.encUnknown
+                    Case enmDriveType.encDriveTypeUnknownType
                         varTreeNodeDrive = New System.Windows.Forms.TreeNode(varDriveName, enmImagesIndex.encImagesIndexDriveOnbekend, enmImagesIndex.encImagesIndexDriveOnbekend)
                 End Select
                 With varTreeNodeDrive
@@ -615,7 +618,7 @@ Public Class usrTvwFolder
 
                     ' Removable drives get a placeholder without being probed. Whether they hold
                     ' folders shows only on expand.
-                    If varDriveType = clsMtdDrive.enmDriveType.encRemovable Then
+                    If varDriveType = clsMtdDrive.enmDriveType.encDriveTypeRemovable Then
                         .Nodes.Add(New System.Windows.Forms.TreeNode("Dummy", enmImagesIndex.encImagesIndexDummy, enmImagesIndex.encImagesIndexDummy))
                     Else
                         If Me.mtdTvwSubFoldersToShow(varDirectoryInfoDrive) Then
@@ -1248,6 +1251,9 @@ Public Class usrTvwFolder
         If parTvwFolderName = "" Then
             Return usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeNone
         End If
+
+        ' A rooted path of this machine ("/home/...") is a local folder.
+        If parTvwFolderName.StartsWith("/") Then Return usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
 
         varLocationOn = InStr(parTvwFolderName, ":\")
 
