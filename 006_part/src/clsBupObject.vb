@@ -508,10 +508,11 @@ Public Class clsBupObject
                                                   clsZipFile.enmZipThreadControl.encZipThreadControlDyna, _
                                                   clsZipFile.enmZipOverwrite.encZipOverwriteSilent, _
                                                   varTempFolderManager.prpTempFolder, _
-                                                  Nothing, _
+                                                  Array.ConvertAll(.vtvBupTerugzettenZipFolderFileExtArray, Function(parZip) System.IO.Path.GetFileNameWithoutExtension(parZip)), _
                                                   ".sql", _
                                                   lvlZupFolderFileExtArray)
 
+          ' Each dump keeps its database's name (the zip's), not the timestamped restore name.
           ' The SQL target is the chosen folder name without its trailing "\", used as the server
           ' name.
           lvlNetSqlDatabaseInfo.tvrServerName = clsMtdString.mtdStringCharEndRemove(.vtvBupTerugzettenDoelFolderName, "\")
