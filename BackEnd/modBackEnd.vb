@@ -39,10 +39,24 @@ Module modBackEnd
 					Return mtdMap(parArgs)
 
 				' 011 periode
+				Case "periode"
+					Return mtdPeriode(parArgs)
+				Case "periode-accountant"
+					Return mtdPeriodeAccountant(parArgs)
 
 				' 012 rdc vwe
+				Case "rdc"
+					Return mtdRdc(parArgs)
 
 				' 012 mail
+				Case "mail"
+					Return mtdMail(parArgs)
+				Case "mailtekst"
+					Return mtdMailTekst(parArgs)
+				Case "certificaat"
+					Return mtdCertificaat()
+				Case "download"
+					Return mtdDownload(parArgs)
 
 				Case Else
 					Console.Error.WriteLine("Unknown command: " & parArgs(0))
@@ -79,10 +93,26 @@ Module modBackEnd
 		Console.WriteLine("  map [<folder>] [open|save [<file>]]   folder/file dialog (clsDlgFolder): the chosen folder, file and result")
 
 		' 011 periode
+		Console.WriteLine("  periode [action=geen|exportdeelb] [bron=<prepared .mdb>] [doel=<folder>] [map=<period folder>] [id=..] [code=..] [password=..]")
+		Console.WriteLine("          [exportdatum=..] [totenmet=..] [importdatum=..] [importtotenmet=..] [boek=True] [btw=klant|accountant] [herexport=False] [versie=..] [minversie=..]")
+		Console.WriteLine("      client period wizard (pass 1: export, import, release, block, cancel export; pass 2: write the .ssc)")
+		Console.WriteLine("  periode-accountant import [map=<folder of .ssc>] [admin=<administration folder>]")
+		Console.WriteLine("  periode-accountant export db=<administration .mdb> code=.. [id=..] [map=<target folder>] [exportdatum=..] [totenmet=..] [minversie=..]")
+		Console.WriteLine("      accountant period wizard: read a client's .ssc, or write the checked period as .ssa")
 
 		' 012 rdc vwe
+		Console.WriteLine("  rdc <job> name=value...     012: one RDC job against HKCU\Software\Fendavel\V7\Url\<name> (stubs/webservices);")
+		Console.WriteLine("                              jobs: " & String.Join(" ", varRdcJobs.Keys))
+		Console.WriteLine("                              names: the properties of clsRdcXmlAlgemeen and of the job (prp may be left off),")
+		Console.WriteLine("                              gebrek=<aantal>:<Afkeurpunt|Reparatiepunt|...>:<code> (eki), file=<pdf> (pdf)")
 
 		' 012 mail
+		Console.WriteLine("  mail simple|send|list|factuur|test host=.. port=.. [user=.. password=..] from=.. [naam=..] to=a;b [cc=..] [bcc=..] [subject=..] [body=..] <file>...")
+		Console.WriteLine("       simple: SmtpMailer.SimpleSendMail (one file); send: ElektronischFactureren.SendMail (pdf, xml, the rest as")
+		Console.WriteLine("       standard attachments); list: SendMailAttachList; factuur: MailFactuur with its dialog; test: TestSmtpServer")
+		Console.WriteLine("  mailtekst <type-name> <text> [<file>...]   the message-template dialog; the files stand as its database attachments")
+		Console.WriteLine("  certificaat   choose a client certificate of the current user's store; prints its name and serial")
+		Console.WriteLine("  download <url> <file>   clsSimpleWebClient.getWebFile")
 
 	End Sub
 
@@ -422,9 +452,357 @@ Module modBackEnd
 #End Region
 
 	' 011 periode
+#Region "011 periode"
+
+	''' <summary>BackEnd periode: fills clsPrdObject.vtpPrdData as the suite does, opens the client wizard (mtdPrdFormOpen)
+	''' and prints the data and result it gives back. action=geen is pass 1 (the user chooses the action; an import is done
+	''' there); action=exportdeelb is pass 2, which packs the prepared temp database bron= into doel=. map= is kept as the
+	''' period folder, as the wizard keeps the folder last chosen. Dates are written yyyy-MM-dd; none is 1-1-1900.</summary>
+	Private Function mtdPeriode(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		Dim lokPrdData As New clsPrdObject.vtpPrdData
+		With lokPrdData
+			.vtvPrdDataAction = If(mtdZipOption(lokOptions, "action", "geen").ToLowerInvariant = "exportdeelb", clsPrdObject.enmPrdAction.encPrdActionExportDeelB, clsPrdObject.enmPrdAction.encPrdActionGeen)
+			.vtvPrdKlantOfAccnt = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntKlant
+			.vtvPrdKlantHeeftBoek = CBool(mtdZipOption(lokOptions, "boek", "True"))
+			.vtvPrdIsHerExport = CBool(mtdZipOption(lokOptions, "herexport", "False"))
+			.vtvPrdBtwAangifteDoor = CType([Enum].Parse(GetType(clsPrdObject.enmPrdKlantOfAccnt), "encPrdKlantOfAccnt" & mtdZipOption(lokOptions, "btw", "Accountant"), True), clsPrdObject.enmPrdKlantOfAccnt)
+			.vtvPrdDataProgrammaVersie = CInt(mtdZipOption(lokOptions, "versie", "21005003"))
+			.vtvPrdDataMinVersieUitwisseling = CInt(mtdZipOption(lokOptions, "minversie", "21005000"))
+			.vtvPrdDataExportBronTempFolderFileExtName = If(lokOptions.ContainsKey("bron"), lokOptions("bron"), Nothing)
+			.vtvPrdDataExportDoelFolderName = mtdZipOption(lokOptions, "doel", "")
+			.vtvPrdDataExportZipWachtwoord = mtdZipOption(lokOptions, "password", "")
+			.vtvPrdDataExportCode = mtdZipOption(lokOptions, "code", "")
+			.vtvPrdDataExportId = CInt(mtdZipOption(lokOptions, "id", "1"))
+			.vtvPrdDataExportDatum = mtdPeriodeDatum(lokOptions, "exportdatum", "1900-01-01")
+			.vtvPrdDataExportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "totenmet", Today.ToString("yyyy-MM-dd"))
+			.vtvPrdDataExportDatumOpgeheven = mtdPeriodeDatum(lokOptions, "opgeheven", "1900-01-01")
+			.vtvPrdDataExportHandmatigeBlokkeerDatum = mtdPeriodeDatum(lokOptions, "blokkeerdatum", "1900-01-01")
+			.vtvPrdDataImportDatum = mtdPeriodeDatum(lokOptions, "importdatum", "1900-01-01")
+			.vtvPrdDataImportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "importtotenmet", "1900-01-01")
+			.vtvPrdDataImportFolderFileExtName = ""
+			.vtvPrdDataImportFoutmelding = ""
+		End With
+		Dim lokPrdObject As New clsPrdObject
+		lokPrdObject.prpPrdDataSet = lokPrdData
+		If lokOptions.ContainsKey("map") Then lokPrdObject.mtdPrdDataWritePeriodeMapToRegistry(lokOptions("map"))
+		lokPrdObject.mtdPrdFormOpen()
+		mtdPeriodeFieldsPrint(lokPrdObject.prpPrdDataGet)
+		mtdPeriodeFieldsPrint(lokPrdObject.prpPrdDataExtraGet)
+		Return If(lokPrdObject.prpPrdDataExtraGet.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultError, 1, 0)
+	End Function
+
+	''' <summary>BackEnd periode-accountant import|export: fills clsPrdObjectAccnt.vtpPrdDataAccnt as the suite does, shows
+	''' frmPrdFormAccnt and prints what evtFormClosed gives back. map= is kept as the folder of the exchange files.</summary>
+	Private Function mtdPeriodeAccountant(ByVal parArgs As String()) As Integer
+		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
+		If parArgs.Length < 2 OrElse (parArgs(1).ToLowerInvariant <> "import" AndAlso parArgs(1).ToLowerInvariant <> "export") Then
+			Console.Error.WriteLine("Usage: BackEnd periode-accountant import|export [name=value...]")
+			Return 2
+		End If
+		Dim lokPrdData As New clsPrdObjectAccnt.vtpPrdDataAccnt
+		With lokPrdData
+			.vtvPrdDataAccntVorgAction = If(parArgs(1).ToLowerInvariant = "import", clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntImport, clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntExport)
+			.vtvPrdDataAccntFolderFileExtName = If(lokOptions.ContainsKey("db"), lokOptions("db"), Nothing)
+			.vtvPrdDataAccntFolderAdmi = mtdZipOption(lokOptions, "admin", "")
+			.vtvPrdDataAccntProgrammaVersie = CInt(mtdZipOption(lokOptions, "versie", "21005003"))
+			.vtvPrdDataAccntMinVersieUitwisseling = CInt(mtdZipOption(lokOptions, "minversie", "21005000"))
+			.vtvPrdDataAccntExportCode = If(lokOptions.ContainsKey("code"), lokOptions("code"), Nothing)
+			.vtvPrdDataAccntExportId = CInt(mtdZipOption(lokOptions, "id", "1"))
+			.vtvPrdDataAccntExportDatum = mtdPeriodeDatum(lokOptions, "exportdatum", Today.ToString("yyyy-MM-dd"))
+			.vtvPrdDataAccntExportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "totenmet", Today.ToString("yyyy-MM-dd"))
+		End With
+		If lokOptions.ContainsKey("map") Then
+			Dim lokPrdObject As New clsPrdObject
+			lokPrdObject.mtdPrdDataWritePeriodeMapToRegistry(lokOptions("map"))
+		End If
+		Dim lokGet As New clsPrdObjectAccnt.vtpPrdDataAccnt
+		Dim lokExtra As New clsPrdObjectAccnt.vtpPrdDataExtraAccnt
+		Using lokForm As New frmPrdFormAccnt
+			AddHandler lokForm.evtFormClosed, Sub(parGet As clsPrdObjectAccnt.vtpPrdDataAccnt, parExtra As clsPrdObjectAccnt.vtpPrdDataExtraAccnt)
+												  lokGet = parGet
+												  lokExtra = parExtra
+											  End Sub
+			lokForm.prpPrdDataAccntSet = lokPrdData
+			lokForm.ShowDialog()
+		End Using
+		mtdPeriodeFieldsPrint(lokGet)
+		mtdPeriodeFieldsPrint(lokExtra)
+		Return If(lokExtra.vtvPrdDataExtraAccntResult = clsPrdObjectAccnt.enmPrdResultAccnt.encPrdResultAccntError, 1, 0)
+	End Function
+
+	Private Function mtdPeriodeDatum(ByVal parOptions As Dictionary(Of String, String), ByVal parName As String, ByVal parDefault As String) As Date
+		Return Date.ParseExact(mtdZipOption(parOptions, parName, parDefault), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
+	End Function
+
+	''' <summary>Prints each field of a period structure as name: value (dates as yyyy-MM-dd).</summary>
+	Private Sub mtdPeriodeFieldsPrint(ByVal parStructure As Object)
+		For Each lokField As Reflection.FieldInfo In parStructure.GetType.GetFields
+			Dim lokValue As Object = lokField.GetValue(parStructure)
+			If TypeOf lokValue Is Date Then lokValue = CDate(lokValue).ToString("yyyy-MM-dd")
+			Console.WriteLine(lokField.Name & ": " & If(lokValue Is Nothing, "", lokValue.ToString))
+		Next
+	End Sub
+
+#End Region
 
 	' 012 rdc vwe
+#Region "012 rdc"
+
+	''' <summary>The RDC jobs: the class the suite creates and the method it calls.</summary>
+	Private ReadOnly varRdcJobs As New Dictionary(Of String, String())(StringComparer.OrdinalIgnoreCase) From {
+		{"apk", {"clsRdcApkMelden", "mtdAPKMelden"}},
+		{"rdwapk", {"clsRdwDienstenXml", "mtdRdcApk"}},
+		{"ekigoed", {"clsRdcApkMeldenEKI", "mtdAPKMeldenGoed"}},
+		{"ekiaf", {"clsRdcApkMeldenEKI", "mtdAPKMeldenAf"}},
+		{"pincode", {"clsRdcApkPincodeWijzigen", "mtdWijzigenPincode"}},
+		{"steekproef", {"clsRdcApkSteekproefBevestig", "mtdSteekProefBevestiging"}},
+		{"voertuig", {"clsRdcApkRvVoertuigGegevens", "mtdRdcApkRvVoertuigGegevens"}},
+		{"roet", {"clsRdcApkRVRoetGegevens", "mtdRaadplegenRoetgegevensBasis"}},
+		{"pdf", {"clsRdcEkiPdfKeuringsRapport", "mtdEkiOpvragenKeuringsrapport"}},
+		{"autopas", {"clsRdcNapAutoPas", "mtdAutoPasAanvragen"}},
+		{"nap", {"clsRdcNapOpvoerKilometers", "mtdKilometersOpvoeren"}},
+		{"okr", {"clsRdcOkrOpvoeren", "mtdOkrOpvoeren"}},
+		{"orad", {"clsRdcOrxOrad", "mtdOnlineDemontageAanmelden"}},
+		{"orb", {"clsRdcOrxOrb", "mtdOnlineMeldenBedrijfsvooraad"}},
+		{"oreh", {"clsRdcOrxOreh", "mtdOnlineExportMelden"}},
+		{"tvi", {"clsRdcTviOpvragen", "mtdTechnischeVoertuigInformatie"}},
+		{"ww", {"clsRdcWwWijzigenWachtwoord", "mtdWwWijzigenWachtwoord"}}}
+
+	''' <summary>rdc &lt;job&gt; name=value...: fills clsRdcXmlAlgemeen and the job as the suite does, starts the job
+	''' and prints its error or its answer. Returns 0, or 3 when the job gives an error.</summary>
+	Private Function mtdRdc(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 2 OrElse Not varRdcJobs.ContainsKey(parArgs(1)) Then
+			Console.Error.WriteLine("rdc <job> name=value...; jobs: " & String.Join(" ", varRdcJobs.Keys))
+			Return 2
+		End If
+		Dim lokJob As Object = mtdRdcJobRun(parArgs(1), mtdArgsNameValues(parArgs, 2))
+		If TypeOf lokJob Is torvoDex.clsRdwDienstenXml Then
+			' mtdRdcApk hands nothing back: what it sent shows at the service.
+			Console.WriteLine("mtdRdcApk done")
+			Return 0
+		End If
+		Dim lokError As torvoDex.clsRdcXmlError = CType(CallByName(lokJob, "PrpRdcXmlError", CallType.Get), torvoDex.clsRdcXmlError)
+		If lokError IsNot Nothing Then
+			Console.WriteLine("Error " & lokError.prpErrorNumber & " (" & lokError.prpErrorCat.ToString & "): " & lokError.prpErrorMessage)
+			If lokError.prpCode <> "" Then Console.WriteLine("Code: " & lokError.prpCode)
+			If lokError.prpDetail <> "" Then Console.WriteLine("Detail: " & lokError.prpDetail)
+			If lokError.prpRDWMessage <> "" Then Console.WriteLine("RDW: " & lokError.prpRDWMessage)
+			Return 3
+		End If
+		mtdRdcAntwoordPrint(lokJob)
+		Return 0
+	End Function
+
+	''' <summary>Creates the job's class, sets each name=value on clsRdcXmlAlgemeen or on the job (with or
+	''' without its prp prefix) and calls the job's method; file= writes the PDF the pdf job got.
+	''' Gives the job object back.</summary>
+	Friend Function mtdRdcJobRun(ByVal parJob As String, ByVal parValues As Dictionary(Of String, String)) As Object
+		Dim lokAlgemeen As New torvoDex.clsRdcXmlAlgemeen
+		Dim lokJob As Object = Activator.CreateInstance(GetType(torvoDex.clsRdcXmlAlgemeen).Assembly.GetType("torvoDex." & varRdcJobs(parJob)(0)))
+		Dim lokRdw As New torvoDex.clsRdwGegevens
+		For Each lokPaar As KeyValuePair(Of String, String) In parValues
+			Select Case lokPaar.Key.ToLowerInvariant
+				Case "gebrek"
+					Dim lokDelen As String() = lokPaar.Value.Split(":"c)
+					CallByName(lokJob, "mtdVoertuigGebrekAdd", CallType.Method, CInt(lokDelen(0)), [Enum].Parse(GetType(torvoDex.enmGebrekSoort), lokDelen(1), True), lokDelen(2))
+				Case "file"
+				Case Else
+					If Not mtdRdcPropertySet(lokAlgemeen, lokPaar.Key, lokPaar.Value) AndAlso Not mtdRdcPropertySet(lokJob, lokPaar.Key, lokPaar.Value) _
+						AndAlso Not mtdRdcPropertySet(lokRdw, lokPaar.Key, lokPaar.Value) Then
+						Throw New ArgumentException("Unknown name: " & lokPaar.Key)
+					End If
+			End Select
+		Next
+		If TypeOf lokJob Is torvoDex.clsRdwDienstenXml Then
+			CType(lokJob, torvoDex.clsRdwDienstenXml).prpRdcXmlAlgemeen = lokAlgemeen
+			CType(lokJob, torvoDex.clsRdwDienstenXml).mtdRdcApk(lokRdw)
+		Else
+			CallByName(lokJob, varRdcJobs(parJob)(1), CallType.Method, lokAlgemeen)
+		End If
+		If parValues.ContainsKey("file") AndAlso CallByName(lokJob, "PrpRdcXmlError", CallType.Get) Is Nothing Then
+			CType(lokJob, torvoDex.clsRdcEkiPdfKeuringsRapport).mtdWritePdfKeuringsrapport(parValues("file"))
+		End If
+		Return lokJob
+	End Function
+
+	Private Function mtdRdcPropertySet(ByVal parObject As Object, ByVal parName As String, ByVal parValue As String) As Boolean
+		Dim lokFlags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase
+		Dim lokProperty As Reflection.PropertyInfo = parObject.GetType.GetProperty(parName, lokFlags)
+		If lokProperty Is Nothing Then lokProperty = parObject.GetType.GetProperty("prp" & parName, lokFlags)
+		Dim lokSlot As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(parName, "^(?:prp)?(\D+)(\d+)$", Text.RegularExpressions.RegexOptions.IgnoreCase)
+		If lokProperty Is Nothing AndAlso lokSlot.Success Then
+			' A numbered slot (afkeurcode1=...) of an indexed property such as prpAFKEURCODE(1 to 12).
+			lokProperty = parObject.GetType.GetProperty("prp" & lokSlot.Groups(1).Value, lokFlags)
+			If lokProperty Is Nothing OrElse lokProperty.GetIndexParameters.Length <> 1 Then Return False
+			lokProperty.SetValue(parObject, Convert.ChangeType(parValue, lokProperty.PropertyType, Globalization.CultureInfo.InvariantCulture), {CInt(lokSlot.Groups(2).Value)})
+			Return True
+		End If
+		If lokProperty Is Nothing OrElse Not lokProperty.CanWrite OrElse lokProperty.GetIndexParameters.Length > 0 Then Return False
+		If lokProperty.PropertyType.IsEnum Then
+			lokProperty.SetValue(parObject, [Enum].Parse(lokProperty.PropertyType, parValue, True), Nothing)
+		Else
+			lokProperty.SetValue(parObject, Convert.ChangeType(parValue, lokProperty.PropertyType, Globalization.CultureInfo.InvariantCulture), Nothing)
+		End If
+		Return True
+	End Function
+
+	''' <summary>Prints OK and each prpAntw* property of the job; a list as its count and its items.</summary>
+	Private Sub mtdRdcAntwoordPrint(ByVal parJob As Object)
+		Console.WriteLine("OK")
+		Dim lokFlags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase
+		For Each lokProperty As Reflection.PropertyInfo In parJob.GetType.GetProperties
+			If Not lokProperty.Name.StartsWith("prpAntw", StringComparison.OrdinalIgnoreCase) OrElse lokProperty.GetIndexParameters.Length > 0 Then Continue For
+			Dim lokWaarde As Object
+			Try
+				lokWaarde = lokProperty.GetValue(parJob, Nothing)
+			Catch ex As Exception
+				Continue For
+			End Try
+			If TypeOf lokWaarde Is torvoDex.clsRdcXmlAntwAlgemeen Then
+				lokWaarde = CType(lokWaarde, torvoDex.clsRdcXmlAntwAlgemeen).prpRDCNUMMER & " / " & CType(lokWaarde, torvoDex.clsRdcXmlAntwAlgemeen).prpREFERENTIE
+			End If
+			Console.WriteLine(lokProperty.Name & " = " & Convert.ToString(lokWaarde))
+			If Not lokProperty.Name.EndsWith("Count") Then Continue For
+			Dim lokItem As Reflection.MethodInfo = parJob.GetType.GetMethod(lokProperty.Name.Substring(0, lokProperty.Name.Length - 5), lokFlags, Nothing, {GetType(Integer)}, Nothing)
+			If lokItem Is Nothing Then Continue For
+			For lokIndex As Integer = 0 To CInt(lokWaarde) - 1
+				Console.WriteLine("  " & lokIndex & ": " & mtdRdcTekst(lokItem.Invoke(parJob, {lokIndex})))
+			Next
+		Next
+	End Sub
+
+	''' <summary>An item of a list: its text, or the prp properties of an answer object.</summary>
+	Private Function mtdRdcTekst(ByVal parItem As Object) As String
+		If parItem Is Nothing OrElse TypeOf parItem Is IConvertible Then Return Convert.ToString(parItem)
+		Return String.Join(", ", From lokProperty In parItem.GetType.GetProperties Where lokProperty.GetIndexParameters.Length = 0
+								 Select lokProperty.Name & "=" & Convert.ToString(lokProperty.GetValue(parItem, Nothing)))
+	End Function
+
+#End Region
 
 	' 012 mail
+#Region "012 mail"
+
+	''' <summary>The files given as database attachments to mailtekst, by attachment ID - 1: the suite's database.</summary>
+	Private varMailTekstBestanden As New List(Of String)
+
+	''' <summary>BackEnd mail: sends the files through SmtpMailer or ElektronischFactureren as the suite calls them, with
+	''' the SMTP host, port and login given; test: the SMTP test of the settings.</summary>
+	Private Function mtdMail(ByVal parArgs As String()) As Integer
+		Dim lokOpties As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 2)
+		Dim lokBestanden As List(Of String) = mtdZipArgsPlain(parArgs)
+		If lokBestanden.Count < 1 Then
+			Console.Error.WriteLine("mail simple|send|list|factuur|test host=.. port=.. [user=.. password=..] from=.. to=.. <file>...")
+			Return 2
+		End If
+		Dim lokWijze As String = lokBestanden(0).ToLowerInvariant
+		lokBestanden.RemoveAt(0)
+		Dim lokHost As String = mtdZipOption(lokOpties, "host", "127.0.0.1")
+		Dim lokPort As Integer = CInt(mtdZipOption(lokOpties, "port", "25"))
+		Dim lokUser As String = mtdZipOption(lokOpties, "user", "")
+		Dim lokPassword As String = mtdZipOption(lokOpties, "password", "")
+		Dim lokVan As String = mtdZipOption(lokOpties, "from", "")
+		Dim lokNaam As String = mtdZipOption(lokOpties, "naam", "Back end")
+		Dim lokAan As String = mtdZipOption(lokOpties, "to", "")
+		Dim lokCc As String = mtdZipOption(lokOpties, "cc", "")
+		Dim lokBcc As String = mtdZipOption(lokOpties, "bcc", "")
+		Dim lokOnderwerp As String = mtdZipOption(lokOpties, "subject", "")
+		Dim lokBericht As String = mtdZipOption(lokOpties, "body", "")
+		' pdf, xml and the standard attachments, which the suite joins with "/" (its paths are written with "\")
+		Dim lokPdf As String = If(lokBestanden.Count > 0, lokBestanden(0), "")
+		Dim lokXml As String = If(lokBestanden.Count > 1, lokBestanden(1), "")
+		Dim lokStandaard As String = If(lokBestanden.Count > 2, String.Join("/", lokBestanden.GetRange(2, lokBestanden.Count - 2).ConvertAll(Function(parBestand) parBestand.Replace("/", "\"))), "")
+		Dim lokFactureren As New torvoDex.ElektronischFactureren
+		Select Case lokWijze
+			Case "simple"
+				If lokBestanden.Count > 1 Then
+					Console.Error.WriteLine("SimpleSendMail takes one file")
+					Return 2
+				End If
+				Dim lokMailer As New torvoDex.SmtpMailer(lokHost, lokPort)
+				If lokUser <> "" Then lokMailer.SmtpHostAndLoginset(lokHost, lokUser, lokPassword)
+				lokMailer.AddressFrom = lokVan
+				lokMailer.SimpleSendMail(lokAan, lokOnderwerp, lokBericht, lokPdf)
+				Console.WriteLine("SimpleSendMail returned (it reports no send errors)")
+			Case "send"
+				lokFactureren.SendMail(lokNaam, lokVan, lokAan, lokCc, lokPort, lokHost, lokUser, lokPassword, lokOnderwerp, lokBericht, lokPdf, lokXml, lokStandaard, lokBcc <> "", lokBcc)
+				Console.WriteLine("Sent")
+			Case "list"
+				lokFactureren.SendMailAttachList(lokNaam, lokVan, lokAan, lokCc, lokPort, lokHost, lokUser, lokPassword, lokOnderwerp, lokBericht, lokBestanden, lokBcc <> "", lokBcc)
+				Console.WriteLine("Sent")
+			Case "factuur"
+				Dim lokResultaat As Boolean = lokFactureren.MailFactuur(lokAan, lokCc, lokOnderwerp, lokPdf, lokXml, lokStandaard, lokBericht, lokVan, lokNaam, lokPort, lokHost, lokUser, lokPassword, lokBcc <> "", lokBcc)
+				Console.WriteLine("Result: " & lokResultaat)
+				Return If(lokResultaat, 0, 1)
+			Case "test"
+				Dim lokResultaat As Boolean = lokFactureren.TestSmtpServer(lokVan, lokNaam, lokPort, lokHost, lokUser, lokPassword)
+				Console.WriteLine("Result: " & lokResultaat)
+				Return If(lokResultaat, 0, 1)
+			Case Else
+				Console.Error.WriteLine("mail simple|send|list|factuur|test ...")
+				Return 2
+		End Select
+		Return 0
+	End Function
+
+	''' <summary>BackEnd mailtekst: the message-template dialog with the given files as the template's attachments
+	''' in the suite's database (fetched into the temp folder when opened); prints the text and attachments it gives back.</summary>
+	Private Function mtdMailTekst(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 3 Then
+			Console.Error.WriteLine("mailtekst <type-name> <text> [<file>...]")
+			Return 2
+		End If
+		Dim lokMap As String = IO.Path.Combine(IO.Path.GetTempPath, "BackEnd-mailtekst")
+		Dim lokForm As New torvoDex.EmailBerichtTekstMetBijlageForm
+		AddHandler lokForm.evtOpenDatabaseAttachment, AddressOf mtdMailTekstBijlageOphalen
+		For lokIndex As Integer = 3 To parArgs.Length - 1
+			varMailTekstBestanden.Add(parArgs(lokIndex))
+			lokForm.mtdAddAttachmentInDatabase(varMailTekstBestanden.Count, IO.Path.Combine(lokMap, varMailTekstBestanden.Count & "-" & IO.Path.GetFileName(parArgs(lokIndex))), IO.Path.GetFileName(parArgs(lokIndex)), CInt(FileLen(parArgs(lokIndex))))
+		Next
+		Dim lokResultaat As Boolean = lokForm.mtdShowDialog(parArgs(1), parArgs(2))
+		Console.WriteLine("Result: " & lokResultaat)
+		Console.WriteLine("Text: " & lokForm.prpBerichtTekst)
+		For Each lokItem As torvoDex.clsAttachmentItem In lokForm.prpAttachmentItems
+			Console.WriteLine("Attachment: ID=" & lokItem.prpAttachmentID & " File=" & lokItem.prpFileName & " Size=" & lokItem.prpFileSize & " Toegevoegd=" & lokItem.prpToegevoegd & " Verwijderd=" & lokItem.prpVerwijderd)
+		Next
+		Return If(lokResultaat, 0, 1)
+	End Function
+
+	''' <summary>The suite's part when the dialog opens a database attachment: the file is fetched to the path the dialog has for it.</summary>
+	Private Sub mtdMailTekstBijlageOphalen(ByVal parAttachmetID As Integer, ByRef parAttachmentFile As String)
+		Dim lokDoel As String = IO.Path.Combine(IO.Path.GetTempPath, "BackEnd-mailtekst", parAttachmetID & "-" & IO.Path.GetFileName(varMailTekstBestanden(parAttachmetID - 1)))
+		IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(lokDoel))
+		IO.File.Copy(varMailTekstBestanden(parAttachmetID - 1), lokDoel, True)
+		parAttachmentFile = lokDoel
+	End Sub
+
+	''' <summary>BackEnd certificaat: frmCertificaatKeuze; the choice is handed on as the suite gets it (clsCertificaatKeuzeData).</summary>
+	Private Function mtdCertificaat() As Integer
+		Using lokForm As New torvoDex.frmCertificaatKeuze
+			lokForm.ShowDialog()
+			Dim lokKeuze As New torvoDex.clsCertificaatKeuzeData(lokForm.prpKeuze, lokForm.prpSerialNum)
+			Console.WriteLine("Keuze: " & lokKeuze.prpNaam)
+			Console.WriteLine("SerialNum: " & lokKeuze.prpSerieelNummer)
+			Return If(lokKeuze.prpSerieelNummer = "", 1, 0)
+		End Using
+	End Function
+
+	''' <summary>BackEnd download &lt;url&gt; &lt;file&gt;: clsSimpleWebClient.getWebFile ("" or the error's message).</summary>
+	Private Function mtdDownload(ByVal parArgs As String()) As Integer
+		If parArgs.Length < 3 Then
+			Console.Error.WriteLine("download <url> <file>")
+			Return 2
+		End If
+		Dim lokFout As String = New torvoDex.clsSimpleWebClient().getWebFile(parArgs(1), parArgs(2))
+		If lokFout <> "" Then
+			Console.WriteLine("Error: " & lokFout)
+			Return 1
+		End If
+		Console.WriteLine("Downloaded: " & parArgs(2) & " (" & FileLen(parArgs(2)) & " bytes)")
+		Return 0
+	End Function
+
+#End Region
 
 End Module

@@ -106,13 +106,13 @@ Public Class frmPrdForm
     ''' </summary>
     Private Sub mtdEvtButtonEnable(ByVal parEnable As Boolean, ByVal parPrdButton As enmCtrWizardButton) Handles varUsrPrdExportOfImport.evtButtonEnable, varUsrPrdBtwAangifteDoor.evtButtonEnable, varUsrPrdExportSelectieMap.evtButtonEnable, varUsrPrdExportOverzicht.evtButtonEnable, varUsrPrdExportVerwijderOude.evtButtonEnable, varUsrPrdExportHandmatigeBlokkering.evtButtonEnable, varUsrPrdImportSelectieBron.evtButtonEnable
         Select Case parPrdButton
-            Case enmCtrWizardButton.encBtnAnnuleren
+            Case enmCtrWizardButton.encCtrWizardButtonAnnuleren
                 prpbtnAnnulerenEnableSet = parEnable
-            Case enmCtrWizardButton.encBtnVolgende
+            Case enmCtrWizardButton.encCtrWizardButtonVolgende
                 prpbtnVolgendeEnableSet = parEnable
-            Case enmCtrWizardButton.encBtnVoltooien
+            Case enmCtrWizardButton.encCtrWizardButtonVoltooien
                 prpBtnVoltooienEnableSet = parEnable
-            Case enmCtrWizardButton.encBtnVorige
+            Case enmCtrWizardButton.encCtrWizardButtonVorige
                 prpbtnVorigeEnableSet = parEnable
         End Select
     End Sub
@@ -128,6 +128,8 @@ Public Class frmPrdForm
         Set(ByVal value As clsPrdObject.vtpPrdData)
             'de structure varPrdData moet hier geinitialiseerd worden om het volgende fout berichten te vermijden : VariableAlIuitgedeclareerd      
             varPrdData = value
+            ' Pass 1 of a first export starts from the default; pass 2 and a re-export keep the choice made.
+            If varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdActionGeen And Not varPrdData.vtvPrdIsHerExport Then mtdnew()
         End Set
     End Property
 
@@ -147,11 +149,11 @@ Public Class frmPrdForm
         RaiseEvent evtFormLoad()
 
         ' Derives names from the source temp file. For "C:\Temp\Bedrijf.mdb" the folder becomes
-        ' "C:\Temp\" and the name "Bedrijf". The two calls below each remove at most one " -
-        ' Uitwisseling " from that name.
+        ' "C:\Temp\" and the name "Bedrijf". The first call below removes " - Uitwisseling "
+        ' with the ExportId, the second one more bare " - Uitwisseling " from that name.
         varExportBronFolderName = clsMtdString.mtdStringCharEndWith(IO.Path.GetDirectoryName(varPrdData.vtvPrdDataExportBronTempFolderFileExtName), "\")
         varExportBronFileNameNoPrefix = IO.Path.GetFileNameWithoutExtension(varPrdData.vtvPrdDataExportBronTempFolderFileExtName)
-        varExportBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varExportBronFileNameNoPrefix, " - Uitwisseling ", "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
+        varExportBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varExportBronFileNameNoPrefix, " - Uitwisseling " & CStr(varPrdData.vtvPrdDataExportId), "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
         varExportBronFileNameNoPrefix = clsMtdString.mtdStringWordsReplace(varExportBronFileNameNoPrefix, " - Uitwisseling ", "", clsMtdString.enmDoNumberOfTimes.encDoOnce)
         ' The manual block date as it was when the form opened. It is kept apart because the
         ' blocking step overwrites varPrdData, and the overview and result pages show old and new
@@ -207,7 +209,7 @@ Public Class frmPrdForm
                 .Write(varByteArrayLenght)
                 .Write(varByteArray)
                 'Datum tbl_History
-                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatum, clsMtdString.enmDateTimeFormat.encClassic))
+                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD))
                 varByteArrayLenght = varByteArray.Length
                 .Write(varByteArrayLenght)
                 .Write(varByteArray)
@@ -219,7 +221,7 @@ Public Class frmPrdForm
                 'ExportId
                 .Write(varPrdData.vtvPrdDataExportId)
                 'Datum laatste export of import
-                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encClassic))
+                varByteArray = System.Text.Encoding.Unicode.GetBytes(clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportDatumTotEnMet, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD))
                 varByteArrayLenght = varByteArray.Length
                 .Write(varByteArrayLenght)
                 .Write(varByteArray)
@@ -423,7 +425,7 @@ Public Class frmPrdForm
             prpBtnAnnulerenVisibleSet = True
 
             Me.AcceptButton = btnVolgende
-            If varVoltooienEnable = True Then prpBtnFocusSet = enmCtrWizardButton.encBtnVolgende
+            If varVoltooienEnable = True Then prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
             Me.CancelButton = btnAnnuleren
 
             .Parent = Me
@@ -580,7 +582,7 @@ Public Class frmPrdForm
             Me.AcceptButton = btnVolgende
             Me.CancelButton = btnAnnuleren
 
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVolgende
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
 
             .Parent = Me
             .Name = "usrPrdExportDatum"
@@ -638,7 +640,7 @@ Public Class frmPrdForm
             Me.AcceptButton = btnVolgende
             Me.CancelButton = btnAnnuleren
 
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVolgende
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
 
             .Parent = Me
             .Name = "usrPrdExportSelectieMap"
@@ -721,11 +723,11 @@ Public Class frmPrdForm
             ' through evtButtonEnable.
             If varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdExportOpheffen Then
                 Me.AcceptButton = btnVorige
-                prpBtnFocusSet = enmCtrWizardButton.encBtnVorige
+                prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVorige
                 prpBtnVoltooienEnableSet = False
             Else
                 Me.AcceptButton = btnVoltooien
-                prpBtnFocusSet = enmCtrWizardButton.encBtnVoltooien
+                prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVoltooien
                 prpBtnVoltooienEnableSet = True
             End If
 
@@ -759,12 +761,12 @@ Public Class frmPrdForm
                 ' A date not later than 1-1-1900 means no block and is shown as "Geen". The
                 ' literal reads the same whichever way day and month are ordered.
                 If varHandmatigeBlokkeerdatumOorspr > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumOud = "Geen"
                 End If
                 If varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumNieuw = "Geen"
                 End If
@@ -876,10 +878,10 @@ Public Class frmPrdForm
                     ' File type and search pattern follow the role: .ssc for a client, .ssa for an
                     ' accountant.
                     If varPrdData.vtvPrdKlantOfAccnt = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntKlant Then
-                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeClassic
+                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeKlantExportAccess
                         varPcFileExt = "*.ssc"
                     Else
-                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeClassicAccnt
+                        varPcFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeAccntExportAccess
                         varPcFileExt = "*.ssa"
                     End If
 
@@ -891,7 +893,7 @@ Public Class frmPrdForm
                         ' For example, "D:\Export" and ExportId 7 give "D:\Export\Bedrijf -
                         ' Uitwisseling 7.ssc" for a client.
                         Select Case .mtdFrkTrgFileInfoSet(clsMtdString.mtdStringCharEndWith(varPrdData.vtvPrdDataExportDoelFolderName, "\") & varExportDoelFileExtNameNoPostfix, Nothing, "Periode uitwisseling")
-                            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoFailNotEnoughSpace
+                            Case clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
                                 ' GetFiles returns an empty array when nothing matches, and UBound
                                 ' of an empty array is -1. So the user is only offered the removal
                                 ' step when the target folder holds at least one export of the
@@ -906,10 +908,10 @@ Public Class frmPrdForm
                                 Else
                                     varUsrPrdExportVoortgangComprimeren.prpFoutmelding = "De disk in drive " & varExportDoelDriveName & " bevat momenteel te weinig vrije ruimte."
                                 End If
-                            ' Every result at or above encFrkWriteInfoOkay counts as success. This
+                            ' Every result above encFrkWriteInfoErrorFileFitNot (a number of target files) counts as success. This
                             ' depends on the order of the enmFrkWriteInfo values, so reordering
                             ' that enum changes which outcomes move on to writing.
-                            Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoOkay
+                            Case Is >= clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot
                                 'ga vergeten da er ruimte problemen waren.
                                 varPhsVerder = True
                                 varPhsDiagram.mtdPhsOver("PrdExportVoortgangComprimerenToVoortgangSchrijven")
@@ -971,6 +973,7 @@ Public Class frmPrdForm
             .prpFrkWriteSet = varExportFrkWrite
 
             .lblPrdSpaceRequired.Text = varExportFrkWrite.prpFrkTrgFileSizeGet.ToString("N0")
+            .usrLvwPrdDel.mtdLvwFileDataSet("*" & IO.Path.GetExtension(varExportDoelFileExtNameNoPostfix))
             .usrLvwPrdDel.mtdLvwFileDataSet(varPrdData.vtvPrdDataExportDoelFolderName, varVerwijderOudeSorteerMethode, varVerwijderOudeSorteerKolom)
 
             .lblPrdSpaceAvailable.Text = .usrLvwPrdDel.prpLvwFileDriveSpaceFreeGet.ToString("N0")
@@ -1081,7 +1084,7 @@ Public Class frmPrdForm
 
             Me.AcceptButton = btnVoltooien
             prpBtnVoltooienTextSet = "&Sluiten"
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVoltooien
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVoltooien
 
             .Parent = Me
             .Name = "usrPrdExportOverzicht"
@@ -1110,12 +1113,12 @@ Public Class frmPrdForm
             ElseIf varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdBlokkeringAanbrengen Then
                 .mtdOmschrijving("Uitgevoerde actie:", "Oude datum", "Nieuwe datum", "")
                 If varHandmatigeBlokkeerdatumOorspr > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumOud = clsMtdString.mtdStringDateTime(varHandmatigeBlokkeerdatumOorspr, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumOud = "Geen"
                 End If
                 If varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum > CType("1-1-1900", Date) Then
-                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encClassic)
+                    varPrdBlkDatumNieuw = clsMtdString.mtdStringDateTime(varPrdData.vtvPrdDataExportHandmatigeBlokkeerDatum, clsMtdString.enmDateTimeFormat.encDateTimeFormatYMD)
                 Else
                     varPrdBlkDatumNieuw = "Geen"
                 End If
@@ -1342,7 +1345,7 @@ Public Class frmPrdForm
             Me.AcceptButton = btnVoltooien
             Me.CancelButton = btnAnnuleren
 
-            prpBtnFocusSet = enmCtrWizardButton.encBtnVoltooien
+            prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVoltooien
 
             .Parent = Me
             .Name = "usrPrdImportOverzicht"
@@ -1411,8 +1414,8 @@ Public Class frmPrdForm
                 varPrdDataExtra.vtvPrdDataExtraErrMsg = "Het maken van de import is afgebroken of is niet gelukt."
                 varPrdDataExtra.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultError
                 clsMtdFile.mtdFileDelete(varImportZipFolderFileExtArray)
-                varPhsVerder = True
-                varPhsDiagram.mtdPhsOver("PrdImportVoortgangSchrijvenToVoortgangDecomprimeren")
+                varPhsVerder = False
+                varPhsDiagram.mtdPhsOver("PrdImportVoortgangSchrijvenToOverzicht")
             End If
 
         End With
@@ -1488,7 +1491,6 @@ Public Class frmPrdForm
         varUsrPrdImportOverzicht.Parent = Nothing
         varUsrPrdImportOverzicht = Nothing
         mtdFormClose()
-        mtdFormClosed(Me, Nothing)
     End Sub
 
 #End Region

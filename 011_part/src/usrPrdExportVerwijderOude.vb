@@ -24,7 +24,7 @@ Public Class usrPrdExportVerwijderOude
     Private Sub mtdNew()
 
         With usrLvwPrdDel
-            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssc", usrLvwFile.enmLvwFileAttHide.Both)
+            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, "*.ssc", usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem)
         End With
     End Sub
 
@@ -58,11 +58,11 @@ Public Class usrPrdExportVerwijderOude
         'berekening van de benodigde ruimte
         If varFrkWrite IsNot Nothing Then
 
-            ' Next is enabled only when the returned info is TrgFragment or higher; without a
+            ' Next is enabled only when the returned info is a number of target files; without a
             ' clsFrkWrite no event is raised and the button keeps its state.
             varPrtInfo = varFrkWrite.mtdFrkTrgFileInfoSet(usrLvwPrdDel.prpLvwFileSelectedArrayGet)
             'event naar usrCtr
-            RaiseEvent evtButtonEnable(varPrtInfo >= clsFrkWrite.enmFrkWriteInfo.TrgFragment, frmCtrWizard.enmCtrWizardButton.BtnNext)
+            RaiseEvent evtButtonEnable(varPrtInfo > clsFrkWrite.enmFrkWriteInfo.encFrkWriteInfoErrorFileFitNot, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
         End If
 
