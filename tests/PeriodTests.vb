@@ -162,6 +162,33 @@ Public Class PeriodTests
 	End Sub
 
 	<Fact>
+	Public Sub ExportThatCannotBeCompressedShowsWhyAndEndsInError()
+		Dim lokFolder As String = mtdFolderMake()
+		Dim lokData As clsPrdObject.vtpPrdData = mtdClientData(clsPrdObject.enmPrdAction.encPrdActionExportDeelB)
+		lokData.vtvPrdDataExportBronTempFolderFileExtName = Path.Combine(lokFolder, "Bedrijf - Uitwisseling 7.mdb")
+		lokData.vtvPrdDataExportDoelFolderName = lokFolder
+		Dim lokObject As New clsPrdObject
+		lokObject.prpPrdDataSet = lokData
+		Dim lokMelding As String = Nothing
+		' The zip step reports the missing file in a message box first.
+		mtdRun(AddressOf lokObject.mtdPrdFormOpen,
+			   Function()
+				   Dim lokBox As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(parForm) parForm.GetType.Name = "MessageBoxForm")
+				   lokBox?.Close()
+				   Return lokBox IsNot Nothing
+			   End Function,
+			   Function()
+				   lokMelding = mtdControl(Of Control)("lblFoutmelding")?.Text
+				   Return lokMelding IsNot Nothing AndAlso mtdClick("btnVoltooien")
+			   End Function)
+		Assert.Equal("Het comprimeren van de gegevens is niet gelukt", lokMelding)
+		Assert.Equal(clsPrdObject.enmPrdResult.encPrdResultError, lokObject.prpPrdDataExtraGet.vtvPrdDataExtraResult)
+		Assert.Equal(lokMelding, lokObject.prpPrdDataExtraGet.vtvPrdDataExtraErrMsg)
+		Assert.Empty(Directory.GetFiles(lokFolder))
+		Directory.Delete(lokFolder, True)
+	End Sub
+
+	<Fact>
 	Public Sub AccountantExportIsImportedByTheClient()
 		Dim lokFolder As String = mtdFolderMake()
 		Dim lokBytes As Byte() = mtdDatabaseMake(Path.Combine(lokFolder, "Bedrijf - Uitwisseling 7.mdb"))

@@ -821,6 +821,7 @@ Public Class frmPrdForm
     ''' Compression step, run straight after load for ExportDeelB. The result is set to Ok first and
     ''' only lowered on failure. A failing header leaves through Exit Sub with Error recorded, which
     ''' skips compression and the cleanup below. The form then closes through the Activated timer.
+    ''' Any other failure shows its message on this step, records Error and leaves through Voltooien.
     ''' </summary>
     Private Sub mtdPhsPrdExportVoortgangComprimerenBegin()
         'create user control
@@ -829,6 +830,17 @@ Public Class frmPrdForm
         varUsrPrdExportVoortgangComprimeren = New usrPrdExportVoortgangComprimeren
 
         With varUsrPrdExportVoortgangComprimeren
+            prpBtnVorigeVisibleSet = False
+            prpBtnVolgendeVisibleSet = False
+            prpBtnVoltooienVisibleSet = False
+            prpBtnAnnulerenVisibleSet = False
+
+            .Parent = Me
+            .Name = "usrPrdExportVoortgangComprimeren"
+            .Location = New Point(0, prpUserControlsTop)
+            .Size = New Size(Me.Width - txtHistoryInfo.Width - 3, prpUserControlsHeigt)
+            .TabIndex = 5
+            .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 
             Try
                 varPrdDataExtra.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultOk
@@ -864,8 +876,8 @@ Public Class frmPrdForm
 
             ' Only the source temp database is compressed.
             varExportPrdFilesToZip(0) = varPrdData.vtvPrdDataExportBronTempFolderFileExtName
-            ' On failure only a message is set on the control. No transition is taken, so the
-            ' wizard stays on this step.
+            ' On failure a message is set on the control. No transition is taken, so the wizard
+            ' stays on this step until Voltooien.
             If Not .mtdPrdZip(varExportPrdFilesToZip, varPrdData.vtvPrdDataExportZipWachtwoord, varExportZipFolderFileExtArray) Then
                 varUsrPrdExportVoortgangComprimeren.prpFoutmelding = "Het comprimeren van de gegevens is niet gelukt"
             Else
@@ -931,10 +943,22 @@ Public Class frmPrdForm
             ' IMPORTANT: Verwijder de comprimeerde bestanden na de verwerking!
             clsMtdFile.mtdFileDelete(varExportZipFolderFileExtArray)
 
+            ' Only a failure gets here. Error is recorded on Voltooien: recorded now, the Activated
+            ' timer would close the form before the message is read.
+            prpBtnVoltooienVisibleSet = True
+            Me.AcceptButton = btnVoltooien
+            AddHandler btnVoltooien.Click, AddressOf mtdPhsPrdExportVoortgangComprimerenToSluiten
+
         End With
+    End Sub
+    Private Sub mtdPhsPrdExportVoortgangComprimerenToSluiten(ByVal sender As Object, ByVal e As System.EventArgs)
+        varPrdDataExtra.vtvPrdDataExtraErrMsg = varUsrPrdExportVoortgangComprimeren.lblFoutmelding.Text
+        varPrdDataExtra.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultError
+        mtdFormClose()
     End Sub
 
     Private Sub mtdPhsPrdExportVoortgangComprimerenEinde()
+        RemoveHandler btnVoltooien.Click, AddressOf mtdPhsPrdExportVoortgangComprimerenToSluiten
         varUsrPrdExportVoortgangComprimeren.Parent = Nothing
         varUsrPrdExportVoortgangComprimeren = Nothing
     End Sub
