@@ -37,6 +37,17 @@ Public Class PinTests
 	End Sub
 
 	<Fact>
+	Public Sub RefusedRequestGivesNietGoedAndNoCardIssuer()
+		Using lokTerminal As New clsPinTerminal
+			lokTerminal.mtdStart()
+			Dim lokCCV As New clsCCVCommunicatie With {.prpPortName = lokTerminal.prpPortName}
+			' the sign makes the amount a character too long: the terminal refuses each try
+			Assert.Equal(clsCCVCommunicatie.enmTransactionResult.ecnNietGoed, lokCCV.mtdPinTransactie(-5D))
+			Assert.Equal(clsCCVCommunicatie.enmCardIssuerInfo.enc00NoCardswipe, lokCCV.prpCardIssuer)
+		End Using
+	End Sub
+
+	<Fact>
 	Public Sub SimulationFormAnswersWhenTheRegistrySaysSo()
 		Dim lokOud As Object = Registry.GetValue(conSleutel, "CCVPinSimulation", Nothing)
 		Registry.SetValue(conSleutel, "CCVPinSimulation", 1)

@@ -72,7 +72,7 @@ Public Class clsCCVCommunicatie
     Private varIncommingLRC As Byte
     Private varRetries As Integer = 4
     Private varTerminalNr As String
-    Private varIssuerInfo As String
+    Private varIssuerInfo As String = ""
     Private varAmount As Decimal
     Private varDataOntvanger As clsCCVDataOntvanger
 
