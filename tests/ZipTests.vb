@@ -65,6 +65,18 @@ Public Class ZipTests
 	End Sub
 
 	<Fact>
+	Public Sub ListKeepsTheAttributesOfAnArchiveMadeOnUnix()
+		' made by zip on Linux from a chmod 444 and a chmod 644 file: the file mode fills the high 16 bits
+		Dim lokData As String = AppDomain.CurrentDomain.BaseDirectory
+		Do Until Directory.Exists(Path.Combine(lokData, "data", "zip"))
+			lokData = Path.GetDirectoryName(lokData.TrimEnd("/"c, "\"c))
+		Loop
+		Dim lokInfo(,) As String = New clsZipFile().mtdZupFileInfoGet(Path.Combine(lokData, "data", "zip", "alleenlezen.zip"), clsZipFile.enmZipThreadControl.encZipThreadControlOwner)
+		Assert.Equal({"alleenlezen.txt", "1", "schrijven.txt", "0"}, {lokInfo(0, clsZipFile.enmZupFileInfoIndex.encZupFileInfoFileExt), lokInfo(0, clsZipFile.enmZupFileInfoIndex.encZupFileInfoAttributes),
+					 lokInfo(1, clsZipFile.enmZupFileInfoIndex.encZupFileInfoFileExt), lokInfo(1, clsZipFile.enmZupFileInfoIndex.encZupFileInfoAttributes)})
+	End Sub
+
+	<Fact>
 	Public Sub WrongPasswordRestoresNothingAndSaysSo()
 		Dim lokZipFile As New clsZipFile
 		Dim lokZipped() As String = Nothing

@@ -118,7 +118,7 @@ Public Class CDUnZipNET
 			zi_DateTimeEx = lokEntry.DateTime.ToString("yyyy\/MM\/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
 			zi_cSize = lokEntry.CompressedSize
 			zi_oSize = lokEntry.Size
-			zi_attr = Math.Max(0, lokEntry.ExternalFileAttributes)
+			zi_attr = lokEntry.ExternalFileAttributes And &HFF
 		End Using
 	End Sub
 
@@ -139,7 +139,7 @@ Public Class CDUnZipNET
 				Dim lokTarget As String = Path.Combine(modDynaZip.mtdPathLocal(Destination), lokName)
 				Dim lokDate As UInt32 = CUInt((lokEntry.DosTime >> 16) And &HFFFF)
 				Dim lokTime As UInt32 = CUInt(lokEntry.DosTime And &HFFFF)
-				Dim lokAttr As UInt32 = CUInt(Math.Max(0, lokEntry.ExternalFileAttributes))
+				Dim lokAttr As UInt32 = CUInt(lokEntry.ExternalFileAttributes And &HFF)
 				If RenameCallbackFlag Then
 					Dim lokReturn As Integer = 0
 					RaiseEvent UnZipRenameCallback(lokTarget, lokDate, lokTime, lokAttr, lokEntry.Name, lokReturn)
