@@ -106,7 +106,7 @@ Module modBackEnd
 		Console.WriteLine("  rdc <job> name=value...     012: one RDC job against HKCU\Software\Fendavel\V7\Url\<name> (stubs/webservices);")
 		Console.WriteLine("                              jobs: " & String.Join(" ", varRdcJobs.Keys))
 		Console.WriteLine("                              names: the properties of clsRdcXmlAlgemeen and of the job (prp may be left off),")
-		Console.WriteLine("                              gebrek=<aantal>:<Afkeurpunt|Reparatiepunt|...>:<code> (eki), file=<pdf> (pdf)")
+		Console.WriteLine("                              gebrek=<aantal>:<Afkeurpunt|Reparatiepunt|...>:<code>[;...] (eki), file=<pdf> (pdf)")
 		Console.WriteLine("  vwe <job> name=value...     012: one VWE job against HKCU\Software\Fendavel\V7\Url\Vwe<service>[Key] (stubs/webservices);")
 		Console.WriteLine("                              jobs: " & String.Join(" ", mtdVweJobs.Keys))
 		Console.WriteLine("                              names: vweinlognaam, vwewachtwoord, vweextranetnummer, vweeasykeycode, vwesessionkey,")
@@ -131,6 +131,32 @@ Module modBackEnd
 			If lokPos > 0 Then lokValues(parArgs(lokIndex).Substring(0, lokPos)) = parArgs(lokIndex).Substring(lokPos + 1)
 		Next
 		Return lokValues
+	End Function
+
+	''' <summary>
+	''' Mono raises Form.Activated only when a window manager activates the window; under a bare Xvfb none
+	''' does. The folder dialog fills its tree on its first activation, the period wizards close themselves
+	''' there after an error. While the job runs, this timer does the window manager's part once for each
+	''' form of parFormTypes that shows and is still not active. Dispose it when the job is done.
+	''' </summary>
+	Private Function mtdFormActivateTimer(ByVal ParamArray parFormTypes() As Type) As System.Windows.Forms.Timer
+		Dim lokTimer As New System.Windows.Forms.Timer With {.Interval = 500}
+		Dim lokDone As New List(Of System.Windows.Forms.Form)
+		AddHandler lokTimer.Tick, Sub()
+									  ' the front form only: one that shows a message box from its Load has not loaded yet
+									  Dim lokForms As System.Windows.Forms.FormCollection = System.Windows.Forms.Application.OpenForms
+									  If lokForms.Count = 0 Then Return
+									  Dim lokForm As System.Windows.Forms.Form = lokForms(lokForms.Count - 1)
+									  If Not lokForm.Visible OrElse lokDone.Contains(lokForm) OrElse Not Array.Exists(parFormTypes, Function(parType) parType.IsInstanceOfType(lokForm)) Then Return
+									  lokDone.Add(lokForm)
+									  If System.Windows.Forms.Form.ActiveForm Is lokForm Then Return
+									  ' the form may show a message box here, in a loop of its own
+									  lokTimer.Stop()
+									  GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lokForm, {EventArgs.Empty})
+									  lokTimer.Start()
+								  End Sub
+		lokTimer.Start()
+		Return lokTimer
 	End Function
 
 #End Region
@@ -299,7 +325,10 @@ Module modBackEnd
 		End If
 		Dim lokBupObject As New clsBupObject
 		lokBupObject.mtdBupDataLetCom(lokBupData)
-		lokBupObject.mtdBupFormOpen()
+		' the wizard itself does nothing on activation; the folder dialogs of Bladeren fill their tree then
+		Using lokTimer As System.Windows.Forms.Timer = mtdFormActivateTimer(GetType(frmDlgFolder))
+			lokBupObject.mtdBupFormOpen()
+		End Using
 		With lokBupObject.prpBupDataGet
 			Console.WriteLine("FolderAdmi: " & .vtvBupDataFolderAdmi)
 			Console.WriteLine("AdministratieNaam: " & .vtvBupDataAdministratieNaam)
@@ -423,11 +452,9 @@ Module modBackEnd
 
 		Dim lokDialog As New clsDlgFolder
 		lokDialog.prpDlgClsDataSet = lokData
-		Dim lokTimer As New System.Windows.Forms.Timer With {.Interval = 500}
-		AddHandler lokTimer.Tick, Sub() mtdMapActivate(lokTimer)
-		lokTimer.Start()
-		lokDialog.mtdDlgFormOpen()
-		lokTimer.Dispose()
+		Using lokTimer As System.Windows.Forms.Timer = mtdFormActivateTimer(GetType(frmDlgFolder))
+			lokDialog.mtdDlgFormOpen()
+		End Using
 
 		Dim lokExtra As clsDlgFolder.vtpDlgClsDataExtra = lokDialog.prpDlgClsDataExtraGet
 		lokData = lokDialog.prpDlgClsDataGet
@@ -438,23 +465,6 @@ Module modBackEnd
 		Console.WriteLine("Type: " & lokData.vtvDlgClsDataFolderSelectedType.ToString)
 		Return If(lokExtra.vtvDlgClsDataExtraResult = clsDlgFolder.enmDlgResult.encDlgResultOk, 0, 1)
 	End Function
-
-	''' <summary>
-	''' Mono raises Form.Activated only when a window manager activates the window, and the dialog fills
-	''' its tree then; under a bare Xvfb none does. Once the dialog shows and is still not active, the
-	''' start does the window manager's part (the dialog acts on its first activation only).
-	''' </summary>
-	Private Sub mtdMapActivate(ByVal parTimer As System.Windows.Forms.Timer)
-		For Each lokForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
-			If TypeOf lokForm Is frmDlgFolder AndAlso lokForm.Visible Then
-				parTimer.Stop()
-				If System.Windows.Forms.Form.ActiveForm IsNot lokForm Then
-					GetType(System.Windows.Forms.Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lokForm, {EventArgs.Empty})
-				End If
-				Exit For
-			End If
-		Next
-	End Sub
 
 #End Region
 
@@ -493,7 +503,9 @@ Module modBackEnd
 		Dim lokPrdObject As New clsPrdObject
 		lokPrdObject.prpPrdDataSet = lokPrdData
 		If lokOptions.ContainsKey("map") Then lokPrdObject.mtdPrdDataWritePeriodeMapToRegistry(lokOptions("map"))
-		lokPrdObject.mtdPrdFormOpen()
+		Using lokTimer As System.Windows.Forms.Timer = mtdFormActivateTimer(GetType(frmPrdForm), GetType(frmDlgFolder))
+			lokPrdObject.mtdPrdFormOpen()
+		End Using
 		mtdPeriodeFieldsPrint(lokPrdObject.prpPrdDataGet)
 		mtdPeriodeFieldsPrint(lokPrdObject.prpPrdDataExtraGet)
 		Return If(lokPrdObject.prpPrdDataExtraGet.vtvPrdDataExtraResult = clsPrdObject.enmPrdResult.encPrdResultError, 1, 0)
@@ -531,7 +543,9 @@ Module modBackEnd
 												  lokExtra = parExtra
 											  End Sub
 			lokForm.prpPrdDataAccntSet = lokPrdData
-			lokForm.ShowDialog()
+			Using lokTimer As System.Windows.Forms.Timer = mtdFormActivateTimer(GetType(frmPrdFormAccnt), GetType(frmDlgFolder))
+				lokForm.ShowDialog()
+			End Using
 		End Using
 		mtdPeriodeFieldsPrint(lokGet)
 		mtdPeriodeFieldsPrint(lokExtra)
@@ -751,8 +765,11 @@ Module modBackEnd
 		For Each lokPaar As KeyValuePair(Of String, String) In parValues
 			Select Case lokPaar.Key.ToLowerInvariant
 				Case "gebrek"
-					Dim lokDelen As String() = lokPaar.Value.Split(":"c)
-					CallByName(lokJob, "mtdVoertuigGebrekAdd", CallType.Method, CInt(lokDelen(0)), [Enum].Parse(GetType(torvoDex.enmGebrekSoort), lokDelen(1), True), lokDelen(2))
+					' one argument, several defects: separated by ";"
+					For Each lokGebrek As String In lokPaar.Value.Split(";"c)
+						Dim lokDelen As String() = lokGebrek.Split(":"c)
+						CallByName(lokJob, "mtdVoertuigGebrekAdd", CallType.Method, CInt(lokDelen(0)), [Enum].Parse(GetType(torvoDex.enmGebrekSoort), lokDelen(1), True), lokDelen(2))
+					Next
 				Case "file"
 				Case Else
 					If Not mtdRdcPropertySet(lokAlgemeen, lokPaar.Key, lokPaar.Value) AndAlso Not mtdRdcPropertySet(lokJob, lokPaar.Key, lokPaar.Value) _
