@@ -22,6 +22,10 @@ Public Class clsPhsDiagram
         ' Each new diagram replaces the module-wide timer that transitions hook into. A Windows
         ' Forms timer ticks on the UI thread, so the next phase starts only once the message loop
         ' runs.
+        If varPhsTimer IsNot Nothing Then
+            varPhsTimer.Stop()
+            varPhsTimer.Dispose()
+        End If
         varPhsTimer = New System.Windows.Forms.Timer()
         With varPhsTimer
             .Interval = 1
