@@ -297,6 +297,7 @@ Public Class clsZipFile
         '
 mtdZipFilesError:
         '
+        RemoveHandler varZipObjectDyna.ZipMinorStatus, AddressOf mtdZipMinorStatus
         mtdZipFiles = False
         '
     End Function
@@ -773,6 +774,8 @@ mtdZipFilesError:
         '
 mtdZupFilesError:
         '
+        RemoveHandler varZupObjectDyna.UnZipMinorStatus, AddressOf mtdZupMinorStatus
+        RemoveHandler varZupObjectDyna.UnZipRenameCallback, AddressOf mtdZupFileRename
         mtdZupFiles = False
         '
     End Function
