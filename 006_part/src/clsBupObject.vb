@@ -452,6 +452,7 @@ Public Class clsBupObject
 
     If parBupDataInternTerugZetten.vtvBupTerugzettenBupBevat1Admi = False Then
       parBupDataInternTerugZetten.vtvBupTerugzettenFrkRead = New clsFrkRead()
+      varFrkRead = parBupDataInternTerugZetten.vtvBupTerugzettenFrkRead
       varFrkRead.mtdFrkTrgFileInfoSet(parBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, _
                                       parBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord)
     End If
