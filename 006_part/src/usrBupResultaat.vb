@@ -40,18 +40,19 @@ Public Class usrBupResultaat
 
     Private Sub btnExplorer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExplorer.Click
 
-        Dim lcl_process As New Process
-        Dim lcl_processStartInfo As New System.Diagnostics.ProcessStartInfo
-        With lcl_processStartInfo
-            ' The folder comes from the label text, so Explorer opens whatever mtdDoelFolderFile
-            ' last put there.
-            .Arguments = lblLocatieDoelSet.Text
-            .FileName = "explorer"
-        End With
-        With lcl_process
-            .StartInfo = lcl_processStartInfo
-            .Start()
-        End With
+        Using lcl_process As New Process
+            Dim lcl_processStartInfo As New System.Diagnostics.ProcessStartInfo
+            With lcl_processStartInfo
+                ' The folder comes from the label text, so Explorer opens whatever mtdDoelFolderFile
+                ' last put there.
+                .Arguments = lblLocatieDoelSet.Text
+                .FileName = "explorer"
+            End With
+            With lcl_process
+                .StartInfo = lcl_processStartInfo
+                .Start()
+            End With
+        End Using
 
     End Sub
 
