@@ -201,6 +201,7 @@ Public Class usrBupSelecteerBronBestand
                     'Overnieuw van de register inladen in de infrastructuur
                     varBupData.vtvBupDbLoginSettings.mtdDbSQLLoginSettingsFromRegistryReadNET(parServerName)
                 End If
+                mvrfrmSqlLoginSettings.Dispose()
             End If
         End If
 
@@ -430,6 +431,9 @@ Public Class usrBupSelecteerBronBestand
                         Case clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql
                             RaiseEvent evtButtonEnable(True, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
                     End Select
+
+                Case Else
+                    RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
             End Select
         End If
 
