@@ -57,7 +57,12 @@ Public Class usrBupSelecteerDoelMap
                 Call mtdFillLocalServerList()
                 ' For SQL Server restores the target is the local server, lower-cased.
                 parDoelFolderNaam = LCase(clsDbUtils.mtdSqlServerNameLocalGet())
-                UsrLocalServerList.ValueMember = parDoelFolderNaam
+                For Each objServer As Object In UsrLocalServerList.Items
+                    If LCase(CStr(objServer)) = parDoelFolderNaam Then
+                        UsrLocalServerList.SelectedItem = objServer
+                        Exit For
+                    End If
+                Next
                 UsrLocalServerList.Visible = True
             Else
                 UsrLocalServerList.Visible = False
@@ -286,9 +291,11 @@ Public Class usrBupSelecteerDoelMap
                     varSQLLoginSettings.mtdDbSQLLoginSettingsFromRegistryReadNET(parServerName)
                 End If
             Else
+                frmSettings.Dispose()
                 Exit Sub
             End If
         End If
 
+        frmSettings.Dispose()
     End Sub
 End Class
