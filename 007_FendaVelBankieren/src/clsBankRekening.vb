@@ -129,7 +129,7 @@ Public Class clsBankRekening
     '
     Friend Function mtdAfschriftBestandTypeBepalen(ByVal parFileStream As IO.FileStream) As enmAfschriftBestandType
         'bestands - type bepalen
-        Dim varAfschriftBestandType As enmAfschriftBestandType = enmAfschriftBestandType.encTxtTab
+        Dim varAfschriftBestandType As enmAfschriftBestandType = enmAfschriftBestandType.encCVSOnbepaald
         Dim varBankregel As String
         Dim varStream As System.IO.StreamReader
         Try
@@ -183,8 +183,7 @@ Public Class clsBankRekening
                 End If
             Loop
         Catch
-            ' Any exception while reading or parsing, such as a CSV line with fewer than three
-            ' fields, ends detection as encGeen.
+            ' Any exception while reading or parsing ends detection as encGeen.
             Return enmAfschriftBestandType.encGeen
         End Try
         Return varAfschriftBestandType
@@ -278,8 +277,10 @@ Public Class clsBankRekening
             If varAfschriftBestandTypeText = enmAfschriftBestandType.encCSV Then
                 Dim parArray() As String
                 parArray = mtdSplitCsv(parRegel)  'enmBankSoort.encABNAMRO met nieuwe layout
-                ' Field index 2 is read before the field count is checked, so a line with fewer
-                ' than three fields throws.
+                ' A line with fewer than three fields is skipped like a header line.
+                If parArray.GetUpperBound(0) < 2 Then
+                    Return enmAfschriftBestandType.encCVSOnbepaald
+                End If
                 parRekeningNummeTXT = mtdDelimitingQuotes(parArray(2))
                 ' Upper bound 8 means 9 fields. Here the account is compared without zero padding.
                 If parArray.GetUpperBound(0) = 8 Then  'enmBankSoort.encABNAMRO met oude layout
