@@ -71,10 +71,9 @@ Friend Class clsIngBank : Inherits clsBank
                     ' conversion.
                     Dim IngRekeningNummer As Long = modUtils.fncCLng(Replace(Mid(RegelIngelezen, 1, 13), ".", ""))
                     'Als bankrekeningnummer leeg is of Ing bank elfproef niet voldoet dan rekening nog niet gebruikt, waarschijnlijk proefrekening 
-                    If Not modUtils.mtdBanknummer(IngRekeningNummer) Then
-                        ' This check runs for every line of at least 10 characters, whatever its
-                        ' account, so one bad account number anywhere in the file aborts the whole
-                        ' read.
+                    If IngRekeningNummer = parRekeningNummer AndAlso Not modUtils.mtdBanknummer(IngRekeningNummer) Then
+                        ' This check runs only for lines of the requested account; lines of other
+                        ' accounts are skipped below.
                         Throw New clsExceptionBankieren(String.Format _
                          ("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", _
                          IngRekeningNummer, parFileStream.Name))
@@ -198,9 +197,9 @@ Friend Class clsIngBank : Inherits clsBank
                     IngRekeningNummer = modUtils.fncCLng(modUtils.mtdDelimitingQuotes(Replace(Regel(enmCsvVeld.encRekNr), ".", "")))
 
                     'Als bankrekeningnummer leeg is of Ing bank elfproef niet voldoet dan rekening nog niet gebruikt, waarschijnlijk proefrekening 
-                    If Not modUtils.mtdBanknummer(IngRekeningNummer) Then
-                        ' As in the fixed-width reader, an invalid account number on any line, not
-                        ' only on lines of the requested account, aborts the read.
+                    If IngRekeningNummer = parRekeningNummer AndAlso Not modUtils.mtdBanknummer(IngRekeningNummer) Then
+                        ' As in the fixed-width reader, only an invalid account number on lines of
+                        ' the requested account aborts the read.
                         Throw New clsExceptionBankieren(String.Format _
                          ("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", _
                          IngRekeningNummer, parFileStream.Name))
