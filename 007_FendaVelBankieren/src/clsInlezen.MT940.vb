@@ -464,7 +464,7 @@ Friend Class clsInlezenMT940
                 ' reference. Today's date is used only when no earlier booking date exists.
                 If Left(varRegel, 4) = "null" Then
                     mvrWasGeenGeldigeDatum = True
-                    If varMutatieBoekDatum Is Nothing Then mvrMutatieDatum = Date.Now.Date
+                    If varMutatieBoekDatum Is Nothing Then mvrMutatieDatum = Date.Now.Date Else mvrMutatieDatum = CDate(varMutatieBoekDatum)
                     varRegel = Mid(varRegel, 5)
                 Else
                     mvrWasGeenGeldigeDatum = False
@@ -501,12 +501,12 @@ Friend Class clsInlezenMT940
                     If varMutatieBoekDatum > varMutatieBoekDatumMax Then varMutatieBoekDatumMax = varMutatieBoekDatum
                 End If
 
-                ' A credit mark ("C", "RC", "C ") keeps the amount positive. A debit mark ("D",
-                ' "RD", "D ") makes it negative.
-                If Left$(varRegel, 2).ToUpper = "RD" Or Left$(varRegel, 2).ToUpper = "D " Then
+                ' A credit mark ("C", "RD", "C ") keeps the amount positive. A debit mark ("D",
+                ' "RC", "D ") makes it negative.
+                If Left$(varRegel, 2).ToUpper = "RC" Or Left$(varRegel, 2).ToUpper = "D " Then
                     mvrMutatieBijAf = False
                     varRegel = Mid(varRegel, 3)
-                ElseIf Left$(varRegel, 2).ToUpper = "RC" Or Left$(varRegel, 2).ToUpper = "C " Then
+                ElseIf Left$(varRegel, 2).ToUpper = "RD" Or Left$(varRegel, 2).ToUpper = "C " Then
                     mvrMutatieBijAf = True
                     varRegel = Mid(varRegel, 3)
                 ElseIf Left$(varRegel, 1).ToUpper = "C" Then
@@ -814,7 +814,7 @@ Friend Class clsInlezenMT940
     End Sub
 
     Private Sub mtdCodes(ByRef parMutatieLineNr As Integer, ByVal parCodes() As Object)
-        Dim mvrPrevSupplementalCounter As Integer
+        Static mvrPrevSupplementalCounter As Integer
         Dim mvrNewSupplementalCounter As Integer
         Dim mvrNextSupplementalCounter As Integer
         Dim mvrStartPos As Integer
@@ -871,7 +871,7 @@ Friend Class clsInlezenMT940
                 If mvrNextSupplementalCounter = 0 Then
                     parCodes(mvrPrevSupplementalCounter) = Mid(varRegel, mvrStartPos + 3)
                 Else
-                    parCodes(mvrPrevSupplementalCounter) = Mid(varRegel, mvrStartPos + 3, mvrNextSupplementalCounter - mvrStartPos)
+                    parCodes(mvrPrevSupplementalCounter) = Mid(varRegel, mvrStartPos + 3, Math.Max(mvrNextSupplementalCounter - mvrStartPos - 3, 0))
                 End If
             End If
 
