@@ -336,11 +336,13 @@ skip_line:
         Dim objAfschrift As clsBankAfschrift = Nothing
         Dim dtmFileRekeningAfschrift As Date = Nothing : Dim dtmRekeningAfschrift As Date = Nothing
         Dim objMutatieCSVFields() As String : Dim lonRekeningNummer As Long
+        Dim intLineNr As Integer
         Dim strLine As String : Dim strOmschrijving As String = ""
         Dim strar As StreamReader = mtdStreamReader(parFileStream)
 
         Do While strar.Peek() <> -1
             strLine = strar.ReadLine()
+            intLineNr += 1
             If strLine.ToUpper.StartsWith(""""c & "DATUM" & """"c) Then
                 Continue Do
             End If
@@ -404,7 +406,7 @@ skip_line:
                     .prpMutatieBedrag = Decimal.Negate(.prpMutatieBedrag)
                 ElseIf objMutatieCSVFields(enmMijnPostbankCsvVeld.encAfBij).Trim.ToUpper = ChrW(34) & "BIJ" & ChrW(34) Then
                 Else
-                    Throw New clsExceptionBankieren("Bestand " & parFileStream.Name & " is verminkt op regel " & .prpRegelnummer.ToString)
+                    Throw New clsExceptionBankieren("Bestand " & parFileStream.Name & " is verminkt op regel " & intLineNr.ToString)
                 End If
 
 
