@@ -29,7 +29,7 @@ Friend Class clsStandaardMT940Bank
             Case clsBankRekening.enmAfschriftBestandType.encMT940
                 Dim lclMt940 As New clsInlezenMT940
 
-                lclMt940.mtdVerwijderRekeningUitAfschriftenBestand(parRekeningNummer, parFileStream, clsBankRekening.enmBankSoort.encMultiCash)
+                lclMt940.mtdVerwijderRekeningUitAfschriftenBestand(parRekeningNummer, parFileStream, clsBankRekening.enmBankSoort.encStandaardMT940)
                 lclMt940 = Nothing
             Case Else
                 Throw New ArgumentException("Het bestand " & parFileStream.Name & " is niet in het standaard MT940 formaat.")
