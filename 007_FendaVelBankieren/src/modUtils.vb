@@ -5,8 +5,8 @@ Imports System.Text
 Friend Module modUtils
 
     ''' <summary>
-    ''' Each extension is written with its leading dot, and mtdCheckFile tests membership with a
-    ''' plain substring search on this string.
+    ''' Each extension is written with its leading dot, and mtdCheckFile looks up the lower-case
+    ''' extension followed by a dot, so only whole entries match.
     ''' </summary>
     Public Const conBadExtensionsList As String = ".exe.dll.ocx.pdf.doc.docx.bmp.jpg.jpeg.png.hlp.chm.gif.zip.bz2.tar.arj.rar.lzh.mdb.ldb.mdw.mde.bak.sys.lnk.mp3.wav."
     Public Enum enmFileCheckResults
@@ -317,7 +317,7 @@ Friend Module modUtils
         'no extention, so dont  check it
         If parFileInfo.Extension.Length <= 1 Then Return enmFileCheckResults.FileIsIn
         'check bad extentions
-        If conBadExtensionsList.Contains(parFileInfo.Extension) Then
+        If conBadExtensionsList.Contains(parFileInfo.Extension.ToLowerInvariant() & ".") Then
             Return enmFileCheckResults.FileHasBadExtension
         End If
         Return enmFileCheckResults.FileIsIn
