@@ -320,7 +320,9 @@ Public Class frmLvwFileName
 
         ' Cancel closes through CancelButton without touching the property, so the caller then
         ' gets the unchanged path.
-        Return varFrmLvwFileName.prpCompleteFileName
+        Dim varResult As String = varFrmLvwFileName.prpCompleteFileName
+        varFrmLvwFileName.Dispose()
+        Return varResult
 
     End Function
 
