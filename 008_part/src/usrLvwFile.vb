@@ -574,6 +574,9 @@ Public Class usrLvwFile
 
             ' Eerst alles uitzetten
             mtdLvwSelectedValueAll(False)
+            For Each varItem In Items
+                varItem.Checked = False
+            Next varItem
 
             If Value Is Nothing Then
                 Exit Property
@@ -738,7 +741,7 @@ Public Class usrLvwFile
             ' Reguliere uitdrukking voor wildcard zoeken
             varExtentions = Replace(varLvwFileExtShow, ";", "|")
             varExtentions = Replace(varExtentions, ".", "\.")
-            varExtentions = "(" & Replace(varExtentions, "*", ".*") & ")\z"
+            varExtentions = "^(" & Replace(varExtentions, "*", ".*") & ")\z"
             ' Set the Regular Expression object.
             Dim varRegex As New System.Text.RegularExpressions.Regex(varExtentions, System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Compiled)
 
