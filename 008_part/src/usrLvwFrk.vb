@@ -177,7 +177,6 @@ Public Class usrLvwFrk
             Call Items.Clear()
 
             If varSrcFolderFileExt = "" Then
-                Call EndUpdate()
                 Exit Sub
             End If
 
