@@ -236,7 +236,6 @@ Public Class usrLvwZip
             Call Items.Clear()
 
             If varLvwZipFolderFileExt = "" Then
-                Call EndUpdate()
                 Exit Sub
             End If
 
