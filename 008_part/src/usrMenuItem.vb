@@ -139,7 +139,7 @@ Public Class usrMenuItem
             ' 16-pixel images gives an offset of 3.
             varBitmapImageIndexRect = New System.Drawing.Rectangle( _
             e.Bounds.Left + CInt((e.Bounds.Height - varImageList.ImageSize.Width) / 2), _
-            e.Bounds.Top + CInt((e.Bounds.Height - varImageList.ImageSize.Width) / 2), _
+            e.Bounds.Top + CInt((e.Bounds.Height - varImageList.ImageSize.Height) / 2), _
             varImageList.ImageSize.Width, _
             varImageList.ImageSize.Height)
         Else
@@ -174,6 +174,7 @@ Public Class usrMenuItem
                 Else
                     e.Graphics.FillRectangle(varBrushBackGroundIcon, e.Bounds)
                 End If
+                varBrushBackGroundIcon.Dispose()
 
                 'Icon Area
                 e.Graphics.FillRectangle(varBrushBackGround, e.Bounds.Left, e.Bounds.Top, e.Bounds.Height, e.Bounds.Height)
@@ -230,6 +231,7 @@ Public Class usrMenuItem
                 Else
                     e.Graphics.FillRectangle(varBrushWhite, e.Bounds)
                 End If
+                varBrushWhite.Dispose()
 
                 'Text
                 varIndent = CType((e.Bounds.Height - e.Graphics.MeasureString(Text, varFont).ToSize().Height) / 2, Integer)
@@ -258,6 +260,14 @@ Public Class usrMenuItem
             End If
 
         End If
+
+        If Not (varFontAccelerator Is Nothing) Then varFontAccelerator.Dispose()
+        varStringFormat.Dispose()
+        varBrushText.Dispose()
+        varBrushTextGrayed.Dispose()
+        varBrushBackGroundHighlight.Dispose()
+        varBrushBackGround.Dispose()
+        varPen.Dispose()
 
     End Sub
 
