@@ -1419,11 +1419,13 @@ Public Class usrTvwFolder
     ''' </summary>
     Private Sub mtdTvwTreeNodeExpandOrCollapse(ByVal parTreeNode As System.Windows.Forms.TreeNode, ByVal parExpand As Boolean)
 
-        If Me.SelectedNode.IsExpanded <> parExpand Then
+        If parTreeNode Is Nothing Then Exit Sub
+
+        If parTreeNode.IsExpanded <> parExpand Then
             If parExpand Then
-                Me.SelectedNode.Expand()
+                parTreeNode.Expand()
             Else
-                Me.SelectedNode.Collapse()
+                parTreeNode.Collapse()
             End If
         End If
 
