@@ -79,6 +79,7 @@ Public Class clsDlgFolder
                 ' evtFormClosed, not from this call.
                 .ShowDialog()
                 ' geen waardes ophalen, dat doet de event die de form afvuurt
+                .Dispose()
             End With
         End If
     End Sub
