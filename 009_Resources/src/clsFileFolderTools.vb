@@ -109,14 +109,22 @@ Option Explicit On
     Public Shared Function mtdTryFileAndFolderCanWrite(ByVal parFilename As String, Optional ByRef parErrorMelding As String = "") As enmLeesSchrijfTestResultaat
         Dim retval As enmLeesSchrijfTestResultaat = enmLeesSchrijfTestResultaat.encGoed
         Dim myFileHandle As System.IO.FileStream = Nothing
+        Dim myFileExisted As Boolean = System.IO.File.Exists(parFilename)
 
         Try
             ' OpenWrite creates the file when it does not exist and does not truncate an existing
-            ' one, so on an existing file only the open is tested.
+            ' one, so on an existing file only the open is tested. A file created here is removed
+            ' again afterwards.
             myFileHandle = System.IO.File.OpenWrite(parFilename)
         Catch ex As System.UnauthorizedAccessException
             parErrorMelding = "Onvoldoende rechten."
             retval = enmLeesSchrijfTestResultaat.encGeenRecht
+        Catch ex As System.IO.DirectoryNotFoundException
+            parErrorMelding = ex.Message
+            retval = enmLeesSchrijfTestResultaat.encOnbekendeReden
+        Catch ex As System.IO.FileNotFoundException
+            parErrorMelding = ex.Message
+            retval = enmLeesSchrijfTestResultaat.encOnbekendeReden
         Catch ex As System.IO.IOException
             parErrorMelding = "Geblokeeerd door een ander programma"
             retval = enmLeesSchrijfTestResultaat.encLockedByProces
@@ -126,7 +134,10 @@ Option Explicit On
         Finally
             ' The handle must be released here, or the next open test on the same file would see
             ' it as locked by this process.
-            If Not (myFileHandle Is Nothing) Then myFileHandle.Close()
+            If Not (myFileHandle Is Nothing) Then
+                myFileHandle.Close()
+                If Not myFileExisted Then System.IO.File.Delete(parFilename)
+            End If
         End Try
 
         Return retval
@@ -216,9 +227,9 @@ Option Explicit On
                         End If
 
                     Case Else
-                        ' retval is never assigned, so this returns its default encUseAsIs (0) and
-                        ' leaves parFoutMelding as the caller passed it.
-                        Return retval
+                        ' An unknown write failure leads to a move recommendation, as below.
+                        parFoutMelding = myFoutMeldingWrite
+                        Return enmRecommendedAction.encMoveBeforeUse
 
                 End Select
             End If
