@@ -376,6 +376,7 @@ Public Class frmDlgFolder
                 parDbLoginSettings.mtdDbSQLLoginSettingsFromRegistryReadNET(usrCmbFolderGeselecteerd.Text)
 
             End If
+            frmTmp.Dispose()
 
         End If
 
@@ -658,7 +659,7 @@ Public Class frmDlgFolder
                     ' extension is appended before the existence check. With "*.txt", "brief"
                     ' becomes "brief.txt" and "brief.doc" becomes "brief.doc.txt".
                     If usrCmbExt1.prpCmbExtSelectedGet <> "*.*" AndAlso _
-                       System.IO.Path.GetExtension(usrTxtFileExtGeselecteerd.Text) <> Mid$(usrCmbExt1.prpCmbExtSelectedGet, 2) Then
+                       String.Compare(System.IO.Path.GetExtension(usrTxtFileExtGeselecteerd.Text), Mid$(usrCmbExt1.prpCmbExtSelectedGet, 2), True) <> 0 Then
 
                         usrTxtFileExtGeselecteerd.Text = usrTxtFileExtGeselecteerd.Text & Mid$(usrCmbExt1.prpCmbExtSelectedGet, 2)
                         Me.Refresh()
@@ -756,8 +757,8 @@ Public Class frmDlgFolder
     End Sub
 
     ''' <summary>
-    ''' The layout is written first, on every kind of close. Any exception, including one from that
-    ''' write, is swallowed by the empty Catch and skips the rest, evtFormClosed included.
+    ''' The layout is written first, on every kind of close. A failure of that write is ignored.
+    ''' Any other exception is swallowed by the empty Catch and skips the rest, evtFormClosed included.
     ''' </summary>
     Private Sub mtdFormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
@@ -766,7 +767,11 @@ Public Class frmDlgFolder
 
         Try
             ' Save to registry
-            Call mtdDlgFormDataStore()
+            Try
+                Call mtdDlgFormDataStore()
+            Catch
+                ' Leeg
+            End Try
 
             ' Save only Data to Memory
             If varFormClosedByX Then
