@@ -79,10 +79,14 @@ Public Class frmSqlLoginSettings
                 If Not objTmp.mtdCreateFendaVelAccount(varServer) Then
                     Dim frmTmp As frmSqlLoginSettingsGet
                     frmTmp = New frmSqlLoginSettingsGet
-                    frmTmp.ShowDialog()
-                    If frmTmp.prpSettingsSavedGet Then
-                        objTmp.mtdCreateFendaVelAccountWithAccount(varServer, frmTmp.prpUserNameGet, frmTmp.prpPasswordGet)
-                    End If
+                    Try
+                        frmTmp.ShowDialog()
+                        If frmTmp.prpSettingsSavedGet Then
+                            objTmp.mtdCreateFendaVelAccountWithAccount(varServer, frmTmp.prpUserNameGet, frmTmp.prpPasswordGet)
+                        End If
+                    Finally
+                        frmTmp.Dispose()
+                    End Try
                 End If
             Else
                 ' An existing login needs at least the dbcreator role; otherwise the form stays
