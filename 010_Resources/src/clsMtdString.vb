@@ -6,7 +6,7 @@ Public Class clsMtdString
 	Public Const conStringQoute As String = """"
 	Public Const conStringHyphens As String = "-_"
 	Public Const conStringRndChars As String = "bcdfghjkmnprstvwxzBCDFGHJKMNPRSTVWXZ23456789" ' geen klinkers
-	Public Const conStringEMailLocalPartCharsAllowed As String = "!#$%&*+/=?^`{}|~.ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789" & conStringQoute & conStringHyphens 'afk. fsgk. voor email adressen geldige non-quoted tekens in lcl
+	Public Const conStringEMailLocalPartCharsAllowed As String = "!#$%&*+/=?^`{}|~.ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789" & conStringHyphens 'afk. fsgk. voor email adressen geldige non-quoted tekens in lcl
 	Public Const conStringDomainNameCharsAllowed As String = ".ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789" & conStringHyphens 'zie afkomstig fsgk. voor email adressen alleen ascii letters, digits en min teken toegestaan 
 
 	Public Enum enmDateTimeFormat
