@@ -58,8 +58,8 @@ Public Class usrPrdExportHandmatigeBlokkering
     Dim blnEnable As Boolean
 
     ' Time of day is stripped, so the same day at another time counts as unchanged. An empty
-    ' editor becomes the default Date, which differs from any real original date.
-    blnEnable = Not (DateValue(CDate(edtHandmatigeBlokkeerDatum.Value).ToString).Equals(DateValue(varHandmatigeBlokkeerdatumOorspr.ToString)))
+    ' editor counts as the 1-1-1900 "no lock" marker, as in prpExportHandmatigeBlokkeerDatum.
+    blnEnable = Not (DateValue(prpExportHandmatigeBlokkeerDatum.ToString).Equals(DateValue(varHandmatigeBlokkeerdatumOorspr.ToString)))
 
     RaiseEvent evtButtonEnable(blnEnable, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
