@@ -182,6 +182,8 @@ Public Class usrPrdExportOfImport
 
                 If varPrdData.vtvPrdDataImportDatumTotEnMet = VarConstantZeroDate Then
                     optKeuze.CheckedIndex = -1
+                    RaiseEvent evtButtonEnable(False, _
+                                               frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
                     MsgBox("Er is geen gecontroleerde periode beschikbaar om te worden opgeheven.", _
                           MsgBoxStyle.Information, _
@@ -195,6 +197,8 @@ Public Class usrPrdExportOfImport
 
                 If varPrdData.vtvPrdIsHerExport = False Then
                     optKeuze.CheckedIndex = -1
+                    RaiseEvent evtButtonEnable(False, _
+                                               frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
                     MsgBox("Er is geen periode beschikbaar om te worden opgeheven.", _
                           MsgBoxStyle.Information, _
@@ -207,6 +211,8 @@ Public Class usrPrdExportOfImport
             If varPrdData.vtvPrdDataImportFoutmelding <> "" Then
                 If CInt(optKeuze.Value) = 2 Then
                     optKeuze.CheckedIndex = -1
+                    RaiseEvent evtButtonEnable(False, _
+                                               frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
 
                     MsgBox(varPrdData.vtvPrdDataImportFoutmelding, _
                            MsgBoxStyle.Information, _
