@@ -67,7 +67,7 @@ Partial Public Class usrPrdExportSelectieMap : Inherits System.Windows.Forms.Use
             ' assignment brings them back into agreement.
             Me.edtWachtwoord.Text = Value
             Me.edtWachtwoordBevestig.Text = Value
-            If Value <> "" Then
+            If Value <> "" AndAlso Me.btnExtraOpties.Text = mtdExtraOptieTekst(enmPrdExtraOptiesTekst.encPrdExtraOptiesTekstTonen) Then
                 Call mtdExtraOpties()
             End If
         End Set
