@@ -64,6 +64,7 @@ Public Class usrPrdOverzicht
         With cls_Process
             .StartInfo = cls_ProcessStartInfo
             .Start()
+            .Dispose()
         End With
 
     End Sub
