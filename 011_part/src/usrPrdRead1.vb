@@ -182,7 +182,7 @@ Public Class usrPrdRead1
 
                 ' An older minimum in the file only gives a tip and does not block.
                 If varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling < varPrdDataAccntSet.vtvPrdDataAccntMinVersieUitwisseling Then
-                    usrLblFoutmelding.Text = "Tip: Uw accountant dient minimaal " + clsMtdString.mtdStringVersieNummer(varPrdDataAccntGet.vtvPrdDataAccntMinVersieUitwisseling) + " te installeren om een volgende periode te kunnen controleren."
+                    usrLblFoutmelding.Text = "Tip: Uw accountant dient minimaal " + clsMtdString.mtdStringVersieNummer(varPrdDataAccntSet.vtvPrdDataAccntMinVersieUitwisseling) + " te installeren om een volgende periode te kunnen controleren."
                     usrLblFoutmelding.Visible = True
                     usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
                 End If
@@ -196,6 +196,11 @@ Public Class usrPrdRead1
                     Exit Sub
                 End If
             End If
+        Else
+            usrLblFoutmelding.Text = "De geselecteerde file kan niet geïmporteerd worden"
+            usrLblFoutmelding.Visible = True
+            usrLblFoutmelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
+            Exit Sub
         End If
         ' Reached only when no check exited. Tips shown as warnings do not block the next step.
         usrBtnPrdRead1ToRead2Of3.Enabled = True
