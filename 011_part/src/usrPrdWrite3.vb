@@ -59,7 +59,7 @@ Public Class usrPrdWrite3
 	End Sub
 
 	Private Sub usrBtnPrdWrite3Verversen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles usrBtnPrdWrite3Verversen.Click
-		mtdPrdDataUpdate()
+		mtdVerversen()
 	End Sub
 
 	Private Sub usrLvwPrdDel_evtLvwRefresh() Handles usrLvwPrdDel.evtLvwRefresh
