@@ -91,16 +91,20 @@ Public Class ElektronischFactureren
 
         ' Recipients, subject, body and attachments are read back from the dialog, so any edits
         ' the user made there are what gets sent.
-        If sndForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Try
-                SendMailAttachList(parBedrijfsNaam, parEmailAfzender, sndForm.prpAan, sndForm.prpCc, parSmtpMailPoort, parSmtpServer, parSmtpGebruikersNaam, parSmtpWachtwoord, sndForm.prpOnderwerp, sndForm.prpBericht, sndForm.prpAttachmentsList, parBccNaarEmailAfzender, parBccEmailAdres)
-                result = True
-            Catch ex As Exception
-                Throw New Exception(String.Format("Er is een fout opgetreden bij het versturen van de e-mail:{0}{1}", vbCrLf, ex.Message))
-            End Try
-        Else
-            Return False
-        End If
+        Try
+            If sndForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Try
+                    SendMailAttachList(parBedrijfsNaam, parEmailAfzender, sndForm.prpAan, sndForm.prpCc, parSmtpMailPoort, parSmtpServer, parSmtpGebruikersNaam, parSmtpWachtwoord, sndForm.prpOnderwerp, sndForm.prpBericht, sndForm.prpAttachmentsList, parBccNaarEmailAfzender, parBccEmailAdres)
+                    result = True
+                Catch ex As Exception
+                    Throw New Exception(String.Format("Er is een fout opgetreden bij het versturen van de e-mail:{0}{1}", vbCrLf, ex.Message))
+                End Try
+            Else
+                Return False
+            End If
+        Finally
+            sndForm.Dispose()
+        End Try
 
         Return result
     End Function
@@ -181,10 +185,13 @@ Public Class ElektronischFactureren
             End If
         Next
 
-        client.Send(message)
-
-        ' Disposing the message also disposes its attachments, which releases the attached files.
-        message.Dispose()
+        Try
+            client.Send(message)
+        Finally
+            ' Disposing the message also disposes its attachments, which releases the attached files.
+            message.Dispose()
+            client.Dispose()
+        End Try
         client = Nothing
     End Sub
 
