@@ -49,6 +49,7 @@ Public Class EmailBerichtTekstMetBijlageForm
         ' Must follow the two property sets, otherwise TextChanged from loading the text would
         ' count as a user change.
         varIsGewijzigd = False
+        varResult = False
         Me.ShowDialog()
         mtdShowDialog = varResult
     End Function
