@@ -86,8 +86,6 @@ Partial Public Class MailAttachmentsControl
     Private varIsGewijzigd As Boolean
     ''' <summary>
     ''' Number of database attachments marked deleted but still kept in varAttachmentList.
-    ''' Subtracting it from the list count gives the number of visible rows, which is where a
-    ''' new row goes.
     ''' </summary>
     Private varDeleteInList As Integer = 0
 #End Region 'Private Variables
@@ -116,7 +114,7 @@ Partial Public Class MailAttachmentsControl
         vrNewAttachInfo.prpInfoItemState = enmInfoItemStates.encNewItem
         ' The row position is taken before the Add, so the new item lands on the first free
         ' row. Example: 5 items with 2 deleted database items puts the new row at position 3.
-        mtdAddControls(vrNewAttachInfo, varAttachmentList.Count - varDeleteInList)
+        mtdAddControls(vrNewAttachInfo, mtdCountVisibleRows())
         varAttachmentList.Add(vrNewAttachInfo)
     End Sub
 
@@ -140,7 +138,7 @@ Partial Public Class MailAttachmentsControl
         vrNewAttachInfo.prpAttachmentType = enmAttachmentType.encDataBase
         vrNewAttachInfo.prpInfoItemState = enmInfoItemStates.encExistingItem
         vrNewAttachInfo.prpAttachmentID = parAttachmentDatabaseID
-        mtdAddControls(vrNewAttachInfo, varAttachmentList.Count - varDeleteInList)
+        mtdAddControls(vrNewAttachInfo, mtdCountVisibleRows())
         varAttachmentList.Add(vrNewAttachInfo)
     End Sub
 
@@ -186,6 +184,19 @@ Partial Public Class MailAttachmentsControl
             End If
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Number of items that have a row on the panel.
+    ''' </summary>
+    Private Function mtdCountVisibleRows() As Integer
+        Dim vrCount As Integer = 0
+        For Each vrAttachment As clsAttachmentInfo In varAttachmentList
+            If vrAttachment.prpFileLabel IsNot Nothing Then
+                vrCount += 1
+            End If
+        Next
+        Return vrCount
     End Function
 
     ''' <summary>
@@ -372,11 +383,12 @@ Partial Public Class MailAttachmentsControl
     End Function
 
     Private Sub btnToevoegen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToevoegen.Click
-        Dim vrDialog As New OpenFileDialog()
-        If vrDialog.ShowDialog() = DialogResult.OK Then
-            mtdAddAttachment(vrDialog.FileName, enmAttachmentType.encReadWrite)
-            varIsGewijzigd = True
-        End If
+        Using vrDialog As New OpenFileDialog()
+            If vrDialog.ShowDialog() = DialogResult.OK Then
+                mtdAddAttachment(vrDialog.FileName, enmAttachmentType.encReadWrite)
+                varIsGewijzigd = True
+            End If
+        End Using
     End Sub
 
     Private Sub mtdRemoveAttachment(ByVal mvrInfo As clsAttachmentInfo)
@@ -388,16 +400,22 @@ Partial Public Class MailAttachmentsControl
         If mvrInfo.prpFileOpenButton IsNot Nothing Then
             RemoveHandler mvrInfo.prpFileOpenButton.Click, varButtonOpenClickDelegate
             Panel1.Controls.Remove(mvrInfo.prpFileOpenButton)
+            ToolTip1.SetToolTip(mvrInfo.prpFileOpenButton, Nothing)
+            mvrInfo.prpFileOpenButton.Dispose()
             mvrInfo.prpFileOpenButton = Nothing
         End If
         If mvrInfo.prpFileDeleteButton IsNot Nothing Then
             RemoveHandler mvrInfo.prpFileDeleteButton.Click, varButtonDeleteClickDelegate
             Panel1.Controls.Remove(mvrInfo.prpFileDeleteButton)
+            ToolTip1.SetToolTip(mvrInfo.prpFileDeleteButton, Nothing)
+            mvrInfo.prpFileDeleteButton.Dispose()
             mvrInfo.prpFileDeleteButton = Nothing
         End If
         If mvrInfo.prpFileLabel IsNot Nothing Then
             RemoveHandler mvrInfo.prpFileLabel.MouseClick, varFileLabelMouseClickDelegate
             Panel1.Controls.Remove(mvrInfo.prpFileLabel)
+            ToolTip1.SetToolTip(mvrInfo.prpFileLabel, Nothing)
+            mvrInfo.prpFileLabel.Dispose()
             mvrInfo.prpFileLabel = Nothing
         End If
         ' Database attachments stay in the list marked deleted, so mtdGetAttachmetItemList can
@@ -419,7 +437,7 @@ Partial Public Class MailAttachmentsControl
         ' Deleted rows are skipped, so the remaining rows close up without gaps. X positions
         ' are kept; only Y is recomputed.
         For Each vrAttachmentInfo As clsAttachmentInfo In varAttachmentList
-            If vrAttachmentInfo.prpInfoItemState <> enmInfoItemStates.encDeletedItem Then
+            If vrAttachmentInfo.prpInfoItemState <> enmInfoItemStates.encDeletedItem AndAlso vrAttachmentInfo.prpFileLabel IsNot Nothing Then
                 vrAttachmentInfo.prpFileLabel.Location = New Point(vrAttachmentInfo.prpFileLabel.Left, lblFileName.Top + (lblFileName.Height * vrPosition))
                 If vrAttachmentInfo.prpFileDeleteButton IsNot Nothing Then
                     vrAttachmentInfo.prpFileDeleteButton.Location = New Point(vrAttachmentInfo.prpFileDeleteButton.Left, vrAttachmentInfo.prpFileLabel.Top - conButtonVerticalOffset)
@@ -500,6 +518,7 @@ Partial Public Class MailAttachmentsControl
                     ' De datum waarop het bestand is uitgewijzigd is wijzigt.
                     ' De attachmentfile is bijgewerkt. 
                     varIsGewijzigd = True
+                    vrReturn = True
                     vrUpdates.Add(vrAttachmentInfo)
                     ' The edited file becomes a new read/write attachment with AttachmentID 0.
                     ' The original is marked deleted, so callers see a removal of the old
