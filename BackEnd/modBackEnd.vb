@@ -888,7 +888,7 @@ Module modBackEnd
 				If lokUser <> "" Then lokMailer.SmtpHostAndLoginset(lokHost, lokUser, lokPassword)
 				lokMailer.AddressFrom = lokVan
 				lokMailer.SimpleSendMail(lokAan, lokOnderwerp, lokBericht, lokPdf)
-				Console.WriteLine("SimpleSendMail returned (it reports no send errors)")
+				Console.WriteLine("Sent")
 			Case "send"
 				lokFactureren.SendMail(lokNaam, lokVan, lokAan, lokCc, lokPort, lokHost, lokUser, lokPassword, lokOnderwerp, lokBericht, lokPdf, lokXml, lokStandaard, lokBcc <> "", lokBcc)
 				Console.WriteLine("Sent")

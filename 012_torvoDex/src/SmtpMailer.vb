@@ -89,11 +89,11 @@ Option Strict On
             Throw New ArgumentNullException("AddressTo", "Het verzend naar address mag niet Nothing zijn.")
         End If
         If AddressTo = "" Then
-            Throw New ArgumentException("AddressTo", "Het verzend naar address mag geen lege string  zijn.")
+            Throw New ArgumentException("Het verzend naar address mag geen lege string  zijn.", "AddressTo")
         End If
 
+        Dim mm As New System.Net.Mail.MailMessage
         Try
-            Dim mm As New System.Net.Mail.MailMessage
 
             With mm
                 .From = varAddressfrom
@@ -112,7 +112,9 @@ Option Strict On
 
         Catch ex As Exception
             Debug.WriteLine("EXCEPTION " & ex.Message)
-
+            Throw
+        Finally
+            If mm IsNot Nothing Then mm.Dispose()
         End Try
 
     End Sub
@@ -124,6 +126,7 @@ Option Strict On
         ' The host must be set first, because setting smtpHost clears the credentials.
         smtpHost = smtpHostName
         varSmtpClient.Credentials = New System.Net.NetworkCredential(smtpUserName, smtpPassword)
+        Return True
 
 
     End Function
