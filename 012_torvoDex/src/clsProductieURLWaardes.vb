@@ -99,7 +99,7 @@ Class clsProductieURLWaardes
 	Public Const conRdcAccWw As String = "https://services.rdc.nl/ww/1.0/acc"
     Public Const conRdcAccEki As String = "https://rdwservices.rdc.nl/eki/2.1/acc"
 
-    Public Const conRdcProdNap As String = "https://services.rdc.nl/nap/2.0 "
+    Public Const conRdcProdNap As String = "https://services.rdc.nl/nap/2.0"
 	Public Const conRdcProdApk As String = "https://rdwservices.rdc.nl/apk/1.0"
 	Public Const conRdcProdApk2 As String = "https://rdwservices.rdc.nl/eki/2.0"
 	Public Const conRdcProdBpm As String = "https://services.rdc.nl/bmp/1.0"
