@@ -557,11 +557,11 @@ Public Class clsRdcApkMelden
     End Property
     ''' <summary>
     ''' Reply lists are indexed from 0, unlike the request slots, which start at 1. The count is 0
-    ''' when no reply has been received.
+    ''' when no reply has been received or the reply's list is empty.
     ''' </summary>
     Public ReadOnly Property PrpAntwADVIESCODECount() As Integer
         Get
-            If varAntwADVIESCODE Is Nothing Then Return 0
+            If varAntwADVIESCODE Is Nothing OrElse varAntwADVIESCODE.Any Is Nothing Then Return 0
             Return varAntwADVIESCODE.Any.Length
         End Get
     End Property
@@ -569,7 +569,7 @@ Public Class clsRdcApkMelden
         Dim wobjAntw As XmlElement
 
         ' Indexes outside 0..count-1 return Nothing instead of raising an error.
-        If parIndex < 0 Or parIndex >= varAntwADVIESCODE.Any.Length Then Return Nothing
+        If parIndex < 0 Or parIndex >= PrpAntwADVIESCODECount Then Return Nothing
         wobjAntw = varAntwADVIESCODE.Any(parIndex)
         ' The string index applies to the element's first child node. The result is the text of
         ' that node's child element named ADVIESCODE.
@@ -577,7 +577,7 @@ Public Class clsRdcApkMelden
     End Function
     Public ReadOnly Property PrpAntwAFKEURAANTALCount() As Integer
         Get
-            If varAntwAFKEURAANTAL Is Nothing Then Return 0
+            If varAntwAFKEURAANTAL Is Nothing OrElse varAntwAFKEURAANTAL.Any Is Nothing Then Return 0
             Return varAntwAFKEURAANTAL.Any.Length
         End Get
     End Property
@@ -586,13 +586,13 @@ Public Class clsRdcApkMelden
 
         ' Valid indexes are 0..PrpAntwAFKEURAANTALCount-1. The value comes back as reply text, not
         ' as an Integer like the request slot.
-        If parIndex < 0 Or parIndex >= varAntwAFKEURAANTAL.Any.Length Then Return Nothing
+        If parIndex < 0 Or parIndex >= PrpAntwAFKEURAANTALCount Then Return Nothing
         wobjAntw = varAntwAFKEURAANTAL.Any(parIndex)
         Return wobjAntw.FirstChild("AFKEURAANTAL").InnerText
     End Function
     Public ReadOnly Property PrpAntwAFKEURCODECount() As Integer
         Get
-            If varAntwAFKEURCODE Is Nothing Then Return 0
+            If varAntwAFKEURCODE Is Nothing OrElse varAntwAFKEURCODE.Any Is Nothing Then Return 0
             Return varAntwAFKEURCODE.Any.Length
         End Get
     End Property
@@ -600,7 +600,7 @@ Public Class clsRdcApkMelden
         Dim wobjAntw As XmlElement
 
         ' Valid indexes are 0..PrpAntwAFKEURCODECount-1. The value comes back as reply text.
-        If parIndex < 0 Or parIndex >= varAntwAFKEURCODE.Any.Length Then Return Nothing
+        If parIndex < 0 Or parIndex >= PrpAntwAFKEURCODECount Then Return Nothing
         wobjAntw = varAntwAFKEURCODE.Any(parIndex)
         Return wobjAntw.FirstChild("AFKEURCODE").InnerText
     End Function
@@ -687,10 +687,14 @@ Public Class clsRdcApkMelden
     Public Property prpAntwMELDING() As String
         Get
             ' Reads the text through the reply's MELDING object, which is filled in only by a
-            ' successful call.
+            ' successful call. Without that object the text reads as empty.
+            If varAntwMELDING Is Nothing Then Return ""
             Return varAntwMELDING.MELDINGTEXT
         End Get
         Set(ByVal Value As String)
+            If varAntwMELDING Is Nothing Then
+                varAntwMELDING = New MeldingtextAntwoord
+            End If
             varAntwMELDING.MELDINGTEXT = Value
         End Set
     End Property
@@ -705,7 +709,7 @@ Public Class clsRdcApkMelden
     End Property
     Public ReadOnly Property PrpAntwREPARATIEAANTALCount() As Integer
         Get
-            If varAntwREPARATIEAANTAL Is Nothing Then Return 0
+            If varAntwREPARATIEAANTAL Is Nothing OrElse varAntwREPARATIEAANTAL.Any Is Nothing Then Return 0
             Return varAntwREPARATIEAANTAL.Any.Length
         End Get
     End Property
@@ -713,13 +717,13 @@ Public Class clsRdcApkMelden
         Dim wobjAntw As XmlElement
 
         ' Valid indexes are 0..PrpAntwREPARATIEAANTALCount-1. The value comes back as reply text.
-        If parIndex < 0 Or parIndex >= varAntwREPARATIEAANTAL.Any.Length Then Return Nothing
+        If parIndex < 0 Or parIndex >= PrpAntwREPARATIEAANTALCount Then Return Nothing
         wobjAntw = varAntwREPARATIEAANTAL.Any(parIndex)
         Return wobjAntw.FirstChild("REPARATIEAANTAL").InnerText
     End Function
     Public ReadOnly Property PrpAntwREPARATIECODECount() As Integer
         Get
-            If varAntwREPARATIECODE Is Nothing Then Return 0
+            If varAntwREPARATIECODE Is Nothing OrElse varAntwREPARATIECODE.Any Is Nothing Then Return 0
             Return varAntwREPARATIECODE.Any.Length
         End Get
     End Property
@@ -727,7 +731,7 @@ Public Class clsRdcApkMelden
         Dim wobjAntw As XmlElement
 
         ' Valid indexes are 0..PrpAntwREPARATIECODECount-1. The value comes back as reply text.
-        If parIndex < 0 Or parIndex >= varAntwREPARATIECODE.Any.Length Then Return Nothing
+        If parIndex < 0 Or parIndex >= PrpAntwREPARATIECODECount Then Return Nothing
         wobjAntw = varAntwREPARATIECODE.Any(parIndex)
         Return wobjAntw.FirstChild("REPARATIECODE").InnerText
     End Function
