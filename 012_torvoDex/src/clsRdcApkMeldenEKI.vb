@@ -259,11 +259,11 @@ Public Class clsRdcApkMeldenEKI
                 End If
             End If
             .IndicatieLichtZwaar = varLICHTZWAARINDICATIE
-            ' The kind of approval and kind of report are always sent as AL and PC here, whatever
-            ' the matching properties hold.
-            .SoortErkenningKeuringsinstantie = nl.rdc.rdwservicesEKIapk.SoortErkenningKeuringsinstantie.AL
+            ' The kind of approval and kind of report are sent as AL and PC here, unless the
+            ' matching properties were set.
+            .SoortErkenningKeuringsinstantie = If(varSoortErkenningKeuringsinstantieSpecified, varSoortErkenningKeuringsinstantie, nl.rdc.rdwservicesEKIapk.SoortErkenningKeuringsinstantie.AL)
             .SoortErkenningKeuringsinstantieSpecified = True
-            .SoortMeldingKeuringsinstantie = nl.rdc.rdwservicesEKIapk.SoortMeldingKeuringsinstantie.PC
+            .SoortMeldingKeuringsinstantie = If(varSoortMeldingKeuringsinstantieSpecified, varSoortMeldingKeuringsinstantie, nl.rdc.rdwservicesEKIapk.SoortMeldingKeuringsinstantie.PC)
             .SoortMeldingKeuringsinstantieSpecified = True
             ' With no defects the array stays Nothing and no defect list is sent. mtdAPKMeldenAf
             ' sends an empty array in that case instead.
@@ -381,9 +381,9 @@ Public Class clsRdcApkMeldenEKI
                 .Tellerstand.Value = varKILOMETERSTAND
             End If
             .IndicatieLichtZwaar = varLICHTZWAARINDICATIE
-            .SoortErkenningKeuringsinstantie = nl.rdc.rdwservicesEKIapk.SoortErkenningKeuringsinstantie.AL
+            .SoortErkenningKeuringsinstantie = If(varSoortErkenningKeuringsinstantieSpecified, varSoortErkenningKeuringsinstantie, nl.rdc.rdwservicesEKIapk.SoortErkenningKeuringsinstantie.AL)
             .SoortErkenningKeuringsinstantieSpecified = True
-            .SoortMeldingKeuringsinstantie = nl.rdc.rdwservicesEKIapk.SoortMeldingKeuringsinstantie.PC
+            .SoortMeldingKeuringsinstantie = If(varSoortMeldingKeuringsinstantieSpecified, varSoortMeldingKeuringsinstantie, nl.rdc.rdwservicesEKIapk.SoortMeldingKeuringsinstantie.PC)
             .SoortMeldingKeuringsinstantieSpecified = True
             .VoertuigGebreken = varVoertuigGebreken.ToArray()
         End With
