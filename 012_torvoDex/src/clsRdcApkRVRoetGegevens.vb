@@ -177,8 +177,8 @@ Public Class clsRdcApkRVRoetGegevens
 
 	''' <summary>
 	''' Fixed dispatch id for late-bound COM callers. Returns the cached object itself, so repeated
-	''' calls with the same index give the same instance and changes made to it persist. When engine
-	''' data is present, an index past the end of the array gives Nothing.
+	''' calls with the same index give the same instance and changes made to it persist. An index
+	''' outside the array, or no engine data, gives Nothing.
 	''' </summary>
 	<DispId(1)> Public Function PrpAntwMOTORGEGEVENS(ByVal parIndex As Integer) As clsMotorGegevens
 		If Me.varCurrentMotorGegevensIndex <> parIndex Then Call mtdFillMotorGegevensFromIndex(parIndex)
@@ -191,7 +191,7 @@ Public Class clsRdcApkRVRoetGegevens
 	''' </summary>
 	Private Sub mtdFillMotorGegevensFromIndex(ByVal parIndex As Integer)
 		Dim varMotorGegevens As New clsMotorGegevens()
-		If varAntwMOTORGEGEVENS Is Nothing OrElse parIndex < 0 Or parIndex >= varAntwMOTORGEGEVENS.Any.Length Then
+		If varAntwMOTORGEGEVENS Is Nothing OrElse parIndex < 0 OrElse parIndex >= varAntwMOTORGEGEVENS.Any.Length Then
 			Me.varMotorGegevensRes = Nothing
 			Me.varCurrentMotorGegevensIndex = -1
 			Exit Sub
