@@ -105,11 +105,12 @@ Public Class clsRdcApkRvVoertuigGegevens
 
         End Try
 
-        ' PrpRdcXmlError is assigned only on this path. A later successful call does not reset it,
+        ' PrpRdcXmlError is set on this path and cleared by a later successful call,
         ' and on failure every answer field keeps whatever an earlier call stored.
         If tmpResponse Is Nothing Then
             PrpRdcXmlError = mtdRdcXmlPrepareErrorInfo()
         Else
+            PrpRdcXmlError = Nothing
             ' A missing axle list gives the placeholder text, but an empty list gives an empty
             ' string. The remarks and bodywork lists below treat empty and missing alike.
             If tmpResponse.AsGegevensRDW IsNot Nothing Then
@@ -153,19 +154,24 @@ Public Class clsRdcApkRvVoertuigGegevens
 
 
             ' Specified flags mark optional value-type elements in the XML serializer. When one is
-            ' False the matching field is not touched, so it holds its initial value or the value
-            ' from a previous vehicle.
+            ' False the matching field is set back to its initial value.
             If tmpResponse.BrandstofcodeSpecified Then
                 varAntwBRANDSTOFField = tmpResponse.Brandstofcode.ToString()
+            Else
+                varAntwBRANDSTOFField = ""
             End If
 
             If tmpResponse.BrandstofcodeNevenSpecified Then
                 varAntwBRANDSTOF2Field = tmpResponse.BrandstofcodeNeven.ToString()
+            Else
+                varAntwBRANDSTOF2Field = ""
             End If
 
             varAntwChassisnummer = tmpResponse.Chassisnummer
             If tmpResponse.EegVoertuigCategorieToevoegingSpecified Then
                 varantwEegVoertuigCategorieToevoeging = tmpResponse.EegVoertuigCategorieToevoeging.ToString()
+            Else
+                varantwEegVoertuigCategorieToevoeging = Nothing
             End If
 
             varAntwKENTEKENField = tmpResponse.Kenteken
@@ -178,6 +184,8 @@ Public Class clsRdcApkRvVoertuigGegevens
 
             If tmpResponse.ToegevoegdObject.SoortToegestaanObjectToegevoegdSpecified Then
                 varantwSoortToegestaanObjectToegevoegd = tmpResponse.ToegevoegdObject.SoortToegestaanObjectToegevoegd.ToString()
+            Else
+                varantwSoortToegestaanObjectToegevoegd = Nothing
             End If
             varantwClassificatieToegevoegdObject = tmpResponse.ToegevoegdObject.ClassificatieToegevoegdObject.ToString()
 
@@ -187,12 +195,16 @@ Public Class clsRdcApkRvVoertuigGegevens
 
             If tmpResponse.UitgebreideVoertuigGegevens.DatumEersteToelatingSpecified Then
                 varantwDatumEersteToelating = tmpResponse.UitgebreideVoertuigGegevens.DatumEersteToelating
+            Else
+                varantwDatumEersteToelating = DateTime.MinValue
             End If
 
             varAntwEegVoertuigCategorie = tmpResponse.UitgebreideVoertuigGegevens.EegVoertuigCategorie
 
             If tmpResponse.UitgebreideVoertuigGegevens.EegVoertuigUitvoeringToevoegingSpecified Then
                 varAntwEEGVOERTUIGCATAGORIETOEVOEGINGField = tmpResponse.UitgebreideVoertuigGegevens.EegVoertuigUitvoeringToevoeging.ToString()
+            Else
+                varAntwEEGVOERTUIGCATAGORIETOEVOEGINGField = ""
             End If
             varAntwINRICHTINGSOMSCHRIJVINGField = tmpResponse.UitgebreideVoertuigGegevens.InrichtingsOmschrijving
 
@@ -206,6 +218,8 @@ Public Class clsRdcApkRvVoertuigGegevens
 
             If tmpResponse.VervaldatumKeuringSpecified Then
                 varAntwVERVALDATUMKEURINGField = tmpResponse.VervaldatumKeuring
+            Else
+                varAntwVERVALDATUMKEURINGField = DateTime.MinValue
             End If
 
             varAntwSOORTVOERTUIGField = tmpResponse.VoertuigsoortRDW.ToString()
@@ -250,7 +264,7 @@ Public Class clsRdcApkRvVoertuigGegevens
     End Property
 
     ''' <summary>
-    ''' Stays DateTime.MinValue until a response carries VervaldatumKeuringSpecified, so that value
+    ''' DateTime.MinValue when the last response lacked VervaldatumKeuringSpecified, so that value
     ''' means no expiry date was received.
     ''' </summary>
     Private varAntwVERVALDATUMKEURINGField As DateTime
@@ -510,7 +524,7 @@ Public Class clsRdcApkRvVoertuigGegevens
     End Property
 
     ''' <summary>
-    ''' Stays DateTime.MinValue unless a response had DatumEersteToelatingSpecified set.
+    ''' DateTime.MinValue when the last response lacked DatumEersteToelatingSpecified.
     ''' </summary>
     Private varantwDatumEersteToelating As DateTime
     Property prpantwDatumEersteToelating() As DateTime
