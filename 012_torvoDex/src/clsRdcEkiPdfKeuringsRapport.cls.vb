@@ -125,8 +125,11 @@ Public Class clsRdcEkiPdfKeuringsRapport
         Dim lintMod As Integer = varAntwpdfkeuringsrapport.Length Mod 4
         Dim arrOutput As Byte() = Convert.FromBase64String(varAntwpdfkeuringsrapport + "===".Substring(0, (4 - lintMod) Mod 4))
         Dim lobjOutFile As System.IO.FileStream = System.IO.File.Create(parDoelFile)
-        lobjOutFile.Write(arrOutput, 0, arrOutput.Length)
-        lobjOutFile.Close()
+        Try
+            lobjOutFile.Write(arrOutput, 0, arrOutput.Length)
+        Finally
+            lobjOutFile.Close()
+        End Try
 
         Return True
     End Function
