@@ -166,10 +166,11 @@ Public Class clsRdcNapAutoPas
             ' see whether it is a server error. A BERICHT of Nothing means no error was found.
             Err_van_rs6000 = CType(xs.Deserialize(XmlReader), RdcNapXmlTypes.clsXmlBericht).BERICHT
 
-            ' Only one of the two branches writes its fields. Whatever the other branch would set
-            ' keeps its value from an earlier call on this instance.
+            ' Only one of the two branches writes the answer fields. After a server error they
+            ' keep their value from an earlier call on this instance.
             If Err_van_rs6000 Is Nothing Then
                 '-- We kunnen veilig verder!
+                varAntwRdcXmlError = Nothing
                 Dim AVAPA As RdcNapXmlTypes.AANVRAGENAUTOPASANTWOORD
 
                 xs = New XmlSerializer(GetType(RdcNapXmlTypes.clsXmlAVAPA))
