@@ -141,9 +141,10 @@ Public Class RdcTests
 		lokJob.prpKILOMETERSTAND = "40000"
 		lokJob.mtdKilometersOpvoeren(varAlgemeen)
 		Assert.True(lokJob.prpAntwTRENDBREUKAANWEZIG)
-		' The history counts the readings before the one just entered.
-		Assert.Equal(1, lokJob.prpAntwKILOMETERHISTORIECount)
+		' The history counts every reading the service returns, the one just entered last.
+		Assert.Equal(2, lokJob.prpAntwKILOMETERHISTORIECount)
 		Assert.Equal("50000", lokJob.prpAntwKILOMETERHISTORIE(0).prpKILOMETERSTAND)
+		Assert.Equal("40000", lokJob.prpAntwKILOMETERHISTORIE(1).prpKILOMETERSTAND)
 	End Sub
 
 	<Fact>

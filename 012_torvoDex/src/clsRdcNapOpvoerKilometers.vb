@@ -162,7 +162,7 @@ Imports brilariaMethods1000
         End If
 
         ' From here on a field is only assigned when its reply section is present. Absent sections
-        ' leave earlier values in place.
+        ' leave earlier values in place, except the mileage history, which is cleared.
         varAntwAlgemeen = New clsRdcXmlAntwAlgemeen(objOpvoerenKilometerstandAntw.RDCNummer, objOpvoerenKilometerstandAntw.Referentie)
 
         ' Overige kilometerregistraties
@@ -170,6 +170,7 @@ Imports brilariaMethods1000
         If objOpvoerenKilometerstandAntw.KilometerRegistraties Is Nothing Then
             ' The count is kept as text. A missing list yields "0", not an empty string.
             Me.varAntwAANTALKILOMETERTELLERSTANDEN = "0"
+            varAntwKILOMETERHISTORIE = Nothing
         Else
             Me.varAntwAANTALKILOMETERTELLERSTANDEN = objOpvoerenKilometerstandAntw.KilometerRegistraties.Length.ToString
             varAntwKILOMETERHISTORIE = objOpvoerenKilometerstandAntw.KilometerRegistraties
@@ -351,7 +352,7 @@ Imports brilariaMethods1000
                 prpAntwKILOMETERHISTORIECount = 0
             Else
                 If varAntwKILOMETERHISTORIE.Length > 0 Then
-                    If varAntwKILOMETERHISTORIE(varAntwKILOMETERHISTORIE.Length - 1).DatumMutatie <> #12:00:00 AM# And varAntwKILOMETERHISTORIE(varAntwKILOMETERHISTORIE.Length - 1).KilometerStand <> "" Then
+                    If Not (varAntwKILOMETERHISTORIE(varAntwKILOMETERHISTORIE.Length - 1).DatumMutatie <> #12:00:00 AM# And varAntwKILOMETERHISTORIE(varAntwKILOMETERHISTORIE.Length - 1).KilometerStand <> "") Then
                         prpAntwKILOMETERHISTORIECount = varAntwKILOMETERHISTORIE.Length - 1
                     Else
                         prpAntwKILOMETERHISTORIECount = varAntwKILOMETERHISTORIE.Length
