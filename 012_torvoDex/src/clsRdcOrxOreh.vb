@@ -516,9 +516,9 @@ Imports brilariaMethods1000
                 .NaamExporteur = Me.prpNaamExporteur
                 .NummerLegitimatie = Me.varLEGITIMATIENUMMER
                 ' The identity type is taken from the first non-blank character, in either case.
-                ' An empty or Nothing value throws here. A letter other than I, N, P, R or V
-                ' leaves SoortLegitimatie unassigned by this method.
-                Select Case Me.varSOORTLEGITIMATIE.Trim.Substring(0, 1)
+                ' An empty value, or a letter other than I, N, P, R or V, leaves
+                ' SoortLegitimatie unassigned by this method.
+                Select Case Strings.Left(Strings.Trim(Me.varSOORTLEGITIMATIE), 1)
                     Case "i", "I" : .SoortLegitimatie = SoortLegitimatie.I
                     Case "n", "N" : .SoortLegitimatie = SoortLegitimatie.N
                     Case "p", "P" : .SoortLegitimatie = SoortLegitimatie.P
