@@ -474,9 +474,9 @@ Public Class clsRdcTviOpvragen
                 With .PreferenteUitvoeringen
                 End With
               End If
-              ' Unlike the guarded assignments above, this runs even when .Type is Nothing, which
-              ' by the setter's rule empties any description gathered so far.
-              prpAntwUITVOERING = .Type
+              ' Like the guarded assignments above, this only runs when .Type is present, since a
+              ' Nothing would by the setter's rule empty any description gathered so far.
+              If .Type IsNot Nothing Then prpAntwUITVOERING = .Type
             End With
           End If
           '
@@ -577,7 +577,7 @@ Public Class clsRdcTviOpvragen
         ' Nothing clears the field. With "1.6 TDI" stored, "1.6 TDI Highline" replaces it but
         ' "TDI" does not. The three sources in mtdTechnischeVoertuigInformatie (.Type of
         ' Typegegevens, .Uitvoering, then .Type of Uitvoeringgegevens) all pass through this rule,
-        ' so length decides, not call order, except when a Nothing arrives.
+        ' so length decides, not call order.
         If Value Is Nothing OrElse varAntwUitvoering.Length < Value.Length Then
           varAntwUitvoering = Value
         Else
