@@ -55,7 +55,7 @@ Public Class clsRdcXmlError
     ''' part.
     ''' </summary>
     Public Overloads Shared Operator <>(ByVal left As clsRdcXmlError, ByVal right As clsRdcXmlError) As Boolean
-        Return (left.varErrorNumber <> right.varErrorNumber) Or (left.varErrorMessage <> right.varErrorMessage) Or (left.varErrorCat <> right.varErrorCat)
+        Return Not (left = right)
     End Operator
 
     ''' <summary>
