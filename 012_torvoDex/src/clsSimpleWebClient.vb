@@ -22,12 +22,13 @@ Public Class clsSimpleWebClient
 	Public Function getWebFile(ByVal parLink As String, ByVal parTargetFile As String) As String
 		' Returns "" on success and the exception message on failure. Callers must test for an
 		' empty result, since nothing is thrown.
-		Dim varClient As New WebClient
-		Try
-			varClient.DownloadFile(parLink, parTargetFile)
-		Catch ExceptionErr As Exception
-			Return ExceptionErr.Message
-		End Try
+		Using varClient As New WebClient
+			Try
+				varClient.DownloadFile(parLink, parTargetFile)
+			Catch ExceptionErr As Exception
+				Return ExceptionErr.Message
+			End Try
+		End Using
 		Return ""
 	End Function
 
