@@ -83,7 +83,7 @@ Imports System.Runtime.InteropServices
 						Catch ExceptionErr As Exception
 							varRdcXmlError.prpErrorNumber = -1
 							varRdcXmlError.prpErrorMessage = message.Exception.Message
-							If message.Exception.Message.ToUpper.Contains("EXCEPTION") Then
+							If message.Exception.Message.ToUpper.Contains("EXCEPTION") AndAlso message.Exception.Detail IsNot Nothing Then
 								varRdcXmlError.prpRDWMessage = message.Exception.Detail.InnerText
 							End If
 						End Try
@@ -91,7 +91,9 @@ Imports System.Runtime.InteropServices
 
 					varRdcXmlError.prpCode = message.Exception.Code.Name
 					varRdcXmlError.prpActor = message.Exception.Actor
-					If message.Exception.Detail.Value IsNot Nothing Then
+					If message.Exception.Detail Is Nothing Then
+						varRdcXmlError.prpDetail = Nothing
+					ElseIf message.Exception.Detail.Value IsNot Nothing Then
 						varRdcXmlError.prpDetail = message.Exception.Detail.Value
 					Else
 						varRdcXmlError.prpDetail = message.Exception.Detail.InnerText
@@ -140,7 +142,7 @@ Imports System.Runtime.InteropServices
 				Case 13
 				Case 9
 				Case Else
-					writer.Write(Char.ConvertFromUtf32(intHelp))
+					writer.Write(ChrW(intHelp))
 			End Select
 		Loop
 		writer.Flush()
