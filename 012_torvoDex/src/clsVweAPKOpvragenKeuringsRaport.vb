@@ -198,5 +198,6 @@ Public Class clsVweAPKOpvragenKeuringsRaport
         lokStream = System.IO.File.Create(parDoelFile)
         lokStream.Write(lokBytes, 0, lokBytes.Length)
         lokStream.Close()
+        mtdWritePdfKeuringsrapport = True
     End Function
 End Class
