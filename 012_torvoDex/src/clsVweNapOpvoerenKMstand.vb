@@ -189,6 +189,8 @@ Public Class clsVweNapOpvoerenKMstand
     ' only when none is present.
     If objOut Is Nothing Then
       If PrpVweXmlError Is Nothing Then PrpVweXmlError = New clsVweXmlError(-1, "Missend aanroep resultaat", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+    ElseIf objOut.loginresult Is Nothing Then
+      PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
     ElseIf objOut.loginresult.code <> 0 Then
       PrpVweXmlError = New clsVweXmlError(objOut.loginresult.code, objOut.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
     Else
