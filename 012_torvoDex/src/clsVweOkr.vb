@@ -218,6 +218,10 @@ Public Class clsVweOkr
                 PrpVweXmlError = New clsVweXmlError(-1, "Missend aanroep resultaat",
                                                     clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             End If
+        ElseIf lvarResp.loginresult Is Nothing Then
+            PrpVweXmlError = New clsVweXmlError(-1,
+                                                "De vorm van het resultaat wordt niet herkend.",
+                                                clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf lvarResp.loginresult.code <> 0 Then
             PrpVweXmlError = New clsVweXmlError(CInt(lvarResp.loginresult.code),
                                                 lvarResp.loginresult.melding,
@@ -250,7 +254,7 @@ Public Class clsVweOkr
                 End If
                 ' Contains is case-sensitive, so only an uppercase "X" in the answer sets
                 ' prpAntwGeenTeller.
-                If .statuscodetellerstand.Contains("X") Then
+                If .statuscodetellerstand IsNot Nothing AndAlso .statuscodetellerstand.Contains("X") Then
                     prpAntwGeenTeller = True
                 Else
                     prpAntwGeenTeller = False
