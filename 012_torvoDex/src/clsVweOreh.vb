@@ -370,6 +370,7 @@ Imports torvoDex.nl.vwe.diensten.oreh
         ' varOut must start as Nothing. When VersturenV2 throws, the check after the Try then
         ' takes the error path instead of reading a reply.
         varOut = Nothing
+        Me.PrpVweXmlError = Nothing
 
         'Zet voor de WebMethod
         modOmniXmlUtilities.varVweAlgemeen = parVweAlgemeen
@@ -478,6 +479,8 @@ Imports torvoDex.nl.vwe.diensten.oreh
                                                        "Missend aanroep resultaat", _
                                                        clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             End If
+        ElseIf varOut.loginresult Is Nothing Then
+            Me.PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf Not (varOut.loginresult.code = 0) Then
             ' A non-zero login result code means the service refused the request. Its own code and
             ' text are passed on, and no reply data is stored.
