@@ -161,7 +161,7 @@ Public Class clsVweTviOpvragen
 
             ' A nonzero login result code is reported with the service's own code and message, and
             ' none of the answer fields are updated.
-            If XmlTviAnserw.loginresult.code <> 0 Then
+            If XmlTviAnserw.loginresult IsNot Nothing AndAlso XmlTviAnserw.loginresult.code <> 0 Then
                 ' fatale error
                 PrpVweXmlError = New clsVweXmlError(XmlTviAnserw.loginresult.code, XmlTviAnserw.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else
