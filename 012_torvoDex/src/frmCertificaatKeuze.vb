@@ -65,6 +65,7 @@ Public Class frmCertificaatKeuze
             mylist.SubItems.Add(mycertificate.GetExpirationDateString)
             mylist.SubItems.Add(mycertificate.FriendlyName)
         Next
+        MyStore.Close()
         ListView1.Update()
     End Sub
 
