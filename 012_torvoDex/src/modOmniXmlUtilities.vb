@@ -43,25 +43,28 @@ Module modOmniXmlUtilities
 
         Dim store As New X509Store("MY", StoreLocation.CurrentUser)
         store.Open(OpenFlags.ReadOnly)
+        Try
+            ' Needs varRdcAlgemeen to be set before any call; only the serial may be Nothing, in which
+            ' case no certificate is chosen.
+            If varRdcAlgemeen.prpCertificateSerialCode Is Nothing Then Return Nothing
 
-        ' Needs varRdcAlgemeen to be set before any call; only the serial may be Nothing, in which
-        ' case no certificate is chosen.
-        If varRdcAlgemeen.prpCertificateSerialCode Is Nothing Then Return Nothing
-
-        Dim results = store.Certificates.GetEnumerator()
-        While results.MoveNext()
-            Dim tbufCertificate = results.Current()
-            ' Case-insensitive StartsWith plus equal length amounts to an exact serial match
-            ' ignoring case: configured "0a1b" matches a certificate serial "0A1B" but not "0A" or
-            ' "0A1B2C".
-            If varRdcAlgemeen.prpCertificateSerialCode.StartsWith(tbufCertificate.GetSerialNumberString, StringComparison.OrdinalIgnoreCase) Then
-                If varRdcAlgemeen.prpCertificateSerialCode.Length = tbufCertificate.GetSerialNumberString.Length Then
-                    Return tbufCertificate
+            Dim results = store.Certificates.GetEnumerator()
+            While results.MoveNext()
+                Dim tbufCertificate = results.Current()
+                ' Case-insensitive StartsWith plus equal length amounts to an exact serial match
+                ' ignoring case: configured "0a1b" matches a certificate serial "0A1B" but not "0A" or
+                ' "0A1B2C".
+                If varRdcAlgemeen.prpCertificateSerialCode.StartsWith(tbufCertificate.GetSerialNumberString, StringComparison.OrdinalIgnoreCase) Then
+                    If varRdcAlgemeen.prpCertificateSerialCode.Length = tbufCertificate.GetSerialNumberString.Length Then
+                        Return tbufCertificate
+                    End If
                 End If
-            End If
-        End While
+            End While
 
-        Return Nothing
+            Return Nothing
+        Finally
+            store.Close()
+        End Try
 
     End Function
 #End Region
@@ -107,20 +110,23 @@ Module modOmniXmlUtilities
 
         Dim store As New X509Store("MY", StoreLocation.CurrentUser)
         store.Open(OpenFlags.ReadOnly)
+        Try
+            If varVweAlgemeen.prpCertificateSerialCode Is Nothing Then Return Nothing
 
-        If varVweAlgemeen.prpCertificateSerialCode Is Nothing Then Return Nothing
-
-        Dim results = store.Certificates.GetEnumerator()
-        While results.MoveNext()
-            Dim tbufCertificate = results.Current()
-            If varVweAlgemeen.prpCertificateSerialCode.StartsWith(tbufCertificate.GetSerialNumberString, StringComparison.OrdinalIgnoreCase) Then
-                If varVweAlgemeen.prpCertificateSerialCode.Length = tbufCertificate.GetSerialNumberString.Length Then
-                    Return tbufCertificate
+            Dim results = store.Certificates.GetEnumerator()
+            While results.MoveNext()
+                Dim tbufCertificate = results.Current()
+                If varVweAlgemeen.prpCertificateSerialCode.StartsWith(tbufCertificate.GetSerialNumberString, StringComparison.OrdinalIgnoreCase) Then
+                    If varVweAlgemeen.prpCertificateSerialCode.Length = tbufCertificate.GetSerialNumberString.Length Then
+                        Return tbufCertificate
+                    End If
                 End If
-            End If
-        End While
+            End While
 
-        Return Nothing
+            Return Nothing
+        Finally
+            store.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -210,7 +216,7 @@ Module modOmniXmlUtilities
         End If
         Return tbufError
     End Function
-    Public Sub mtdStrSetToNotNothing(ByVal parStringTarget As String, ByVal parStringSource As String)
+    Public Sub mtdStrSetToNotNothing(ByRef parStringTarget As String, ByVal parStringSource As String)
         If parStringSource Is Nothing Then
             parStringTarget = ""
         Else
