@@ -335,7 +335,7 @@ Namespace nl.rdc.diensten.apk
             End If
         End Sub
         
-        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("urn:apkserver#bevestigingSteekproef", RequestNamespace:="urn:apkserver", ResponseNamespace:="urn:apkserver", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("urn:apkserver#aanvraagnietgezieneSteekproef", RequestNamespace:="urn:apkserver", ResponseNamespace:="urn:apkserver", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped),  _
          ActivateExtensionAttribute(Active:=True)>  _
         Public Function aanvraagnietgezieneSteekproef(ByVal Vraag As Aanvraag_ng_steekproef) As <System.Xml.Serialization.XmlElementAttribute("AANVRAAGNIETGEZIENESTEEKPROEFANTWOORD")> AANVRAAGNIETGEZIENESTEEKPROEFANTWOORD
             Dim results() As Object = Me.Invoke("aanvraagnietgezieneSteekproef", New Object() {Vraag})
