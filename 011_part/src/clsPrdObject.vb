@@ -110,6 +110,7 @@ Public Class clsPrdObject
                 .prpPrdDataSet = varPrdData
                 .prpPrdObjectSet = Me
                 .ShowDialog()
+                .Dispose()
             End With
         End If
     End Sub
