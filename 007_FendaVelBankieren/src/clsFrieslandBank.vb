@@ -73,9 +73,8 @@ Friend Class clsFrieslandBank
             Dim varCsvVelden() As String = mtdSplitCsv(varTextLine, ",")
             Dim varRekeningNummerAlleenNumeriek As String = mtdDelimitingQuotes(Replace(varCsvVelden(enmCsvVeld.encRekNr), ".", "").Trim())
             varRekeningNummer = fncCLng(varRekeningNummerAlleenNumeriek)
-            ' One invalid account number on any row aborts the whole file, even when the row
-            ' belongs to another account.
-            If Not mtdBanknummer(varRekeningNummer) Then Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", varRekeningNummer, parFileStream.Name))
+            ' An invalid account number aborts the file only on a row of the requested account.
+            If varRekeningNummer = parRekeningNummer AndAlso Not mtdBanknummer(varRekeningNummer) Then Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", varRekeningNummer, parFileStream.Name))
             If varRekeningNummer = parRekeningNummer Then
                 ' Only EUR is accepted. Any other currency on a row of this account aborts the
                 ' file.

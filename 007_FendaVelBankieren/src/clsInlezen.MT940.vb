@@ -374,7 +374,7 @@ Friend Class clsInlezenMT940
         Catch ex2 As InvalidCastException
             varRekNr = -1
         End Try
-        If varRekNr <> -1 AndAlso Not mtdBanknummer(varRekNr) Then
+        If varRekNr = parRekeningNummer AndAlso Not mtdBanknummer(varRekNr) Then
             Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", varRekNr, parAfschriftenFolderFileExt))
         End If
         ' Any statement for another account is skipped. In removal mode this also marks that the

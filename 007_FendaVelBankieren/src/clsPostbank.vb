@@ -54,9 +54,8 @@ Friend Class clsPostbank
             ' eleven-test.
             If strLine.Length < 10 Then GoTo skip_line
             strRekeningNummer = Left(strLine, 10)
-            ' Every account number is checked, not only the requested one, so one bad number
-            ' anywhere aborts the whole import.
-            If Not mtdBanknummer(strRekeningNummer) Then
+            ' Only the requested account's number is checked; other accounts are skipped below.
+            If strRekeningNummer = Format$(parRekeningNummer, "0000000000") AndAlso Not mtdBanknummer(strRekeningNummer) Then
                 Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", strRekeningNummer, parFileStream.Name))
             End If
 
@@ -214,12 +213,12 @@ skip_line:
 
 
             FileRekNr = fncCLng(objMutatieCSVFields(enmGirotelCsvVeld.encRekNr))
-            If Not mtdBanknummer(FileRekNr) Then
+            If FileRekNr = parRekeningNummer AndAlso Not mtdBanknummer(FileRekNr) Then
                 Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", FileRekNr, parFileStream.Name))
             End If
 
 
-            ' Lines of other accounts are still checked above but otherwise ignored.
+            ' Lines of other accounts are ignored.
             If FileRekNr = parRekeningNummer Then
                 dtmFileRekeningAfschrift = mtdDateFromJJJJMMDD(objMutatieCSVFields(enmGirotelCsvVeld.encMutatieBoekDatum))
 
@@ -363,9 +362,9 @@ skip_line:
 
             lonRekeningNummer = fncCLng(mtdDelimitingQuotes(objMutatieCSVFields(enmMijnPostbankCsvVeld.encRekNr)))
 
-            ' As in the other readers, a bad account number on any line aborts the import, even
-            ' for other accounts.
-            If Not mtdBanknummer(lonRekeningNummer) Then
+            ' As in the other readers, only a bad number of the requested account aborts the
+            ' import.
+            If lonRekeningNummer = parRekeningNummer AndAlso Not mtdBanknummer(lonRekeningNummer) Then
                 Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", lonRekeningNummer, parFileStream.Name))
             End If
 

@@ -101,9 +101,9 @@ Friend Class clsRaboBank
             ' without any check.
             If l_regel.Length >= 10 Then
                 l_rekeningnummer = Left$(l_regel, 10)
-                ' Every line's account number is validated, not just the chosen account's. One
-                ' invalid account anywhere in the file aborts the import.
-                If mtdBanknummer(l_rekeningnummer) = False Then
+                ' Only the chosen account's number is validated; lines of other accounts are
+                ' skipped below.
+                If l_rekeningnummer = Format$(parRekeningNummer, "0000000000") AndAlso mtdBanknummer(l_rekeningnummer) = False Then
                     Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", l_rekeningnummer, parFileStream.Name))
                 End If
                 ' Comparison is done on the 10-character zero-padded text. For example,
@@ -206,7 +206,7 @@ Friend Class clsRaboBank
                 ' mtdDelimitingQuotes.
                 Dim r_velden() As String = mtdSplitCsv(l_regel)
                 l_rekeningnummer = fncCLng(mtdDelimitingQuotes(r_velden(enmCvsVeld.encRekNr)))
-                If mtdBanknummer(l_rekeningnummer) = False Then
+                If l_rekeningnummer = parRekeningNummer AndAlso mtdBanknummer(l_rekeningnummer) = False Then
                     Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", l_rekeningnummer, parFileStream.Name))
                 End If
                 If l_rekeningnummer = parRekeningNummer Then
@@ -300,7 +300,7 @@ Friend Class clsRaboBank
                     Throw New clsExceptionBankieren(String.Format("Het importbestand {0} is verminkt.", parFileStream.Name))
                 End If
                 l_rekeningnummer = Left$(l_regel, 10)
-                If mtdBanknummer(l_rekeningnummer) = False Then
+                If l_rekeningnummer = Format$(parRekeningNummer, "0000000000") AndAlso mtdBanknummer(l_rekeningnummer) = False Then
                     Throw New clsExceptionBankieren(String.Format("Het rekeningnummer {0} in het importbestand {1} voldoet niet aan de elfproef of is op een andere manier onjuist", l_rekeningnummer, parFileStream.Name))
                 End If
                 ' For an account that was not chosen, its type-3 record and follow-up records
