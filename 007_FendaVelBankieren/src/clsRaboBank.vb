@@ -94,9 +94,11 @@ Friend Class clsRaboBank
         Dim l_regel As String
         Dim l_omschrijving As System.Text.StringBuilder
         Dim l_rekeningnummer As String
+        Dim l_regelnummer As Integer
 
         Do While l_streamReader.Peek <> -1
             l_regel = l_streamReader.ReadLine()
+            l_regelnummer += 1
             ' Lines shorter than 10 characters, such as a trailing blank line, are skipped
             ' without any check.
             If l_regel.Length >= 10 Then
@@ -126,7 +128,7 @@ Friend Class clsRaboBank
                         l_clsBankAfschriftMutatie.prpMutatieBedrag = -l_clsBankAfschriftMutatie.prpMutatieBedrag
                     ElseIf Mid$(l_regel, 22, 1).ToUpper = "C" Then
                     Else
-                        Throw New clsExceptionBankieren("Bestand " & parFileStream.Name & " is verminkt op regel " & l_clsBankAfschriftMutatie.prpRegelnummer.ToString)
+                        Throw New clsExceptionBankieren("Bestand " & parFileStream.Name & " is verminkt op regel " & l_regelnummer.ToString)
                     End If
                     ' The letter P is removed from the counter-account field so that the
                     ' remaining digits convert to a Long.
@@ -197,9 +199,11 @@ Friend Class clsRaboBank
         Dim l_omschrijving As System.Text.StringBuilder
         Dim l_omschrijvingHulpString As String
         Dim l_rekeningnummer As Long
+        Dim l_regelnummer As Integer
 
         Do While l_streamReader.Peek <> -1
             l_regel = l_streamReader.ReadLine()
+            l_regelnummer += 1
             If l_regel.Length >= 10 Then
                 ' The split fields keep their surrounding quotes. The account,
                 ' counter-account, name and description fields are stripped of them with
@@ -223,7 +227,7 @@ Friend Class clsRaboBank
                         l_clsBankAfschriftMutatie.prpMutatieBedrag = -l_clsBankAfschriftMutatie.prpMutatieBedrag
                     ElseIf r_velden(enmCvsVeld.encDebetCreditCode).ToUpper = """C""" Then
                     Else
-                        Throw New clsExceptionBankieren("Bestand " & parFileStream.Name & " is verminkt op regel " & l_clsBankAfschriftMutatie.prpRegelnummer.ToString)
+                        Throw New clsExceptionBankieren("Bestand " & parFileStream.Name & " is verminkt op regel " & l_regelnummer.ToString)
                     End If
                     l_clsBankAfschriftMutatie.prpTegenrekeningNummer = fncCLng(Replace(mtdDelimitingQuotes(r_velden(enmCvsVeld.encTegenRekNr)), "P", ""))
                     l_clsBankAfschriftMutatie.prpNaamTegenrekeningHouder = Trim$(mtdDelimitingQuotes(r_velden(enmCvsVeld.encNaamTegenrekeninghouder)))
