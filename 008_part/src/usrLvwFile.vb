@@ -723,7 +723,6 @@ Public Class usrLvwFile
             ' Geen folder geselecteerd
             ' ---
             If varLvwFileFolderName = "" Then
-                EndUpdate()
                 Exit Sub
             End If
 
@@ -731,7 +730,6 @@ Public Class usrLvwFile
             varDirectoryInfo = New IO.DirectoryInfo(varLvwFileFolderName)
 
             If Not varDirectoryInfo.Exists Then
-                EndUpdate()
                 Exit Sub
             End If
 
