@@ -125,6 +125,8 @@ Public Class clsDlgFolder
         ' Until the form has closed once, this field keeps its default, and a default Result of 0
         ' reads as encDlgResultOk.
         varDlgClsDataExtra = parDlgFrmDataExtra
+        ' form is gesloten
+        varDlgFormLoaded = False
         ' The folder is saved only on OK and only when a registry subkey was supplied. Cancel and
         ' error results leave the registry untouched.
         If varDlgClsDataExtra.vtvDlgClsDataExtraResult = enmDlgResult.encDlgResultOk Then
@@ -136,9 +138,6 @@ Public Class clsDlgFolder
                                     varDlgClsData.vtvDlgClsDataFolderName)
             End If
         End If ' encDlgResultOk
-
-        ' form is gesloten
-        varDlgFormLoaded = False
     End Sub
 
     ''<summary>
