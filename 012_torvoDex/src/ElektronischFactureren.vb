@@ -36,6 +36,8 @@ Public Class ElektronischFactureren
             result = True
         Catch ex As Exception
             result = False
+        Finally
+            client.Dispose()
         End Try
 
         Return result
