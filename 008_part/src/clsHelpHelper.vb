@@ -22,7 +22,7 @@ Public Class clsHelpHelper
     Public Function mtdHelpOnNumber(ByVal parHwnd As Integer, ByVal parHelpContextID As Integer) As Boolean
         If varHelpFile = "" OrElse Not IO.File.Exists(varHelpFile) Then Return False
         Try
-            Process.Start(New ProcessStartInfo(varHelpFile) With {.UseShellExecute = True})
+            Process.Start(New ProcessStartInfo(varHelpFile) With {.UseShellExecute = True})?.Dispose()
             Return True
         Catch
             Return False

@@ -375,7 +375,7 @@ Partial Public Class MailAttachmentsControl
             .UseShellExecute = True
         End With
         Try
-            Process.Start(vrProcessStartInfo)
+            Process.Start(vrProcessStartInfo)?.Dispose()
             Return True
         Catch ex As Exception
             Return False
