@@ -408,6 +408,14 @@ Public Class usrPrdImportSelectieBron
 
       End If
 
+    Else
+      lblSelectieMelding.Text = "De geselecteerde file kan niet geïmporteerd worden"
+      lblSelectieMelding.Visible = True
+      lblSelectieMelding.mtdLblStatusShow(usrLbl.enmLblStatus.encLblStatusError)
+      'desActiveer knop
+      RaiseEvent evtButtonEnable(False, frmCtrWizard.enmCtrWizardButton.encCtrWizardButtonVolgende)
+      'exit with an error
+      Exit Sub
     End If
 
     'initialize lblSelectieMesage
