@@ -162,9 +162,9 @@ Public Class usrBupSelecteerDoelMap
         Set(ByVal Value As String)
             Me.edtWachtwoord.Text = Value
             Me.edtWachtwoordBevestig.Text = Value
-            ' An empty value leaves the password group as it is. A non-empty value goes through
-            ' the caption toggle.
-            If Value <> "" Then mtdExtraOpties()
+            ' An empty value leaves the password group as it is. A non-empty value opens it when
+            ' it is closed.
+            If Value <> "" AndAlso btnExtraOpties.Text = "&Wachtwoord instellen" Then mtdExtraOpties()
         End Set
     End Property
 
