@@ -160,6 +160,7 @@ Imports brilariaMethods1000
             PrpRdcXmlError = modOmniXmlUtilities.mtdRdcXmlPrepareErrorInfo()
             Exit Sub
         End If
+        PrpRdcXmlError = Nothing
 
         ' From here on a field is only assigned when its reply section is present. Absent sections
         ' leave earlier values in place, except the mileage history, which is cleared.
