@@ -52,7 +52,7 @@ Public Class clsVweXmlError
     ''' Compares only number, message and category. Code, actor and detail play no part.
     ''' </summary>
     Public Overloads Shared Operator <>(ByVal left As clsVweXmlError, ByVal right As clsVweXmlError) As Boolean
-        Return (left.varErrorNumber <> right.varErrorNumber) Or (left.varErrorMessage <> right.varErrorMessage) Or (left.varErrorCat <> right.varErrorCat)
+        Return Not (left = right)
     End Operator
 
     ''' <summary>
