@@ -196,8 +196,11 @@ Public Class clsVweAPKOpvragenKeuringsRaport
         lokBytes = System.Convert.FromBase64String(prpAntwpdfkeuringsrapport & "===".Substring(0, (4 - lokBase64modulo) Mod 4))
         ' File.Create overwrites an existing target file, and a bad path throws here.
         lokStream = System.IO.File.Create(parDoelFile)
-        lokStream.Write(lokBytes, 0, lokBytes.Length)
-        lokStream.Close()
+        Try
+            lokStream.Write(lokBytes, 0, lokBytes.Length)
+        Finally
+            lokStream.Close()
+        End Try
         mtdWritePdfKeuringsrapport = True
     End Function
 End Class
