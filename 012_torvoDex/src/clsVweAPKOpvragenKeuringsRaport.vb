@@ -99,7 +99,9 @@ Public Class clsVweAPKOpvragenKeuringsRaport
         Else
             ' Answer fields are replaced only when the login code is 0. On any other code they
             ' keep the values from an earlier call.
-            If lokDataUt.loginresult.code <> 0 Then
+            If lokDataUt.loginresult Is Nothing Then
+                PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            ElseIf lokDataUt.loginresult.code <> 0 Then
                 PrpVweXmlError = New clsVweXmlError(lokDataUt.loginresult.code, lokDataUt.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else
                 ' A successful call clears the error left by a previous failed call.

@@ -434,7 +434,9 @@ Public Class clsVweApk2Melden
         Else
             ' A nonzero login code is a refusal by the service. Its code and message become the
             ' error, and the answer fields keep their values from the last successful call.
-            If lokOmniResultaat.loginresult.code <> 0 Then
+            If lokOmniResultaat.loginresult Is Nothing Then
+                PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            ElseIf lokOmniResultaat.loginresult.code <> 0 Then
                 '' Aanroep niet okay....
                 PrpVweXmlError = New clsVweXmlError(CType(lokOmniResultaat.loginresult.code, Integer), lokOmniResultaat.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else

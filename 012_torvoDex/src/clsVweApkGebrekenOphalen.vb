@@ -115,7 +115,9 @@ Public Class clsVweApkGebrekenOphalen
         Else
             ' A nonzero login code is fatal. The response fields below then keep their values from
             ' the previous successful fetch.
-            If lintInfoO.loginresult.code <> 0 Then
+            If lintInfoO.loginresult Is Nothing Then
+                PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            ElseIf lintInfoO.loginresult.code <> 0 Then
                 PrpVweXmlError = New clsVweXmlError(CInt(lintInfoO.loginresult.code), lintInfoO.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else
                 ' A successful login clears any error left over from an earlier call.

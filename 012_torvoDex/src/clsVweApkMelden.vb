@@ -281,6 +281,8 @@ Public Class clsVweApkMelden
         ' successful call left.
         If varAPK_XMLOutVersturen Is Nothing Then
             If PrpVweXmlError Is Nothing Then PrpVweXmlError = New clsVweXmlError(-1, "Missend aanroep resultaat", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+        ElseIf varAPK_XMLOutVersturen.loginresult Is Nothing Then
+            PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf varAPK_XMLOutVersturen.loginresult.code <> 0 Then
             PrpVweXmlError = New clsVweXmlError(CInt(varAPK_XMLOutVersturen.loginresult.code), varAPK_XMLOutVersturen.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         Else

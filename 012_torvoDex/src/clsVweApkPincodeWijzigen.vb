@@ -122,7 +122,9 @@ Public Class clsVweApkPincodeWijzigen
         Else
             ' Answer fields are replaced only when the login code is 0. On any other code the
             ' values from an earlier call stay readable.
-            If lokDataUt.loginresult.code <> 0 Then
+            If lokDataUt.loginresult Is Nothing Then
+                PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            ElseIf lokDataUt.loginresult.code <> 0 Then
                 PrpVweXmlError = New clsVweXmlError(lokDataUt.loginresult.code, lokDataUt.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else
                 ' Clears any error from a previous call so that Nothing means the last call

@@ -137,6 +137,8 @@ Public Class clsVweApkSteekproef
             If PrpVweXmlError Is Nothing Then
                 PrpVweXmlError = New clsVweXmlError(-1, "Missend aanroep resultaat", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             End If
+        ElseIf varOutputData.loginresult Is Nothing Then
+            PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf Not varOutputData.loginresult.code = 0 Then
             ' A non-zero login code from the service becomes the error, and the reply fields are
             ' not updated.

@@ -265,7 +265,9 @@ Public Class clsVweNapAanvragenPas
         Else
             ' Code 0 means the login succeeded; any other code is the server's own error and
             ' message, stored as fatal.
-            If varNapAanvragenpasRsp.loginresult.code <> 0 Then
+            If varNapAanvragenpasRsp.loginresult Is Nothing Then
+                PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            ElseIf varNapAanvragenpasRsp.loginresult.code <> 0 Then
                 PrpVweXmlError = New clsVweXmlError(varNapAanvragenpasRsp.loginresult.code, varNapAanvragenpasRsp.loginresult.melding, _
                     clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else

@@ -256,6 +256,10 @@
 
         ' A nonzero login result code means the service rejected the call. Its code and message
         ' are passed on and nothing from this response is stored.
+        If objACOut.loginresult Is Nothing Then
+            PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            Exit Sub
+        End If
         If objACOut.loginresult.code <> 0 Then
             With objACOut
                 PrpVweXmlError = New clsVweXmlError(.loginresult.code, .loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)

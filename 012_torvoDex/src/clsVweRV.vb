@@ -101,6 +101,8 @@ Imports torvoDex.nl.vwe.xmlmode_easyRV
                 ' error with number -1.
                 PrpVweXmlError = New clsVweXmlError(-1, "Missend aanroep resultaat", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             End If
+        ElseIf Service.loginresult Is Nothing Then
+            PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf Service.loginresult.code <> 0 Then
             ' A non-zero login result code is treated as fatal. The service's own code and message
             ' become the error.
