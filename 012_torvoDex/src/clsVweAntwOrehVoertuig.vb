@@ -29,7 +29,7 @@
         varuitvoerkenteken = paruitvoerkenteken
         ' Any "X" anywhere in the status code counts as "no counter". The check is case-sensitive,
         ' so "x" does not.
-        If parstatuscodetellerstand.Contains("X") Then
+        If parstatuscodetellerstand IsNot Nothing AndAlso parstatuscodetellerstand.Contains("X") Then
             ' Geen teller
             prpGeenTeller = True
             ' In this branch prpTellerEenheid is never set and keeps the enum default value 0.

@@ -32,8 +32,8 @@ Public Class clsVweAntwVoertuig
 
         ' The status code is checked first. Any "X" means no counter: the reading becomes 0
         ' whatever parTellerstand holds, and the unit is left at its default. A Nothing status
-        ' code throws NullReferenceException.
-        If parStatuscodetellerstand.Contains("X") Then
+        ' code counts as a counter.
+        If parStatuscodetellerstand IsNot Nothing AndAlso parStatuscodetellerstand.Contains("X") Then
             prpGeenTeller = True
             prpKilometerStand = 0
         Else

@@ -59,8 +59,9 @@ Public Class clsVweOrbAntwVoertuig
         varAntwMeldcode = parmeldcode
 
         ' Any "X" anywhere in the status code means the car has no odometer, and then the unit is
-        ' never set, so it keeps the enum's default value. A Nothing status code throws here.
-        If parstatuscodetellerstand.Contains("X") Then
+        ' never set, so it keeps the enum's default value. A Nothing status code counts as an
+        ' odometer.
+        If parstatuscodetellerstand IsNot Nothing AndAlso parstatuscodetellerstand.Contains("X") Then
             varAntwGeenTeller = True
         Else
             varAntwGeenTeller = False
