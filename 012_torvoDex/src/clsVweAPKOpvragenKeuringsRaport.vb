@@ -76,6 +76,7 @@ Public Class clsVweAPKOpvragenKeuringsRaport
         ' The final argument is True only when an easy key code is set.
         modOmniXmlUtilities.mtdSetupVweConnectionProperties(lokService, conServiceNameIntern, Not (String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)))
 
+        PrpVweXmlError = Nothing
         Try
             lokDataUt = lokService.OpvragenKeuringsrapport(lokDataIn)
         Catch Err As Exception

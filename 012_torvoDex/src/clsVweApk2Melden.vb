@@ -408,6 +408,7 @@ Public Class clsVweApk2Melden
         tmpVweEasyKey = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
         mtdSetupVweConnectionProperties(lokService, conServiceNameIntern, tmpVweEasyKey)
 
+        PrpVweXmlError = Nothing
         ' Any exception from the service call is caught and stored as a fatal error rather than
         ' raised. The caller must check PrpVweXmlError after mtdAPKMelden.
         Try

@@ -89,6 +89,7 @@ Public Class clsVweApkGebrekenOphalen
         lboolSimulate = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
 
         mtdSetupVweConnectionProperties(lvwsAPKv4, conServiceNameIntern, lboolSimulate)
+        PrpVweXmlError = Nothing
         Try
             lintInfoO = lvwsAPKv4.OpvragenGebreken(lintInfoI)
         Catch lobjException As Exception

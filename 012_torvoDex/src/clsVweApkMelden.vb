@@ -261,6 +261,7 @@ Public Class clsVweApkMelden
         ' A null or empty easy key code both mean the easy key mode is off.
         Dim blnEasyKey As Boolean = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
         modOmniXmlUtilities.mtdSetupVweConnectionProperties(varAPKV3, conServiceNameIntern, blnEasyKey)
+        PrpVweXmlError = Nothing
         ' Exceptions from the call are not rethrown. They end up as a fatal clsVweXmlError.
         Try
             varAPK_XMLOutVersturen = varAPKV3.VersturenV3(varAPK_XMLInVersturen)

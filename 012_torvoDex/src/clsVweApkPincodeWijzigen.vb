@@ -99,6 +99,7 @@ Public Class clsVweApkPincodeWijzigen
         ' The final argument is True only when an easy key code is set.
         modOmniXmlUtilities.mtdSetupVweConnectionProperties(lokService, conServiceNameIntern, Not (String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)))
 
+        PrpVweXmlError = Nothing
         Try
             lokDataUt = lokService.WijzigKmPincode(lokDataIn)
         Catch Err As Exception

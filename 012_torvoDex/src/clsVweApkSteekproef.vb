@@ -115,6 +115,7 @@ Public Class clsVweApkSteekproef
         End With 'varInputData
         ' The last argument is True only when an easy key code is filled in.
         mtdSetupVweConnectionProperties(objApkService, conServiceNameIntern, Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode))
+        PrpVweXmlError = Nothing
         Try
             varOutputData = objApkService.SteekproefGezienV2(varInputData)
         Catch ex As System.Exception

@@ -235,6 +235,7 @@ Public Class clsVweNapAanvragenPas
         Dim varUseEasyKey As Boolean = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
         mtdSetupVweConnectionProperties(varNapWsGlobal, conServiceNameIntern, varUseEasyKey)
 
+        PrpVweXmlError = Nothing
         Try
             ' If this throws, the assignment never happens and the response stays Nothing, so the
             ' catch stores the exception message with code -1.

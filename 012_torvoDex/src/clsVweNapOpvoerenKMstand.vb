@@ -168,6 +168,7 @@ Public Class clsVweNapOpvoerenKMstand
 
     modOmniXmlUtilities.mtdSetupVweConnectionProperties(objWS, conServiceNameIntern, boolConnect)
 
+    PrpVweXmlError = Nothing
     ' Any exception from the service call is caught and stored as a fatal clsVweXmlError with code
     ' -1, so a COM caller must check PrpVweXmlError rather than expect an exception.
     Try

@@ -185,6 +185,7 @@ Public Class clsVweOkr
         ' Whether an easy key code is set decides how the connection is set up.
         Dim lvarIsEasyKey As Boolean = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
         mtdSetupVweConnectionProperties(lvarWS, conServiceNameIntern, lvarIsEasyKey)
+        PrpVweXmlError = Nothing
         Try
             lvarResp = lvarWS.RegistrerenTellerstand(lvarReq)
 
@@ -211,8 +212,7 @@ Public Class clsVweOkr
         End Try
 
         ' The catch may already have stored an error with the exception text, so a generic message
-        ' is only added when none is present. An error left from an earlier call is also kept
-        ' here.
+        ' is only added when none is present.
         If lvarResp Is Nothing Then
             If PrpVweXmlError Is Nothing Then
                 PrpVweXmlError = New clsVweXmlError(-1, "Missend aanroep resultaat",

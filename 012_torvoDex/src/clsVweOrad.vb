@@ -177,6 +177,7 @@
 
         mtdSetupVweConnectionProperties(objWsORAD, conServiceNameIntern, blnIsEasyKey)
 
+        PrpVweXmlError = Nothing
         ' Transport and SOAP failures land here; the exception message becomes the error text with
         ' code -1.
         Try

@@ -226,6 +226,7 @@
 
         mtdSetupVweConnectionProperties(objWsORB, conServiceNameIntern, blnIsEasyKey)
 
+        PrpVweXmlError = Nothing
         ' Transport and SOAP failures land here; the exception message becomes the error text with
         ' code -1.
         Try
