@@ -24,7 +24,7 @@ Namespace nl.rdc.accxml
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.Url = "https://services.rdc.nl/nap/2.0 "
+            Me.Url = "https://services.rdc.nl/nap/2.0"
             ' Default credentials are switched on automatically only for a localhost URL on port
             ' 1024 or higher. The false flag marks that as automatic, so a later Url change may
             ' undo it.
