@@ -82,6 +82,27 @@ Public Class BankTests
 		Assert.Contains("Huur januari", lokMutaties(0).prpOmschrijving)
 	End Sub
 
+	''' <summary>A reversed debit (RD) is a credit, so the statement's balance still holds.</summary>
+	<Fact>
+	Public Sub Mt940ReversedDebitIsACredit()
+		Dim lokMap As String = mtdMap("ing.sta")
+		Dim lokBestand As String = Path.Combine(lokMap, "ing.sta")
+		File.WriteAllText(lokBestand, File.ReadAllText(lokBestand).Replace("0105D25,50", "0105RD25,50").Replace("EUR1074,50", "EUR1125,50"))
+		Dim lokOntvangen As clsOntvangen = mtdInlezen(lokMap, "123456789", clsBankRekening.enmBankSoort.encING)
+		Assert.Empty(lokOntvangen.varFouten)
+		Assert.Equal({25.5D, 100D}, New List(Of clsBankAfschriftMutatie)(Assert.Single(lokOntvangen.varAfschriften).prpBankAfschriftMutaties).ConvertAll(Function(m) m.prpMutatieBedrag))
+	End Sub
+
+	''' <summary>A line of another account that fails the eleven-test does not stop the account's import.</summary>
+	<Fact>
+	Public Sub OtherAccountFailingTheElevenTestIsSkipped()
+		Dim lokMap As String = mtdMap("ing.csv")
+		File.AppendAllText(Path.Combine(lokMap, "ing.csv"), "1234567890;05-01-2024;Af;1,00;987654306;Proefrekening" & vbCrLf)
+		Dim lokOntvangen As clsOntvangen = mtdInlezen(lokMap, "123456789", clsBankRekening.enmBankSoort.encING)
+		Assert.Empty(lokOntvangen.varFouten)
+		Assert.Equal(100D, Assert.Single(lokOntvangen.varAfschriften).prpBankAfschriftMutaties(1).prpMutatieBedrag)
+	End Sub
+
 	<Fact>
 	Public Sub FileArrivingInWatchedFolderIsRead()
 		Dim lokMap As String = mtdMap()
