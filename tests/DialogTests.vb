@@ -111,6 +111,20 @@ Public Class DialogTests
 		Assert.Equal("c.mdb", lokDialog.prpDlgClsDataGet.vtvDlgClsDataFileExtName)
 	End Sub
 
+	''' <summary>File save: a name whose extension differs from the filter's only in case keeps it as typed.</summary>
+	<Fact>
+	Public Sub SaveKeepsTheExtensionInAnyCase()
+		Dim lokData As clsDlgFolder.vtpDlgClsData = mtdDataNew(clsDlgFolder.enmDlgDialogType.encDlgDialogTypeFileSave)
+		lokData.vtvDlgClsDataExtEnable = True
+		lokData.vtvDlgClsDataExtRange = "Administraties (*.mdb)|*.mdb"
+		lokData.vtvDlgClsDataFileExtName = "brief.MDB"
+		Dim lokDialog As New clsDlgFolder
+		lokDialog.prpDlgClsDataSet = lokData
+		mtdModalRun(Of frmDlgFolder)(AddressOf lokDialog.mtdDlgFormOpen, Sub(f) mtdCtl(Of Button)(f, "usrBtnFolderOk").PerformClick())
+		Assert.Equal(clsDlgFolder.enmDlgResult.encDlgResultOk, lokDialog.prpDlgClsDataExtraGet.vtvDlgClsDataExtraResult)
+		Assert.Equal("brief.MDB", lokDialog.prpDlgClsDataGet.vtvDlgClsDataFileExtName)
+	End Sub
+
 	''' <summary>
 	''' File open with SQL support: the SQL-servers button expands the tree to this machine's SQL server
 	''' (MariaDB, .ci/run), whose login is asked in frmSqlLoginSettings; a database picked in the list comes
