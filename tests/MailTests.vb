@@ -69,7 +69,7 @@ Public Class MailTests
 		mtdBijlageGelijk(1, varXml)
 		' SmtpMailer: one attachment, the login through SmtpHostAndLoginset
 		Dim lokMailer As New SmtpMailer("localhost", varServer.prpPort) With {.AddressFrom = "kassa@garage.test"}
-		lokMailer.SmtpHostAndLoginset("127.0.0.1", "piet", "x")
+		Assert.True(lokMailer.SmtpHostAndLoginset("127.0.0.1", "piet", "x"))
 		lokMailer.SimpleSendMail("klant@example.test", "Los", "Een bijlage", varXml)
 		Assert.Contains("X-Auth-User: piet", mtdBericht(2))
 		mtdBijlageGelijk(2, varXml)
@@ -102,6 +102,9 @@ Public Class MailTests
 		Dim lokPort As Integer = CType(lokVrij.LocalEndpoint, IPEndPoint).Port
 		lokVrij.Stop()
 		Assert.False(lokFactureren.TestSmtpServer("kassa@garage.test", "Garage", lokPort, "127.0.0.1", "", ""))
+		' SmtpMailer passes the failed send on to its caller
+		Dim lokMailer As New SmtpMailer("127.0.0.1", lokPort) With {.AddressFrom = "kassa@garage.test"}
+		Assert.ThrowsAny(Of Exception)(Sub() lokMailer.SimpleSendMail("klant@example.test", "Los", "Een bijlage", varXml))
 	End Sub
 
 	<Fact>
