@@ -22,6 +22,8 @@ Public Class RdcTests
 		Assert.Equal(1, lokJob.PrpAntwAFKEURCODECount)
 		Assert.Equal("5", lokJob.prpAntwAFKEURCODE(0))
 		Assert.Equal("2", lokJob.prpAntwAFKEURAANTAL(0))
+		Assert.Equal(0, lokJob.PrpAntwADVIESCODECount)
+		Assert.Null(lokJob.prpAntwADVIESCODE(0))
 		Assert.Equal(varVandaag.AddYears(1).ToString("yyyy-MM-dd"), lokJob.prpAntwVERVALDATUMKEURING)
 	End Sub
 
@@ -179,6 +181,9 @@ Public Class RdcTests
 		lokJob.mtdOnlineExportMelden(varAlgemeen)
 		Assert.Null(lokJob.PrpRdcXmlError)
 		Assert.Equal({"EX-OR03AA", "Export BV", "X1", "Export"}, {lokJob.prpAntwExportKenteken, lokJob.prpAntwExporteurNaam, lokJob.prpAntwExporteurNummerLegitimatie, lokJob.prpAntwRDWVoertuigStatus})
+		' without an identity type the call still goes out
+		Dim lokZonderSoort As New clsRdcOrxOreh With {.prpKENTEKEN = "OR04AA", .prpMELDCODE = "7777", .prpBEDRIJFSNUMMER = "55", .prpAFGELEZENKILOMETERSTAND = "70000", .prpNaamExporteur = "Export BV", .prpLEGITIMATIENUMMER = "X1"}
+		Assert.Null(Record.Exception(Sub() lokZonderSoort.mtdOnlineExportMelden(varAlgemeen)))
 	End Sub
 
 	<Fact>
