@@ -69,6 +69,9 @@ Public Class VweTests
 		Assert.Null(lokRapport.PrpVweXmlError)
 		Assert.True(lokRapport.prpAntwOpvragenkeuringsrapporttransactieok)
 		Assert.Contains(varKenteken, Text.Encoding.ASCII.GetString(Convert.FromBase64String(lokRapport.prpAntwpdfkeuringsrapport)))
+		Dim lokPdf As String = IO.Path.GetTempFileName
+		Assert.True(lokRapport.mtdWritePdfKeuringsrapport(lokPdf))
+		IO.File.Delete(lokPdf)
 	End Sub
 
 	<Fact>
