@@ -146,8 +146,8 @@ Public Class BackupTests
 
 	''' <summary>
 	''' Jobs 1, 4 and 6: two administrations backed up with a password into one .ssb; restored from the
-	''' choice page, where the wrong password keeps Volgende disabled and the right one enables it; both
-	''' come back byte for byte in the JET folder.
+	''' choice page, where an unreadable backup and the wrong password keep Volgende disabled and the right
+	''' one enables it; both come back byte for byte in the JET folder.
 	''' </summary>
 	<Fact>
 	Public Sub AccessBackupWithPasswordRestoresIntoAnotherFolder()
@@ -155,7 +155,9 @@ Public Class BackupTests
 		mtdAssertOk(lokMade)
 		Dim lokBackup As String = Directory.GetFiles(varBupFolder, "*.ssb").Single
 
+		File.WriteAllBytes(Path.Combine(varBupFolder, "Kapot.ssb"), New Byte(1000) {})
 		Dim lokWrongDisabled As Boolean = False
+		Dim lokBrokenDisabled As Boolean = False
 		Dim lokRestored As clsBupObject = mtdWizardRun(mtdAccessData("BACKUP", varAdmFolder, "Admin1.mdb"),
 			mtdOn(Of usrBupF0MakenOfTerugZetten)(Function(w, p)
 				                                     mtdFind(p, "optBupMaken").CheckedIndex = 1
@@ -163,8 +165,11 @@ Public Class BackupTests
 			                                     End Function),
 			mtdOn(Of usrBupSelecteerBronBestand)(Function(w, p)
 				                                     Dim lokList As ListView = CType(mtdFind(p, "LvwDataSelect"), ListView)
-				                                     Dim lokItem As ListViewItem = lokList.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems(1).Text = ".ssb")
-				                                     If lokItem Is Nothing Then Return False
+				                                     Dim lokItem As ListViewItem = lokList.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems(1).Text = ".ssb" AndAlso i.Text <> "Kapot")
+				                                     Dim lokBroken As ListViewItem = lokList.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = "Kapot")
+				                                     If lokItem Is Nothing OrElse lokBroken Is Nothing Then Return False
+				                                     lokBroken.Checked = True
+				                                     lokBrokenDisabled = Not CType(mtdFind(w, "btnVolgende"), Button).Enabled
 				                                     lokItem.Checked = True
 				                                     mtdFind(p, "edtWachtwoord").Text = "fout"
 				                                     lokWrongDisabled = Not CType(mtdFind(w, "btnVolgende"), Button).Enabled
@@ -176,6 +181,7 @@ Public Class BackupTests
 			mtdFinish(Of usrBupOverzicht)(),
 			mtdFinish(Of usrBupResultaat)())
 		Assert.True(lokWrongDisabled)
+		Assert.True(lokBrokenDisabled)
 		mtdAssertOk(lokRestored)
 		For Each lokName As String In {"Admin1", "Admin2"}
 			Assert.Equal(File.ReadAllBytes(Path.Combine(varAdmFolder, lokName & ".mdb")), File.ReadAllBytes(mtdRestored(lokName)))
