@@ -553,11 +553,11 @@ Public Class clsFrkWrite
     Try
       ParIsDiskIdenticalNext = parTrgDiskNr > 1
       ParExit = True
-      Dim ParDodWhileEndIf As enmFrkDiskPhase
-      ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
+      Dim varDiskPhase As enmFrkDiskPhase
+      varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
 
       Do
-        Select Case ParDodWhileEndIf
+        Select Case varDiskPhase
 
           Case enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
             If clsMtdDrive.mtdDriveInfoGet(varTrgFolderFileExt, ParDrvLetter, CType(Nothing, clsMtdDrive.enmDriveType), varTrgDriveRemovable, ParDriveReady, varTrgDriveSpaceFree, ParTrgDriveSizeNext) = False Then
@@ -569,7 +569,7 @@ Public Class clsFrkWrite
             ParDrvRoot = ParDrvLetter & ":\"
             'De opeenvolging van drives wordt gecontroleerd bij de disk-id-controle.
             If varTrgDriveRemovable = False Then 'Dit is een Fixed disk (harddisk)
-              ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckFixedDisk
+              varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckFixedDisk
             Else
               'Dit is niet een Fixed disk (kennelijk is het een removable disk)
               If parTrgDiskNr > 1 And varTrgDriveSize > ParTrgDriveSizeNext Then
@@ -578,9 +578,9 @@ Public Class clsFrkWrite
                   "Of u heeft te snel op 'Ok' geklikt. Probeer het nogmaals.", MsgBoxStyle.OkCancel, varMsgBoxTitle) = MsgBoxResult.Cancel Then
                   Return False 'Functie komt in een notdetermined state.
                 End If
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
               Else
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckRemovableDisk
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckRemovableDisk
               End If
             End If
 
@@ -600,20 +600,20 @@ Public Class clsFrkWrite
               Return True
             End If
 
-            ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseDeleteFileArray
+            varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseDeleteFileArray
 
           Case enmFrkDiskPhase.encFrkDiskPhaseCheckRemovableDisk
             If ParDriveReady = False Then
-              ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
+              varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
             Else
               If parTrgDiskNr = 1 Then
                 varTrgDriveSize = ParTrgDriveSizeNext 'Alleen voor disk nr 1.
 
               End If
               If ParIsDiskIdenticalNext = True Then
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
               Else
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseIsRemovableDiskEmpty
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseIsRemovableDiskEmpty
               End If
               ParIsDiskIdenticalNext = False
             End If
@@ -627,7 +627,7 @@ Public Class clsFrkWrite
             If MsgBox(ParMessage, MsgBoxStyle.OkCancel, varMsgBoxTitle) = MsgBoxResult.Cancel Then
               Return False 'Functie komt in een notdetermined state.
             End If
-            ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
+            varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseReadDriveInfo
 
           Case enmFrkDiskPhase.encFrkDiskPhaseIsRemovableDiskEmpty
             If clsMtdDrive.mtdDriveEmpty(varTrgFolderFileExt) = True Then
@@ -638,12 +638,12 @@ Public Class clsFrkWrite
               ParTrgFileOld = clsMtdFile.mtdFileNameOnlyGet(ParDrvRoot)
               If ParTrgFileOld <> "" Then
 
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckDiskId
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckDiskId
               Else
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckDelete
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckDelete
               End If
             Else
-              ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckDelete
+              varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckDelete
             End If
 
           Case enmFrkDiskPhase.encFrkDiskPhaseCheckDiskId
@@ -658,12 +658,12 @@ Public Class clsFrkWrite
 
               'Nog een keer de disk nr vragen.
               ParExit = True
-              ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
+              varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
             Else
               If ParExit = True Then
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckDelete
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckDelete
               Else
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseDeleteDisk
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseDeleteDisk
               End If
             End If
 
@@ -673,9 +673,9 @@ Public Class clsFrkWrite
                 Return True
               Case Else
                 If varTrgNrOfFiles = 1 Then
-                  ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseDeleteFileArray
+                  varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseDeleteFileArray
                 Else
-                  ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseAskDeleteDisk
+                  varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseAskDeleteDisk
                 End If
             End Select
 
@@ -693,15 +693,15 @@ Public Class clsFrkWrite
               Case MsgBoxResult.Yes
                 ParExit = False
                 If parTrgDiskNr > 1 Then
-                  ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseCheckDiskId
+                  varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseCheckDiskId
                 Else
-                  ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseDeleteDisk
+                  varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseDeleteDisk
                 End If
               Case Else
                 If MsgBox("Verwijder de disk uit drive " & ParDrvLetter & ".", MsgBoxStyle.OkCancel, varMsgBoxTitle) = MsgBoxResult.Cancel Then
                   Return False 'Functie komt in een notdetermined state.
                 End If
-                ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
+                varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
             End Select
 
 
@@ -712,7 +712,7 @@ Public Class clsFrkWrite
                 Return False 'Functie komt in een notdetermined state.
               End If
               'Nu disk verwijderen en andere disk er direct in plaatsen, zonder vraag.
-              ParDodWhileEndIf = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
+              varDiskPhase = enmFrkDiskPhase.encFrkDiskPhaseAskRemovableDisk
             Else
               Return True
             End If
