@@ -507,7 +507,7 @@ Public Class clsFrkWrite
               ParTrgDiskNr = ParTrgDiskNr + 1
               ParByteNrStart = varTrgHeaderSizeTotal + 1
 
-              If ParTrgDiskNr > 255 Then
+              If ParTrgDiskNr > conFrkMaxNrOfTargetDisks Then
                 'Dit is altijd gelijk of kleiner dan conFrkMaxNrOfTargetDisks dus deze melding is niet te bereiken in deze functie.
                 Exit For
               End If
@@ -522,11 +522,11 @@ Public Class clsFrkWrite
 
       Next ParFileCurrentObject
 
-      Return CType(ParTrgDiskNr, Integer)
+      Return ParTrgDiskNr
 
     Catch ex As Exception
       MsgBox("brilariaFileReeks, clsFrkWrite, mtdFrkSrcFileAllocate, de volgende fout is opgetreden: " & vbCrLf & ex.Message, MsgBoxStyle.Information, varMsgBoxTitle)
-      Return CType(0, Integer)
+      Return 0
     End Try
 
   End Function
@@ -852,7 +852,7 @@ Public Class clsFrkWrite
 
     Try
       If parFileCollection Is Nothing Then
-        Return CType(0, Long)
+        Return 0
 
       Else
         For Each ParFileCurrentObject In parFileCollection
@@ -860,13 +860,13 @@ Public Class clsFrkWrite
             ParFileSizeTotal = ParFileSizeTotal + .prpFrkFileLengthGet
           End With
         Next ParFileCurrentObject
-        Return CType(ParFileSizeTotal, Long)
+        Return ParFileSizeTotal
 
       End If
 
     Catch ex As Exception
       MsgBox("brilariaFileReeks, clsFrkWrite, mtdFrkFileSizeTotal, de volgende fout is opgetreden: " & vbCrLf & ex.Message, MsgBoxStyle.Information, varMsgBoxTitle)
-      Return CType(0, Long)
+      Return 0
     End Try
 
   End Function
