@@ -414,8 +414,8 @@ Public Class frmPrdForm
 
         ' Volgende starts enabled only when an action was already set when the form opened. The
         ' choice control enables it later through evtButtonEnable.
-        Dim varVoltooienEnable As Boolean = Not (varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdActionGeen)
-        prpbtnVolgendeEnableSet = varVoltooienEnable
+        Dim varVolgendeEnable As Boolean = Not (varPrdData.vtvPrdDataAction = clsPrdObject.enmPrdAction.encPrdActionGeen)
+        prpbtnVolgendeEnableSet = varVolgendeEnable
 
 
         With varUsrPrdExportOfImport
@@ -425,7 +425,7 @@ Public Class frmPrdForm
             prpBtnAnnulerenVisibleSet = True
 
             Me.AcceptButton = btnVolgende
-            If varVoltooienEnable = True Then prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
+            If varVolgendeEnable = True Then prpBtnFocusSet = enmCtrWizardButton.encCtrWizardButtonVolgende
             Me.CancelButton = btnAnnuleren
 
             .Parent = Me
@@ -505,8 +505,7 @@ Public Class frmPrdForm
 
         ' Volgende stays disabled until someone is chosen. The control re-enables it through
         ' evtButtonEnable.
-        Dim varVoltooienEnable As Boolean = Not varPrdData.vtvPrdBtwAangifteDoor = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntGeen
-        prpbtnVolgendeEnableSet = varVoltooienEnable
+        prpbtnVolgendeEnableSet = Not varPrdData.vtvPrdBtwAangifteDoor = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntGeen
 
         With varUsrPrdBtwAangifteDoor
 
