@@ -181,7 +181,7 @@ Public Class clsRdcOrxOrad
             Else
                 ' encKilometer maps to Kilometer; every other enum value maps to Mile.
                 .Tellerstand = New TellerstandSpecificatie() With _
-                    {.Eenheid = CType(If(Me.prpTellerstandEenheid = enmTellerEenheid.encKilometer, TellerstandEenheid.Kilometer, TellerstandEenheid.Mile), TellerstandEenheid), _
+                    {.Eenheid = If(Me.prpTellerstandEenheid = enmTellerEenheid.encKilometer, TellerstandEenheid.Kilometer, TellerstandEenheid.Mile), _
                     .Value = Me.prpKilometerStand}
             End If
         End With

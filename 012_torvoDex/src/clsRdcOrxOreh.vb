@@ -533,9 +533,9 @@ Imports brilariaMethods1000
                 .GeenTeller = New [void]
             Else
                 .Tellerstand = New TellerstandSpecificatie
-                ' Only encKilometer is sent as value 0. Every other unit, including any value
-                ' added to enmTellerEenheid later, is sent as value 1.
-                .Tellerstand.Eenheid = CType(If(Me.prpTellerstandEenheid = enmTellerEenheid.encKilometer, 0, 1), TellerstandEenheid)
+                ' Only encKilometer is sent as Kilometer. Every other unit, including any value
+                ' added to enmTellerEenheid later, is sent as Mile.
+                .Tellerstand.Eenheid = If(Me.prpTellerstandEenheid = enmTellerEenheid.encKilometer, TellerstandEenheid.Kilometer, TellerstandEenheid.Mile)
                 .Tellerstand.Value = Me.varAFGELEZENKILOMETERSTAND
             End If
         End With
