@@ -196,21 +196,21 @@ Module modBackEnd
 	''' <summary>BackEnd zip: clsZipFile.mtdZipFiles as the suite calls it, one archive per file, never overwriting.</summary>
 	Private Function mtdZip(ByVal parArgs As String()) As Integer
 		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
-		Dim lokFiles As List(Of String) = mtdZipArgsPlain(parArgs)
+		Dim lokFiles As List(Of String) = mtdArgsPlain(parArgs)
 		If lokFiles.Count < 2 Then
 			Console.Error.WriteLine("zip <zip-folder> <file>... [password=..] [comment=..] [ext=.zip]")
 			Return 2
 		End If
 		Dim lokZipFile As clsZipFile = mtdZipFileNew()
 		Dim lokZipped() As String = Nothing
-		Dim lokResult As Boolean = lokZipFile.mtdZipFiles(lokFiles.GetRange(1, lokFiles.Count - 1).ToArray, mtdZipOption(lokOptions, "password", ""), mtdZipOption(lokOptions, "comment", ""), "Back end", clsZipFile.enmZipThreadControl.encZipThreadControlDyna, clsZipFile.enmZipOverwrite.encZipOverwriteNot, lokFiles(0), mtdZipOption(lokOptions, "ext", ".zip"), lokZipped)
+		Dim lokResult As Boolean = lokZipFile.mtdZipFiles(lokFiles.GetRange(1, lokFiles.Count - 1).ToArray, mtdOption(lokOptions, "password", ""), mtdOption(lokOptions, "comment", ""), "Back end", clsZipFile.enmZipThreadControl.encZipThreadControlDyna, clsZipFile.enmZipOverwrite.encZipOverwriteNot, lokFiles(0), mtdOption(lokOptions, "ext", ".zip"), lokZipped)
 		Return mtdZipResultPrint(lokResult, lokZipped)
 	End Function
 
 	''' <summary>BackEnd unzip: clsZipFile.mtdZupFiles into a folder under the given names (or the timestamped default), replacing existing files.</summary>
 	Private Function mtdUnzip(ByVal parArgs As String()) As Integer
 		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
-		Dim lokFiles As List(Of String) = mtdZipArgsPlain(parArgs)
+		Dim lokFiles As List(Of String) = mtdArgsPlain(parArgs)
 		If lokFiles.Count < 2 Then
 			Console.Error.WriteLine("unzip <folder> <archive>... [password=..] [names=a,b] [ext=..]")
 			Return 2
@@ -219,7 +219,7 @@ Module modBackEnd
 		If lokOptions.ContainsKey("names") Then lokNames = lokOptions("names").Split(","c)
 		Dim lokZipFile As clsZipFile = mtdZipFileNew()
 		Dim lokUnzipped() As String = Nothing
-		Dim lokResult As Boolean = lokZipFile.mtdZupFiles(lokFiles.GetRange(1, lokFiles.Count - 1).ToArray, mtdZipOption(lokOptions, "password", ""), "Back end", clsZipFile.enmZipThreadControl.encZipThreadControlDyna, clsZipFile.enmZipOverwrite.encZipOverwriteSilent, lokFiles(0), lokNames, mtdZipOption(lokOptions, "ext", ""), lokUnzipped)
+		Dim lokResult As Boolean = lokZipFile.mtdZupFiles(lokFiles.GetRange(1, lokFiles.Count - 1).ToArray, mtdOption(lokOptions, "password", ""), "Back end", clsZipFile.enmZipThreadControl.encZipThreadControlDyna, clsZipFile.enmZipOverwrite.encZipOverwriteSilent, lokFiles(0), lokNames, mtdOption(lokOptions, "ext", ""), lokUnzipped)
 		Return mtdZipResultPrint(lokResult, lokUnzipped)
 	End Function
 
@@ -277,7 +277,7 @@ Module modBackEnd
 	End Function
 
 	''' <summary>The arguments after the command that are not name=value.</summary>
-	Private Function mtdZipArgsPlain(ByVal parArgs As String()) As List(Of String)
+	Private Function mtdArgsPlain(ByVal parArgs As String()) As List(Of String)
 		Dim lokPlain As New List(Of String)
 		For lokIndex As Integer = 1 To parArgs.Length - 1
 			If parArgs(lokIndex).IndexOf("="c) <= 0 Then lokPlain.Add(parArgs(lokIndex))
@@ -285,7 +285,7 @@ Module modBackEnd
 		Return lokPlain
 	End Function
 
-	Private Function mtdZipOption(ByVal parOptions As Dictionary(Of String, String), ByVal parName As String, ByVal parDefault As String) As String
+	Private Function mtdOption(ByVal parOptions As Dictionary(Of String, String), ByVal parName As String, ByVal parDefault As String) As String
 		If parOptions.ContainsKey(parName) Then Return parOptions(parName)
 		Return parDefault
 	End Function
@@ -301,10 +301,10 @@ Module modBackEnd
 	''' servers; with sql= and no folder the wizard starts at that server's databases.</summary>
 	Private Function mtdBackup(ByVal parArgs As String()) As Integer
 		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
-		Dim lokPlain As List(Of String) = mtdZipArgsPlain(parArgs)
+		Dim lokPlain As List(Of String) = mtdArgsPlain(parArgs)
 		Dim lokBupData As New clsBupObject.vtpBupData
 		lokBupData.vtvBupDataFolderAdmi = ""
-		lokBupData.vtvBupDataAdministratieNaam = mtdZipOption(lokOptions, "admin", "")
+		lokBupData.vtvBupDataAdministratieNaam = mtdOption(lokOptions, "admin", "")
 		lokBupData.vtvBupDataStartFase = "BACKUP"
 		lokBupData.vtvBupDataFolderSelectedType = usrTvwFolder.enmTvwFolderSelectedType.encTvwFolderSelectedTypeFolder
 		lokBupData.vtvBupDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupportNot
@@ -315,7 +315,7 @@ Module modBackEnd
 		End If
 		If lokOptions.ContainsKey("sql") Then
 			Dim lokLogin As New DorbeRel.ssDbToegang1000.clsDbLoginSettings
-			lokLogin.mtdDbSQLLoginSettingsSetAndWriteNET(mtdZipOption(lokOptions, "user", ""), mtdZipOption(lokOptions, "password", ""), lokOptions("sql"))
+			lokLogin.mtdDbSQLLoginSettingsSetAndWriteNET(mtdOption(lokOptions, "user", ""), mtdOption(lokOptions, "password", ""), lokOptions("sql"))
 			lokBupData.vtvBupDbLoginSettings = lokLogin
 			lokBupData.vtvBupDataSqlSupport = usrTvwFolder.enmTvwSqlSupport.encTvwSqlSupport
 			If lokPlain.Count = 0 Then
@@ -479,18 +479,18 @@ Module modBackEnd
 		Dim lokOptions As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 1)
 		Dim lokPrdData As New clsPrdObject.vtpPrdData
 		With lokPrdData
-			.vtvPrdDataAction = If(mtdZipOption(lokOptions, "action", "geen").ToLowerInvariant = "exportdeelb", clsPrdObject.enmPrdAction.encPrdActionExportDeelB, clsPrdObject.enmPrdAction.encPrdActionGeen)
+			.vtvPrdDataAction = If(mtdOption(lokOptions, "action", "geen").ToLowerInvariant = "exportdeelb", clsPrdObject.enmPrdAction.encPrdActionExportDeelB, clsPrdObject.enmPrdAction.encPrdActionGeen)
 			.vtvPrdKlantOfAccnt = clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntKlant
-			.vtvPrdKlantHeeftBoek = CBool(mtdZipOption(lokOptions, "boek", "True"))
-			.vtvPrdIsHerExport = CBool(mtdZipOption(lokOptions, "herexport", "False"))
-			.vtvPrdBtwAangifteDoor = CType([Enum].Parse(GetType(clsPrdObject.enmPrdKlantOfAccnt), "encPrdKlantOfAccnt" & mtdZipOption(lokOptions, "btw", "Accountant"), True), clsPrdObject.enmPrdKlantOfAccnt)
-			.vtvPrdDataProgrammaVersie = CInt(mtdZipOption(lokOptions, "versie", "21005003"))
-			.vtvPrdDataMinVersieUitwisseling = CInt(mtdZipOption(lokOptions, "minversie", "21005000"))
+			.vtvPrdKlantHeeftBoek = CBool(mtdOption(lokOptions, "boek", "True"))
+			.vtvPrdIsHerExport = CBool(mtdOption(lokOptions, "herexport", "False"))
+			.vtvPrdBtwAangifteDoor = CType([Enum].Parse(GetType(clsPrdObject.enmPrdKlantOfAccnt), "encPrdKlantOfAccnt" & mtdOption(lokOptions, "btw", "Accountant"), True), clsPrdObject.enmPrdKlantOfAccnt)
+			.vtvPrdDataProgrammaVersie = CInt(mtdOption(lokOptions, "versie", "21005003"))
+			.vtvPrdDataMinVersieUitwisseling = CInt(mtdOption(lokOptions, "minversie", "21005000"))
 			.vtvPrdDataExportBronTempFolderFileExtName = If(lokOptions.ContainsKey("bron"), lokOptions("bron"), Nothing)
-			.vtvPrdDataExportDoelFolderName = mtdZipOption(lokOptions, "doel", "")
-			.vtvPrdDataExportZipWachtwoord = mtdZipOption(lokOptions, "password", "")
-			.vtvPrdDataExportCode = mtdZipOption(lokOptions, "code", "")
-			.vtvPrdDataExportId = CInt(mtdZipOption(lokOptions, "id", "1"))
+			.vtvPrdDataExportDoelFolderName = mtdOption(lokOptions, "doel", "")
+			.vtvPrdDataExportZipWachtwoord = mtdOption(lokOptions, "password", "")
+			.vtvPrdDataExportCode = mtdOption(lokOptions, "code", "")
+			.vtvPrdDataExportId = CInt(mtdOption(lokOptions, "id", "1"))
 			.vtvPrdDataExportDatum = mtdPeriodeDatum(lokOptions, "exportdatum", "1900-01-01")
 			.vtvPrdDataExportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "totenmet", Today.ToString("yyyy-MM-dd"))
 			.vtvPrdDataExportDatumOpgeheven = mtdPeriodeDatum(lokOptions, "opgeheven", "1900-01-01")
@@ -523,11 +523,11 @@ Module modBackEnd
 		With lokPrdData
 			.vtvPrdDataAccntVorgAction = If(parArgs(1).ToLowerInvariant = "import", clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntImport, clsPrdObjectAccnt.enmPrdActionAccnt.encPrdActionAccntExport)
 			.vtvPrdDataAccntFolderFileExtName = If(lokOptions.ContainsKey("db"), lokOptions("db"), Nothing)
-			.vtvPrdDataAccntFolderAdmi = mtdZipOption(lokOptions, "admin", "")
-			.vtvPrdDataAccntProgrammaVersie = CInt(mtdZipOption(lokOptions, "versie", "21005003"))
-			.vtvPrdDataAccntMinVersieUitwisseling = CInt(mtdZipOption(lokOptions, "minversie", "21005000"))
+			.vtvPrdDataAccntFolderAdmi = mtdOption(lokOptions, "admin", "")
+			.vtvPrdDataAccntProgrammaVersie = CInt(mtdOption(lokOptions, "versie", "21005003"))
+			.vtvPrdDataAccntMinVersieUitwisseling = CInt(mtdOption(lokOptions, "minversie", "21005000"))
 			.vtvPrdDataAccntExportCode = If(lokOptions.ContainsKey("code"), lokOptions("code"), Nothing)
-			.vtvPrdDataAccntExportId = CInt(mtdZipOption(lokOptions, "id", "1"))
+			.vtvPrdDataAccntExportId = CInt(mtdOption(lokOptions, "id", "1"))
 			.vtvPrdDataAccntExportDatum = mtdPeriodeDatum(lokOptions, "exportdatum", Today.ToString("yyyy-MM-dd"))
 			.vtvPrdDataAccntExportDatumTotEnMet = mtdPeriodeDatum(lokOptions, "totenmet", Today.ToString("yyyy-MM-dd"))
 		End With
@@ -553,7 +553,7 @@ Module modBackEnd
 	End Function
 
 	Private Function mtdPeriodeDatum(ByVal parOptions As Dictionary(Of String, String), ByVal parName As String, ByVal parDefault As String) As Date
-		Return Date.ParseExact(mtdZipOption(parOptions, parName, parDefault), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
+		Return Date.ParseExact(mtdOption(parOptions, parName, parDefault), "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture)
 	End Function
 
 	''' <summary>Prints each field of a period structure as name: value (dates as yyyy-MM-dd).</summary>
@@ -855,24 +855,24 @@ Module modBackEnd
 	''' the SMTP host, port and login given; test: the SMTP test of the settings.</summary>
 	Private Function mtdMail(ByVal parArgs As String()) As Integer
 		Dim lokOpties As Dictionary(Of String, String) = mtdArgsNameValues(parArgs, 2)
-		Dim lokBestanden As List(Of String) = mtdZipArgsPlain(parArgs)
+		Dim lokBestanden As List(Of String) = mtdArgsPlain(parArgs)
 		If lokBestanden.Count < 1 Then
 			Console.Error.WriteLine("mail simple|send|list|factuur|test host=.. port=.. [user=.. password=..] from=.. to=.. <file>...")
 			Return 2
 		End If
 		Dim lokWijze As String = lokBestanden(0).ToLowerInvariant
 		lokBestanden.RemoveAt(0)
-		Dim lokHost As String = mtdZipOption(lokOpties, "host", "127.0.0.1")
-		Dim lokPort As Integer = CInt(mtdZipOption(lokOpties, "port", "25"))
-		Dim lokUser As String = mtdZipOption(lokOpties, "user", "")
-		Dim lokPassword As String = mtdZipOption(lokOpties, "password", "")
-		Dim lokVan As String = mtdZipOption(lokOpties, "from", "")
-		Dim lokNaam As String = mtdZipOption(lokOpties, "naam", "Back end")
-		Dim lokAan As String = mtdZipOption(lokOpties, "to", "")
-		Dim lokCc As String = mtdZipOption(lokOpties, "cc", "")
-		Dim lokBcc As String = mtdZipOption(lokOpties, "bcc", "")
-		Dim lokOnderwerp As String = mtdZipOption(lokOpties, "subject", "")
-		Dim lokBericht As String = mtdZipOption(lokOpties, "body", "")
+		Dim lokHost As String = mtdOption(lokOpties, "host", "127.0.0.1")
+		Dim lokPort As Integer = CInt(mtdOption(lokOpties, "port", "25"))
+		Dim lokUser As String = mtdOption(lokOpties, "user", "")
+		Dim lokPassword As String = mtdOption(lokOpties, "password", "")
+		Dim lokVan As String = mtdOption(lokOpties, "from", "")
+		Dim lokNaam As String = mtdOption(lokOpties, "naam", "Back end")
+		Dim lokAan As String = mtdOption(lokOpties, "to", "")
+		Dim lokCc As String = mtdOption(lokOpties, "cc", "")
+		Dim lokBcc As String = mtdOption(lokOpties, "bcc", "")
+		Dim lokOnderwerp As String = mtdOption(lokOpties, "subject", "")
+		Dim lokBericht As String = mtdOption(lokOpties, "body", "")
 		' pdf, xml and the standard attachments, which the suite joins with "/" (its paths are written with "\")
 		Dim lokPdf As String = If(lokBestanden.Count > 0, lokBestanden(0), "")
 		Dim lokXml As String = If(lokBestanden.Count > 1, lokBestanden(1), "")
