@@ -15,7 +15,7 @@ namespace DorbeRel.quavoRix
 			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
 			Guid iid = new Guid(new Byte[]{167,160,229,221,165,60,246,75,162,57,18,145,191,24,202,132});
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid,out tmp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 		public void add_evtFilesFind(__clsMtdFile_evtFilesFindEventHandler Event)

@@ -15,7 +15,7 @@ namespace DorbeRel.quavoRix
 			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
 			Guid iid = new Guid(new Byte[]{10,240,46,166,66,202,87,70,149,110,150,66,12,151,219,194});
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid,out tmp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 		public void add_evtByteArrayError(__clsObjByteArray_evtByteArrayErrorEventHandler Event)

@@ -15,7 +15,7 @@ namespace DorbeRel.quavoRix
 			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
 			Guid iid = new Guid(new Byte[]{123,5,179,167,239,20,72,78,150,228,81,202,12,165,51,125});
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid,out tmp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 		public void add_evtFormNextUnload(__clsObjFormControl_evtFormNextUnloadEventHandler Event)

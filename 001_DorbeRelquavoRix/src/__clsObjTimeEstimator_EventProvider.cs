@@ -15,7 +15,7 @@ namespace DorbeRel.quavoRix
 			System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
 			Guid iid = new Guid(new Byte[]{44,20,39,103,72,39,227,67,176,211,200,33,164,102,232,255});
 			m_ConnectionPointContainer.FindConnectionPoint(ref iid,out tmp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 		public void add_evtOperationTimeToGo(__clsObjTimeEstimator_evtOperationTimeToGoEventHandler Event)
