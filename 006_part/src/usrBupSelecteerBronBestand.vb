@@ -512,7 +512,6 @@ Public Class usrBupSelecteerBronBestand
     End Sub
 
     Private Sub LvwDataSelect_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles LvwDataSelect.LostFocus
-        Dim tmpint As Integer = 100
     End Sub
 
     ''' <summary>
