@@ -74,7 +74,7 @@ Public Class clsVweApkGebrekenOphalen
         Dim lintInfoO As cAPK_XMLOutOpvragenGebreken = Nothing
         varVweAlgemeen = parVweAlgemeen
 
-        Dim lboolSimulate As Boolean
+        Dim blnIsEasyKey As Boolean
 
 
         With lintInfoI
@@ -85,10 +85,10 @@ Public Class clsVweApkGebrekenOphalen
             .gebrekengegevens.datumopvraging = vardatum
         End With
 
-        ' A non-empty easy key code switches the connection to simulate mode.
-        lboolSimulate = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
+        ' A non-empty easy key code selects the easy-key address of the service.
+        blnIsEasyKey = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
 
-        mtdSetupVweConnectionProperties(lvwsAPKv4, conServiceNameIntern, lboolSimulate)
+        mtdSetupVweConnectionProperties(lvwsAPKv4, conServiceNameIntern, blnIsEasyKey)
         PrpVweXmlError = Nothing
         Try
             lintInfoO = lvwsAPKv4.OpvragenGebreken(lintInfoI)

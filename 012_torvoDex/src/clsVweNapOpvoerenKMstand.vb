@@ -141,7 +141,7 @@ Public Class clsVweNapOpvoerenKMstand
     Dim objWS As New nl.vwe.diensten.nap.wsNAP
     Dim objIn As New nl.vwe.diensten.nap.OpvoerenKMStandIn
     Dim objOut As nl.vwe.diensten.nap.OpvoerenKMStandOut = Nothing
-    Dim boolConnect As Boolean
+    Dim blnIsEasyKey As Boolean
 
     'CODE SHARED VOOR COM OBJECTEN
     modOmniXmlUtilities.varVweAlgemeen = parVweAlgemeen
@@ -164,9 +164,9 @@ Public Class clsVweNapOpvoerenKMstand
 
     ' The connection flag is true only when an easy key code is filled in. Both null and an empty
     ' string count as absent.
-    boolConnect = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
+    blnIsEasyKey = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
 
-    modOmniXmlUtilities.mtdSetupVweConnectionProperties(objWS, conServiceNameIntern, boolConnect)
+    modOmniXmlUtilities.mtdSetupVweConnectionProperties(objWS, conServiceNameIntern, blnIsEasyKey)
 
     PrpVweXmlError = Nothing
     ' Any exception from the service call is caught and stored as a fatal clsVweXmlError with code

@@ -365,7 +365,7 @@ Imports torvoDex.nl.vwe.diensten.oreh
         Dim varSignaleringWeb As New xmlMode_OREH
         Dim varIn As New cOREH_XMLInVersturenV2
         Dim varOut As cOREH_XMLOutVersturenV2
-        Dim varConnType As Boolean
+        Dim blnIsEasyKey As Boolean
 
         ' varOut must start as Nothing. When VersturenV2 throws, the check after the Try then
         ' takes the error path instead of reading a reply.
@@ -445,11 +445,11 @@ Imports torvoDex.nl.vwe.diensten.oreh
             End With
 
             'Verstuurd het bericht
-            varConnType = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
+            blnIsEasyKey = Not String.IsNullOrEmpty(parVweAlgemeen.prpVweEasyKeyCode)
         End With
 
         'Zet de juiste brilariaVwe01 op basis van de Connection Type
-        modOmniXmlUtilities.mtdSetupVweConnectionProperties(varSignaleringWeb, conServiceNameIntern, varConnType)
+        modOmniXmlUtilities.mtdSetupVweConnectionProperties(varSignaleringWeb, conServiceNameIntern, blnIsEasyKey)
 
         ' Any exception from the web call, for example a network or SOAP fault, becomes a fatal
         ' error with code -1 and the exception message.
