@@ -283,24 +283,24 @@ Public Class clsCCVCommunicatie
 
         ' get the length of the message
         Dim textLength As Integer = parMessage.Length
-        Dim bufferono(textLength + 1) As Byte
+        Dim bytMessage(textLength + 1) As Byte
 
         Me.mtdSetupEncoder()
-        Me.varEncoder.Convert(parMessage.ToCharArray(), 0, textLength, bufferono, 0, textLength, True, textCharsUsed, byteCharsUsed, isCompleted)
+        Me.varEncoder.Convert(parMessage.ToCharArray(), 0, textLength, bytMessage, 0, textLength, True, textCharsUsed, byteCharsUsed, isCompleted)
 
         'replace the last two chars with 03
-        bufferono(textLength) = 3
+        bytMessage(textLength) = 3
 
         'now calculate the LRc
         Dim i As Integer = 0
         While (i <= textLength)
-            LRC = LRC Xor bufferono(i)
+            LRC = LRC Xor bytMessage(i)
             i = i + 1
         End While
 
-        bufferono(textLength + 1) = LRC
+        bytMessage(textLength + 1) = LRC
 
-        Return bufferono
+        Return bytMessage
     End Function
 
     Private Function mtdDecodeResponse(ByVal parWaitTillTime As Date) As enmTransactionResult
