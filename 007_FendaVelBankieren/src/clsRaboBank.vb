@@ -90,7 +90,7 @@ Friend Class clsRaboBank
         ' statement unless its date is MinValue.
         Dim l_boekdatumOud As Date = Nothing
         Dim l_streamReader As System.IO.StreamReader = mtdStreamReader(parFileStream)
-        Dim l_dummy As Integer
+        Dim l_kolom As Integer
         Dim l_regel As String
         Dim l_omschrijving As System.Text.StringBuilder
         Dim l_rekeningnummer As String
@@ -139,12 +139,12 @@ Friend Class clsRaboBank
                     ' Takes six 32-character description slices starting at columns 87, 119,
                     ' 151, 183, 215 and 247. The first five each end with a line break; the
                     ' last is appended without one.
-                    For l_dummy = 87 To 247 Step 32
-                        If l_dummy < 247 Then
-                            l_omschrijving.AppendLine(Mid$(l_regel, l_dummy, 32))
+                    For l_kolom = 87 To 247 Step 32
+                        If l_kolom < 247 Then
+                            l_omschrijving.AppendLine(Mid$(l_regel, l_kolom, 32))
                         Else
-                            If Mid$(l_regel, l_dummy, 32) <> "" Then
-                                l_omschrijving.Append(Mid$(l_regel, l_dummy, 32))
+                            If Mid$(l_regel, l_kolom, 32) <> "" Then
+                                l_omschrijving.Append(Mid$(l_regel, l_kolom, 32))
                             Else
                                 ' When the sixth slice is empty, this strips the line break
                                 ' that AppendLine added after the fifth slice, so the text
@@ -153,7 +153,7 @@ Friend Class clsRaboBank
                                 l_omschrijving.Length -= 2
                             End If
                         End If
-                    Next l_dummy
+                    Next l_kolom
                     l_clsBankAfschriftMutatie.mtdWijzigOmschrijving(mtdNummerNaamOmschrijvingSamenvoegen(clsBankRekening.enmBankSoort.encRABO, "", l_clsBankAfschriftMutatie.prpTegenrekeningNummer, l_clsBankAfschriftMutatie.prpNaamTegenrekeningHouder, l_omschrijving.ToString))
                     l_clsBankAfschriftMutatie = Nothing
                 End If
@@ -459,8 +459,8 @@ Fout:
         ByVal mvrOmschrijving As System.Text.StringBuilder, ByVal mvrHulpString As String, _
         ByVal mvrAantalRecordSoort3 As Integer)
 
-        Dim l_dummy As Integer
-        For l_dummy = 1 To mvrAantalRecordSoort3
+        Dim l_teller As Integer
+        For l_teller = 1 To mvrAantalRecordSoort3
             If parStreamReader.Peek = -1 Then
                 Throw New clsExceptionBankieren(String.Format("Recordsoort 3 ontbreekt in importbestand {0}.", parFileStreamName))
             End If
@@ -475,7 +475,7 @@ Fout:
                             If Len(mvrHulpString) > 0 Then
                                 mvrOmschrijving.AppendLine(mvrHulpString)
                             End If
-                            If l_dummy = 1 Then
+                            If l_teller = 1 Then
                                 mvrHulpString = Mid$(parRegel, 57, 32)
                                 If Len(mvrHulpString) > 0 Then
                                     mvrOmschrijving.AppendLine(mvrHulpString)
@@ -498,7 +498,7 @@ Fout:
                     GoTo Fout
                 End If
             End If
-        Next l_dummy
+        Next l_teller
 
         Exit Sub
 
