@@ -89,7 +89,7 @@ Friend Class clsPostbank
 
                 sbdFileOmschrijving = New StringBuilder()
                 Dim I As Integer
-                For I = intOmschrijvingVeld To intOmschrijvingVeld + intOmschrijvingMaxWidth Step 32
+                For I = intOmschrijvingVeld To intOmschrijvingVeld + intOmschrijvingMaxWidth Step intOmschrijvingVeldWidth
 
                     If I < intOmschrijvingVeld + intOmschrijvingMaxWidth Then
                         sbdFileOmschrijving.AppendLine(Mid(strLine, I, intOmschrijvingVeldWidth))
