@@ -78,7 +78,7 @@ Public Class usrPrdBtwAangifteDoor
     'Set Fields (new)
     If parKlantHeeftBoek = False Then
       'Als de klant geen boek heeft, kan de klant ook geen Btw aangifte indienen
-      optBtwAangifteDoor.Value = CType(1, Short)
+      optBtwAangifteDoor.Value = CType(clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntAccountant, Short)
     Else
       ' With encPrdKlantOfAccntGeen nothing is checked, so the user has to choose.
       If parBtwAangifteDoor <> clsPrdObject.enmPrdKlantOfAccnt.encPrdKlantOfAccntGeen Then
