@@ -251,7 +251,7 @@ Public Class usrLvwZip
             ' Each row of the result is used as: index 0 is the name with extension, 1 is the date
             ' and time, 3 is the size text. A result with no rows gives an upper bound of -1, so
             ' the loop is skipped.
-            varZipFileInfo = varZipFile.mtdZupFileInfoGet(varLvwZipFolderFileExt, CType(0, clsZipFile.enmZipThreadControl))
+            varZipFileInfo = varZipFile.mtdZupFileInfoGet(varLvwZipFolderFileExt, clsZipFile.enmZipThreadControl.encZipThreadControlOwner)
 
             For varIndexFileInfo = 0 To varZipFileInfo.GetUpperBound(0)
                 itmFileInfo = New ListViewItem(IO.Path.GetFileNameWithoutExtension(varZipFileInfo(varIndexFileInfo, 0)))

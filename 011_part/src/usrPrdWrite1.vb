@@ -36,7 +36,7 @@ Public Class usrPrdWrite1
 
         'Leegmaken evt. bestaande data in listview usrLvwPrdTo
         With usrLvwPrdTo
-            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, vllExportWildcardFilter, CType(6, usrLvwFile.enmLvwFileAttHide))
+            .mtdLvwFileDataSet(.prpLvwFileFolderNameGet, vllExportWildcardFilter, usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideHidden Or usrLvwFile.enmLvwFileAttHide.encLvwFileAttHideSystem)
         End With
 
         'Instellen folder dialog usrDlgFolderPrdWrite
