@@ -167,13 +167,11 @@ Public Class clsBankRekeningen
     ''' this folder.
     ''' </summary>
     Public Function mtdBankRekeningToevoegen(ByVal parRekeningNummer As String, ByVal parNaamRekeningHouder As String, ByVal parBankSoort As clsBankRekening.enmBankSoort, ByVal parAfschriftenFolder As String) As clsBankRekening
-        Dim varBankRekening As clsBankRekening = Nothing
         mtdAfschriftenFolderToevoegen(parAfschriftenFolder)
         ' An ING number shorter than 9 characters after trimming is registered as Postbank, e.g.
         ' "1234567".
         If parBankSoort = clsBankRekening.enmBankSoort.encING AndAlso parRekeningNummer.Trim.Length < 9 Then parBankSoort = clsBankRekening.enmBankSoort.encPostBank
-        varBankRekening = mtdBankRekeningToevoegen(parRekeningNummer, parNaamRekeningHouder, parBankSoort)
-        Return varBankRekening
+        Return mtdBankRekeningToevoegen(parRekeningNummer, parNaamRekeningHouder, parBankSoort)
     End Function
 
     ''' <summary>

@@ -1059,19 +1059,11 @@ Friend Class clsInlezenMT940
     Private Shared Function mtdErrStrVerminkt(ByVal parLineNr As Integer _
                                               , ByVal parRegel As String _
                                               ) As String
-        Dim mvrErrStrVerminkt As String
-
-        mvrErrStrVerminkt = "Het swiftmt940 importbestand bevat onjuiste code op regel " & parLineNr & ", record='" & parRegel & "'"
-
-        Return mvrErrStrVerminkt
+        Return "Het swiftmt940 importbestand bevat onjuiste code op regel " & parLineNr & ", record='" & parRegel & "'"
     End Function
 
     Private Shared Function mtdErrStrVerminktAanEindeBestand() As String
-        Dim mvrErrStrVerminktAanEindeBestand As String
-
-        mvrErrStrVerminktAanEindeBestand = "Er ontbreken regels aan het einde van het swiftmt940 importbestand."
-
-        Return mvrErrStrVerminktAanEindeBestand
+        Return "Er ontbreken regels aan het einde van het swiftmt940 importbestand."
     End Function
 
     Friend Enum enmSwiftMT940ImportStates

@@ -1319,10 +1319,7 @@ Public Class usrTvwFolder
 
     Private Function mtdTvwDirectoryInfoGet(ByVal parFolderName As String) As System.IO.DirectoryInfo
 
-        Dim varDirectoryInfo As System.IO.DirectoryInfo
-        varDirectoryInfo = New System.IO.DirectoryInfo(parFolderName)
-
-        Return varDirectoryInfo
+        Return New System.IO.DirectoryInfo(parFolderName)
 
     End Function
 

@@ -452,21 +452,17 @@ Public Class clsMtdFile
   Public Shared Function mtdFileFileNameGet( _
                             ByVal parFolderFileExtName As String) _
                             As String
-    Dim strFileName As String
     Dim fso As DorbeRel.Scripting.FileSystemObject = New DorbeRel.Scripting.FileSystemObjectClass()
     ' GetBaseName drops both the folder and the extension.
-    strFileName = fso.GetBaseName(parFolderFileExtName)
-    Return strFileName
+    Return fso.GetBaseName(parFolderFileExtName)
   End Function
 
   Public Shared Function mtdFileExtNameGet( _
                             ByVal parFolderFileExtName As String) _
                             As String
-    Dim strExtName As String
     Dim fso As DorbeRel.Scripting.FileSystemObject = New DorbeRel.Scripting.FileSystemObjectClass()
     ' The dot is always added, so a name without an extension yields ".".
-    strExtName = "." & fso.GetExtensionName(parFolderFileExtName)
-    Return strExtName
+    Return "." & fso.GetExtensionName(parFolderFileExtName)
   End Function
 
 End Class

@@ -21,9 +21,7 @@ Public Class clsMtdWindow
 		If GetWindowRect(parWindowHandle, strRectangle) = 0 Then Throw New Exception(Err.LastDllError)
 
 		' Edges become a size: left 100, right 400 gives width 300.
-		Dim objRectangle As New Rectangle(strRectangle.strRectangleLeft, strRectangle.strRectangleTop, strRectangle.strRectangleRight - strRectangle.strRectangleLeft, strRectangle.strRectangleBottom - strRectangle.strRectangleTop)
-
-		Return objRectangle
+		Return New Rectangle(strRectangle.strRectangleLeft, strRectangle.strRectangleTop, strRectangle.strRectangleRight - strRectangle.strRectangleLeft, strRectangle.strRectangleBottom - strRectangle.strRectangleTop)
 	End Function
 
 	Public Shared Sub mtdWindowFocusSet(ByVal parWindowHandle As IntPtr, ByVal parKeepAltTabOrder As Boolean)
