@@ -473,7 +473,6 @@ Public Class clsCCVCommunicatie
         Dim bytReceivedByte As Byte
         Dim intRetries As Integer = Me.varRetries
         Dim bolSuccess As Boolean = False
-        Dim varReceivedMessage As New StringBuilder()
 
         Me.varPort.ReadTimeout = 3000
         Me.varPort.WriteTimeout = 3000

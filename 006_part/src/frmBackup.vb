@@ -1312,7 +1312,6 @@ Public Class frmBackup
 
                         'Ontwikkeling 2-12-2007 Actie 89379 vanwege wijzingen. waarbij sql-server versie 6 en 7 back-ups voor administraties afgewezen moeten worden.
                         If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
-                            Dim varClsMbDbUtils As DorbeRel.ssDbToegang1000.clsDbUtils = New DorbeRel.ssDbToegang1000.clsDbUtilsClass
                             ' Reloads the SQL Server login settings from the registry for the
                             ' server name already held in vtvBupDbLoginSettings, before the SQL
                             ' branch names the administration.

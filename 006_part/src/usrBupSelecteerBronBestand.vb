@@ -215,7 +215,6 @@ Public Class usrBupSelecteerBronBestand
 
     Public Sub mtdBupDataUpdate()
 
-        Dim tmpDbtUtils As New DorbeRel.ssDbToegang1000.clsDbUtils
         Dim tmpBupFile As String
         lblSelectieMelding.Visible = True
 

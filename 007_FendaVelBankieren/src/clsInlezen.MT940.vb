@@ -449,7 +449,6 @@ Friend Class clsInlezenMT940
     Private Sub mtdAfschriftenMt940ImportStatesTransactionData(ByVal parBankSoort As clsBankRekening.enmBankSoort, ByRef parMutatieCode As String)
 
         Dim mvrMutatieDatum As Date
-        Dim mvrYearNow As Integer
         Dim mvrYear As Integer
         Dim mvrMonth As Integer
         Dim mvrDay As Integer

@@ -73,11 +73,6 @@ Option Strict On
             ByVal Message As String, _
             ByVal fileAttachment As String)
 
-        Dim passAuthentication As Boolean = False
-        Dim passCheck As Boolean = False
-        Dim passAddressTo As Boolean = False
-
-
         If AddressFrom Is Nothing Then
             Throw New Exception("AddressFrom mag niet nothing zijn")
         End If
