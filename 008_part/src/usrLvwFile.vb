@@ -436,12 +436,12 @@ Public Class usrLvwFile
                         ' The size column holds text formatted with "N0", so group separators must
                         ' be parsed back. For example, 1234567 is shown as "1,234,567" under a
                         ' culture that uses commas.
-                        varTotalSize = CLng(varTotalSize + clsMtdConv.mtdConvToLong(varItem.SubItems(2).Text))
+                        varTotalSize = varTotalSize + clsMtdConv.mtdConvToLong(varItem.SubItems(2).Text)
                     End If
 
                 Next
 
-                prpLvwFileSelectedSizeGet = CLng(varTotalSize)
+                prpLvwFileSelectedSizeGet = varTotalSize
 
             Catch
                 ' -1 means the sum could not be made; it is not a size.

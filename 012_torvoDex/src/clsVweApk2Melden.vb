@@ -416,7 +416,7 @@ Public Class clsVweApk2Melden
         Catch ex As Exception
             If lokOmniResultaat IsNot Nothing Then
                 If lokOmniResultaat.loginresult IsNot Nothing Then
-                    PrpVweXmlError = New clsVweXmlError(CType(lokOmniResultaat.loginresult.code, Integer), lokOmniResultaat.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+                    PrpVweXmlError = New clsVweXmlError(lokOmniResultaat.loginresult.code, lokOmniResultaat.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 Else
                     PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 End If
@@ -439,7 +439,7 @@ Public Class clsVweApk2Melden
                 PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             ElseIf lokOmniResultaat.loginresult.code <> 0 Then
                 '' Aanroep niet okay....
-                PrpVweXmlError = New clsVweXmlError(CType(lokOmniResultaat.loginresult.code, Integer), lokOmniResultaat.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+                PrpVweXmlError = New clsVweXmlError(lokOmniResultaat.loginresult.code, lokOmniResultaat.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else
                 ' Nothing here is the success signal. All answer fields are replaced together only
                 ' on this path.

@@ -97,7 +97,7 @@ Public Class clsVweApkGebrekenOphalen
             ' from before the call.
             If lintInfoO IsNot Nothing Then
                 If lintInfoO.loginresult IsNot Nothing Then
-                    PrpVweXmlError = New clsVweXmlError(CInt(lintInfoO.loginresult.code), lintInfoO.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+                    PrpVweXmlError = New clsVweXmlError(lintInfoO.loginresult.code, lintInfoO.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 Else
                     PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 End If
@@ -119,7 +119,7 @@ Public Class clsVweApkGebrekenOphalen
             If lintInfoO.loginresult Is Nothing Then
                 PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             ElseIf lintInfoO.loginresult.code <> 0 Then
-                PrpVweXmlError = New clsVweXmlError(CInt(lintInfoO.loginresult.code), lintInfoO.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+                PrpVweXmlError = New clsVweXmlError(lintInfoO.loginresult.code, lintInfoO.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
             Else
                 ' A successful login clears any error left over from an earlier call.
                 PrpVweXmlError = Nothing

@@ -268,7 +268,7 @@ Public Class clsVweApkMelden
         Catch Execpt As Exception
             If varAPK_XMLOutVersturen IsNot Nothing Then
                 If varAPK_XMLOutVersturen.loginresult IsNot Nothing Then
-                    PrpVweXmlError = New clsVweXmlError(CInt(varAPK_XMLOutVersturen.loginresult.code), varAPK_XMLOutVersturen.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+                    PrpVweXmlError = New clsVweXmlError(varAPK_XMLOutVersturen.loginresult.code, varAPK_XMLOutVersturen.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 Else
                     PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 End If
@@ -285,7 +285,7 @@ Public Class clsVweApkMelden
         ElseIf varAPK_XMLOutVersturen.loginresult Is Nothing Then
             PrpVweXmlError = New clsVweXmlError(-1, "De vorm van het resultaat wordt niet herkend.", clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf varAPK_XMLOutVersturen.loginresult.code <> 0 Then
-            PrpVweXmlError = New clsVweXmlError(CInt(varAPK_XMLOutVersturen.loginresult.code), varAPK_XMLOutVersturen.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
+            PrpVweXmlError = New clsVweXmlError(varAPK_XMLOutVersturen.loginresult.code, varAPK_XMLOutVersturen.loginresult.melding, clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         Else
             ' Clearing the error marks this call as successful for the caller.
             PrpVweXmlError = Nothing

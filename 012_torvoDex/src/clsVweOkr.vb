@@ -192,7 +192,7 @@ Public Class clsVweOkr
         Catch ex As Exception
             If Not lvarResp Is Nothing Then
                 If Not lvarResp.loginresult Is Nothing Then
-                    PrpVweXmlError = New clsVweXmlError(CInt(lvarResp.loginresult.code),
+                    PrpVweXmlError = New clsVweXmlError(lvarResp.loginresult.code,
                                         lvarResp.loginresult.melding,
                                         clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
                 Else
@@ -223,7 +223,7 @@ Public Class clsVweOkr
                                                 "De vorm van het resultaat wordt niet herkend.",
                                                 clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
         ElseIf lvarResp.loginresult.code <> 0 Then
-            PrpVweXmlError = New clsVweXmlError(CInt(lvarResp.loginresult.code),
+            PrpVweXmlError = New clsVweXmlError(lvarResp.loginresult.code,
                                                 lvarResp.loginresult.melding,
                                                 clsVweXmlError.enmErrorCatagorys.encErrCatFatal)
 
