@@ -116,8 +116,8 @@ Public Class clsRdcTviOpvragen
 
   '=== Class Standard Events =========================================
   '
-  Friend Shared Function mtdPropertyValueSet(ByVal parValue As String) As String
-    Return mtdPropertyValueSet(parValue, enmPropertyDataType.encText)
+  Friend Shared Function mtdPropertyValueFormat(ByVal parValue As String) As String
+    Return mtdPropertyValueFormat(parValue, enmPropertyDataType.encText)
   End Function
   ''' <summary>
   ''' Turns a stored answer into the text handed to the COM caller. Nothing stays Nothing, so "not
@@ -125,7 +125,7 @@ Public Class clsRdcTviOpvragen
   ''' Numbers whose leading part is a zero come back as an empty string, so a zero reads as "no
   ''' value" rather than "~0".
   ''' </summary>
-  Friend Shared Function mtdPropertyValueSet(ByVal parValue As String, ByVal parDataType As enmPropertyDataType) As String
+  Friend Shared Function mtdPropertyValueFormat(ByVal parValue As String, ByVal parDataType As enmPropertyDataType) As String
     '
     Dim strData As String
     '
@@ -448,7 +448,7 @@ Public Class clsRdcTviOpvragen
                     With .Prijs
                       ' KostenRijklaar is a number; ToString formats it with the current culture,
                       ' so the decimal separator may be "," or ".". The zero test in
-                      ' mtdPropertyValueSet accepts both for "0,0" and "0.0".
+                      ' mtdPropertyValueFormat accepts both for "0,0" and "0.0".
                       If .KostenRijklaarSpecified Then prpAntwKostenRijklaar = .KostenRijklaar.ToString
                     End With
                   End If
@@ -513,7 +513,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwMELDING() As String
     Get
-      Return mtdPropertyValueSet(varAntwMELDING)
+      Return mtdPropertyValueFormat(varAntwMELDING)
     End Get
     Set(ByVal Value As String)
       ' VB string "=" treats Nothing and "" as equal. So assigning "" to a field that is still
@@ -526,7 +526,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwKENTEKEN() As String
     Get
-      Return mtdPropertyValueSet(varAntwKenteken)
+      Return mtdPropertyValueFormat(varAntwKenteken)
     End Get
     Set(ByVal Value As String)
       If varAntwKenteken = Value Then Exit Property
@@ -538,7 +538,7 @@ Public Class clsRdcTviOpvragen
     Get
       ' The reporting code is stored as "value (Status x)". The number getter only uses the part
       ' before "(" to decide whether it is zero.
-      Return mtdPropertyValueSet(varAntwMeldcode, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwMeldcode, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwMeldcode = Value Then Exit Property
@@ -548,7 +548,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwMERK() As String
     Get
-      Return mtdPropertyValueSet(varAntwMerk)
+      Return mtdPropertyValueFormat(varAntwMerk)
     End Get
     Set(ByVal Value As String)
       If varAntwMerk = Value Then Exit Property
@@ -558,7 +558,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwMODEL() As String
     Get
-      Return mtdPropertyValueSet(varAntwModel)
+      Return mtdPropertyValueFormat(varAntwModel)
     End Get
     Set(ByVal Value As String)
       If varAntwModel = Value Then Exit Property
@@ -568,7 +568,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwUITVOERING() As String
     Get
-      Return mtdPropertyValueSet(varAntwUitvoering)
+      Return mtdPropertyValueFormat(varAntwUitvoering)
     End Get
     Set(ByVal Value As String)
       If varAntwUitvoering = Value Then Exit Property
@@ -591,7 +591,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwBRANDSTOF() As String
     Get
-      Return mtdPropertyValueSet(varAntwBrandstof)
+      Return mtdPropertyValueFormat(varAntwBrandstof)
     End Get
     Set(ByVal Value As String)
       If varAntwBrandstof = Value Then Exit Property
@@ -601,7 +601,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwBRANDSTOF2() As String
     Get
-      Return mtdPropertyValueSet(varAntwBrandstof2)
+      Return mtdPropertyValueFormat(varAntwBrandstof2)
     End Get
     Set(ByVal Value As String)
       If varAntwBrandstof2 = Value Then Exit Property
@@ -611,7 +611,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwSCHAKELING() As String
     Get
-      Return mtdPropertyValueSet(varAntwSchakeling)
+      Return mtdPropertyValueFormat(varAntwSchakeling)
     End Get
     Set(ByVal Value As String)
       If varAntwSchakeling = Value Then Exit Property
@@ -621,7 +621,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwOPBOUWCODE() As String
     Get
-      Return mtdPropertyValueSet(varAntwOpbouwcode)
+      Return mtdPropertyValueFormat(varAntwOpbouwcode)
     End Get
     Set(ByVal Value As String)
       If varAntwOpbouwcode = Value Then Exit Property
@@ -632,7 +632,7 @@ Public Class clsRdcTviOpvragen
   Public Property prpAntwCILINDERINHOUD() As String
     Get
       ' Example: "1395 (Bron 2)" is returned as "~1395 (Bron 2)", and "0 (Bron 2)" as "".
-      Return mtdPropertyValueSet(varAntwCilinderinhoud, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwCilinderinhoud, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwCilinderinhoud = Value Then Exit Property
@@ -642,7 +642,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwCILINDERS() As String
     Get
-      Return mtdPropertyValueSet(varAntwCilinders, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwCilinders, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwCilinders = Value Then Exit Property
@@ -652,7 +652,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwMODELJAAR() As String
     Get
-      Return mtdPropertyValueSet(varAntwModeljaar, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwModeljaar, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwModeljaar = Value Then Exit Property
@@ -662,7 +662,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwBOUWJAAR() As String
     Get
-      Return mtdPropertyValueSet(varAntwBouwjaar, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwBouwjaar, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwBouwjaar = Value Then Exit Property
@@ -672,7 +672,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwLEDIGGEWICHTMINIMAAL() As String
     Get
-      Return mtdPropertyValueSet(varAntwLedigGewichtMinimaal, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwLedigGewichtMinimaal, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwLedigGewichtMinimaal = Value Then Exit Property
@@ -682,7 +682,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwLEDIGGEWICHTMAXIMAAL() As String
     Get
-      Return mtdPropertyValueSet(varAntwLedigGewichtMaximaal, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwLedigGewichtMaximaal, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwLedigGewichtMaximaal = Value Then Exit Property
@@ -692,7 +692,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwLEDIGGEWICHTGESCHAT() As String
     Get
-      Return mtdPropertyValueSet(varAntwLedigGewichtGeschat, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwLedigGewichtGeschat, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwLedigGewichtGeschat = Value Then Exit Property
@@ -702,7 +702,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwAANTALWIELEN() As String
     Get
-      Return mtdPropertyValueSet(varAntwAantalWielen, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwAantalWielen, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwAantalWielen = Value Then Exit Property
@@ -712,7 +712,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwAantalAangedrevenAssen() As String
     Get
-      Return mtdPropertyValueSet(varAntwAantalAangedrevenAssen, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwAantalAangedrevenAssen, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwAantalAangedrevenAssen = Value Then Exit Property
@@ -722,7 +722,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwMOTORCODE() As String
     Get
-      Return mtdPropertyValueSet(varAntwMotorcode)
+      Return mtdPropertyValueFormat(varAntwMotorcode)
     End Get
     Set(ByVal Value As String)
       If varAntwMotorcode = Value Then Exit Property
@@ -732,7 +732,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwCHASSISNUMMER() As String
     Get
-      Return mtdPropertyValueSet(varAntwChassisnummer)
+      Return mtdPropertyValueFormat(varAntwChassisnummer)
     End Get
     Set(ByVal Value As String)
       If varAntwChassisnummer = Value Then Exit Property
@@ -742,7 +742,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwInrichtingscode() As String
     Get
-      Return mtdPropertyValueSet(varAntwInrichtingscode)
+      Return mtdPropertyValueFormat(varAntwInrichtingscode)
     End Get
     Set(ByVal Value As String)
       If varAntwInrichtingscode = Value Then Exit Property
@@ -752,7 +752,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwKleur() As String
     Get
-      Return mtdPropertyValueSet(varAntwKleur)
+      Return mtdPropertyValueFormat(varAntwKleur)
     End Get
     Set(ByVal Value As String)
       If varAntwKleur = Value Then Exit Property
@@ -762,7 +762,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwKleur2() As String
     Get
-      Return mtdPropertyValueSet(varAntwKleurcode2)
+      Return mtdPropertyValueFormat(varAntwKleurcode2)
     End Get
     Set(ByVal Value As String)
       If varAntwKleurcode2 = Value Then Exit Property
@@ -772,7 +772,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwVoertuigsoort() As String
     Get
-      Return mtdPropertyValueSet(varAntwVoertuigsoort)
+      Return mtdPropertyValueFormat(varAntwVoertuigsoort)
     End Get
     Set(ByVal Value As String)
       If varAntwVoertuigsoort = Value Then Exit Property
@@ -782,7 +782,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwPrijsConsument() As String
     Get
-      Return mtdPropertyValueSet(varAntwPrijsConsument)
+      Return mtdPropertyValueFormat(varAntwPrijsConsument)
     End Get
     Set(ByVal Value As String)
       If varAntwPrijsConsument = Value Then Exit Property
@@ -792,7 +792,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwAsdrukAchter() As String
     Get
-      Return mtdPropertyValueSet(varAntwAsdrukAchter, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwAsdrukAchter, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwAsdrukAchter = Value Then Exit Property
@@ -802,7 +802,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwAsdrukVoor() As String
     Get
-      Return mtdPropertyValueSet(varAntwAsdrukVoor, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwAsdrukVoor, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwAsdrukVoor = Value Then Exit Property
@@ -812,7 +812,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwLaadvermogen() As String
     Get
-      Return mtdPropertyValueSet(varAntwLaadvermogen, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwLaadvermogen, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwLaadvermogen = Value Then Exit Property
@@ -822,7 +822,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwEmissiecode() As String
     Get
-      Return mtdPropertyValueSet(varAntwEmissiecode)
+      Return mtdPropertyValueFormat(varAntwEmissiecode)
     End Get
     Set(ByVal Value As String)
       If varAntwEmissiecode = Value Then Exit Property
@@ -832,7 +832,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwEmissieDeeltjes() As String
     Get
-      Return mtdPropertyValueSet(varAntwEmissieDeeltjes, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwEmissieDeeltjes, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwEmissieDeeltjes = Value Then Exit Property
@@ -842,7 +842,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwZuinigheidsCategorie() As String
     Get
-      Return mtdPropertyValueSet(varAntwZuinigheidsCategorie)
+      Return mtdPropertyValueFormat(varAntwZuinigheidsCategorie)
     End Get
     Set(ByVal Value As String)
       If varAntwZuinigheidsCategorie = Value Then Exit Property
@@ -852,7 +852,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwCO2Gecombineerd() As String
     Get
-      Return mtdPropertyValueSet(varAntwCO2Gecombineerd, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwCO2Gecombineerd, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwCO2Gecombineerd = Value Then Exit Property
@@ -864,7 +864,7 @@ Public Class clsRdcTviOpvragen
     Get
       ' Date getters throw when the stored text is not a date CDate can read in the current
       ' culture.
-      Return mtdPropertyValueSet(varAntwAPKvervaldatum, enmPropertyDataType.encDate)
+      Return mtdPropertyValueFormat(varAntwAPKvervaldatum, enmPropertyDataType.encDate)
     End Get
     Set(ByVal Value As String)
       If varAntwAPKvervaldatum = Value Then Exit Property
@@ -874,7 +874,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwDatumDeelIA() As String
     Get
-      Return mtdPropertyValueSet(varAntwDatumDeelIA, enmPropertyDataType.encDate)
+      Return mtdPropertyValueFormat(varAntwDatumDeelIA, enmPropertyDataType.encDate)
     End Get
     Set(ByVal Value As String)
       If varAntwDatumDeelIA = Value Then Exit Property
@@ -884,7 +884,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwDatumDeelIB() As String
     Get
-      Return mtdPropertyValueSet(varAntwDatumDeelIB, enmPropertyDataType.encDate)
+      Return mtdPropertyValueFormat(varAntwDatumDeelIB, enmPropertyDataType.encDate)
     End Get
     Set(ByVal Value As String)
       If varAntwDatumDeelIB = Value Then Exit Property
@@ -894,7 +894,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwDatumEersteToelating() As String
     Get
-      Return mtdPropertyValueSet(varAntwDatumEersteToelating, enmPropertyDataType.encDate)
+      Return mtdPropertyValueFormat(varAntwDatumEersteToelating, enmPropertyDataType.encDate)
     End Get
     Set(ByVal Value As String)
       If varAntwDatumEersteToelating = Value Then Exit Property
@@ -904,7 +904,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwKentekenBewijsDuplicaten() As String
     Get
-      Return mtdPropertyValueSet(varAntwKentekenBewijsDuplicaten, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwKentekenBewijsDuplicaten, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwKentekenBewijsDuplicaten = Value Then Exit Property
@@ -914,7 +914,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwClassificatieG3Indicator() As String
     Get
-      Return mtdPropertyValueSet(varAntwClassificatieG3Indicator)
+      Return mtdPropertyValueFormat(varAntwClassificatieG3Indicator)
     End Get
     Set(ByVal Value As String)
       If varAntwClassificatieG3Indicator = Value Then Exit Property
@@ -924,7 +924,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwVoertuigClassificatieRDW() As String
     Get
-      Return mtdPropertyValueSet(varAntwVoertuigClassificatieRDW)
+      Return mtdPropertyValueFormat(varAntwVoertuigClassificatieRDW)
     End Get
     Set(ByVal Value As String)
       If varAntwVoertuigClassificatieRDW = Value Then Exit Property
@@ -934,7 +934,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwBrutoBPM() As String
     Get
-      Return mtdPropertyValueSet(varAntwBrutoBPM, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwBrutoBPM, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwBrutoBPM = Value Then Exit Property
@@ -944,7 +944,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwKostenRijklaar() As String
     Get
-      Return mtdPropertyValueSet(varAntwKostenRijklaar, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwKostenRijklaar, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwKostenRijklaar = Value Then Exit Property
@@ -954,7 +954,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwAcceleratie() As String
     Get
-      Return mtdPropertyValueSet(varAntwAcceleratie, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwAcceleratie, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwAcceleratie = Value Then Exit Property
@@ -964,7 +964,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwBodystijl() As String
     Get
-      Return mtdPropertyValueSet(varAntwBodystijl)
+      Return mtdPropertyValueFormat(varAntwBodystijl)
     End Get
     Set(ByVal Value As String)
       If varAntwBodystijl = Value Then Exit Property
@@ -974,7 +974,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwDeurenLangszijde() As String
     Get
-      Return mtdPropertyValueSet(varAntwDeurenLangszijde, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwDeurenLangszijde, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwDeurenLangszijde = Value Then Exit Property
@@ -984,7 +984,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwAantalDeuren() As String
     Get
-      Return mtdPropertyValueSet(varAntwAantalDeuren, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwAantalDeuren, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwAantalDeuren = Value Then Exit Property
@@ -994,7 +994,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwTopsnelheid() As String
     Get
-      Return mtdPropertyValueSet(varAntwTopsnelheid, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwTopsnelheid, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwTopsnelheid = Value Then Exit Property
@@ -1003,7 +1003,7 @@ Public Class clsRdcTviOpvragen
   End Property
   Public Property prpAntwTurbo() As String
     Get
-      Return mtdPropertyValueSet(varAntwTurbo)
+      Return mtdPropertyValueFormat(varAntwTurbo)
     End Get
     Set(ByVal Value As String)
       If varAntwTurbo = Value Then Exit Property
@@ -1013,7 +1013,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwVermogenKW() As String
     Get
-      Return mtdPropertyValueSet(varAntwVermogenKw, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwVermogenKw, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwVermogenKw = Value Then Exit Property
@@ -1023,7 +1023,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwVermogenPK() As String
     Get
-      Return mtdPropertyValueSet(varAntwVermogenPk, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwVermogenPk, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwVermogenPk = Value Then Exit Property
@@ -1033,7 +1033,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwVersnellingenVooruit() As String
     Get
-      Return mtdPropertyValueSet(varAntwVersnellingenVooruit, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwVersnellingenVooruit, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwVersnellingenVooruit = Value Then Exit Property
@@ -1043,7 +1043,7 @@ Public Class clsRdcTviOpvragen
   '
   Public Property prpAntwWielbasis() As String
     Get
-      Return mtdPropertyValueSet(varAntwWielbasis, enmPropertyDataType.encNumber)
+      Return mtdPropertyValueFormat(varAntwWielbasis, enmPropertyDataType.encNumber)
     End Get
     Set(ByVal Value As String)
       If varAntwWielbasis = Value Then Exit Property

@@ -178,7 +178,7 @@ Public Class clsVweTviOpvragen
                     varAntwLoginResultMelding = "Geen login resultaat onvangen van VWE."
                 End If
                 ' Numeric and date values are stored as ToString text in the current culture's
-                ' format, and the getters later pass that text through mtdPropertyValueSet as a
+                ' format, and the getters later pass that text through mtdPropertyValueFormat as a
                 ' number or a date.
                 varAntwAantalassen = XmlTviAnserw.voertuigextended.aantalassen.ToString
                 varAntwAantalcilinders = XmlTviAnserw.voertuigextended.aantalcilinders.ToString
@@ -231,8 +231,8 @@ Public Class clsVweTviOpvragen
 
     Public Property prpAntwLoginResultMelding() As String
         Get
-            ' The stored message is returned through mtdPropertyValueSet rather than directly.
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwLoginResultMelding)
+            ' The stored message is returned through mtdPropertyValueFormat rather than directly.
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwLoginResultMelding)
         End Get
         Set(ByVal Value As String)
             If varAntwLoginResultMelding = Value Then Exit Property
@@ -272,9 +272,9 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwAantalassen() As String
         Get
-            ' Number fields are passed with encNumber, so mtdPropertyValueSet gets the type along
+            ' Number fields are passed with encNumber, so mtdPropertyValueFormat gets the type along
             ' with the ToString text stored by mtdVweVoertuigGegevens.
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwAantalassen, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwAantalassen, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwAantalassen = value Then Exit Property
@@ -285,7 +285,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwAantalcilinders() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwAantalcilinders, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwAantalcilinders, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwAantalcilinders = value Then Exit Property
@@ -295,7 +295,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwAantaldeuren() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwAantaldeuren, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwAantaldeuren, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwAantaldeuren = value Then Exit Property
@@ -305,7 +305,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwAantalwielen() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwAantalwielen, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwAantalwielen, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwAantalwielen = value Then Exit Property
@@ -315,7 +315,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwAchterasdruk() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwAchterasdruk, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwAchterasdruk, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwAchterasdruk = value Then Exit Property
@@ -326,7 +326,7 @@ Public Class clsVweTviOpvragen
     Property prpAntwApkvervaldatum() As String
         Get
             ' Date fields are passed with encDate, for the same reason as the encNumber fields.
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwApkvervaldatum, enmPropertyDataType.encDate)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwApkvervaldatum, enmPropertyDataType.encDate)
         End Get
         Set(ByVal value As String)
             If varAntwApkvervaldatum = value Then Exit Property
@@ -336,7 +336,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwBrandstof() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwBrandstof)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwBrandstof)
         End Get
         Set(ByVal value As String)
             If varAntwBrandstof = value Then Exit Property
@@ -346,7 +346,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwBrutobpm() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwBrutobpm, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwBrutobpm, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwBrutobpm = value Then Exit Property
@@ -374,12 +374,12 @@ Public Class clsVweTviOpvragen
 
         parIndex = Math.Max(parIndex, 0)
         parIndex = Math.Min(parIndex, varAntwByzonderheden.Length - 1)
-        Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwByzonderheden(parIndex))
+        Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwByzonderheden(parIndex))
     End Function
 
     Property prpAntwChassisnummer() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwChassisnummer)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwChassisnummer)
         End Get
         Set(ByVal value As String)
             If varAntwChassisnummer = value Then Exit Property
@@ -389,7 +389,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwCilinderinhoud() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwCilinderinhoud, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwCilinderinhoud, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwCilinderinhoud = value Then Exit Property
@@ -399,7 +399,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwDatumdeeltwee() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwDatumdeeltwee, enmPropertyDataType.encDate)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwDatumdeeltwee, enmPropertyDataType.encDate)
         End Get
         Set(ByVal value As String)
             If varAntwDatumdeeltwee = value Then Exit Property
@@ -409,7 +409,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwDatumeerstetoelatinginternationaal() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwDatumeerstetoelatinginternationaal, enmPropertyDataType.encDate)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwDatumeerstetoelatinginternationaal, enmPropertyDataType.encDate)
         End Get
         Set(ByVal value As String)
             If varAntwDatumeerstetoelatinginternationaal = value Then Exit Property
@@ -419,7 +419,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwDatumeerstetoelatingnationaal() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwDatumeerstetoelatingnationaal, enmPropertyDataType.encDate)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwDatumeerstetoelatingnationaal, enmPropertyDataType.encDate)
         End Get
         Set(ByVal value As String)
             If varAntwDatumeerstetoelatingnationaal = value Then Exit Property
@@ -429,7 +429,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwEmissiecode() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwEmissiecode)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwEmissiecode)
         End Get
         Set(ByVal value As String)
             If varAntwEmissiecode = value Then Exit Property
@@ -439,7 +439,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwInrichting() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwInrichting)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwInrichting)
         End Get
         Set(ByVal value As String)
             If varAntwInrichting = value Then Exit Property
@@ -449,7 +449,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwKleur() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwKleur)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwKleur)
         End Get
         Set(ByVal value As String)
             If varAntwKleur = value Then Exit Property
@@ -459,7 +459,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwLaadvermogen() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwLaadvermogen, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwLaadvermogen, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwLaadvermogen = value Then Exit Property
@@ -469,7 +469,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwMassaledig() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwMassaledig, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwMassaledig, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwMassaledig = value Then Exit Property
@@ -479,7 +479,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwMaxmassa() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwMaxmassa, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwMaxmassa, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwMaxmassa = value Then Exit Property
@@ -491,7 +491,7 @@ Public Class clsVweTviOpvragen
         Get
             ' The report code in the answer is formatted as a number, while the report code sent
             ' as input is kept as plain text.
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwMeldcode, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwMeldcode, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwMeldcode = value Then Exit Property
@@ -501,7 +501,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwMerk() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwMerk)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwMerk)
         End Get
         Set(ByVal value As String)
             If varAntwMerk = value Then Exit Property
@@ -511,7 +511,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwModeltype() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwModeltype)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwModeltype)
         End Get
         Set(ByVal value As String)
             If varAntwModeltype = value Then Exit Property
@@ -521,7 +521,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwMotorcode() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwMotorcode)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwMotorcode)
         End Get
         Set(ByVal value As String)
             If varAntwMotorcode = value Then Exit Property
@@ -531,7 +531,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwVermogen() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwVermogen, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwVermogen, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwVermogen = value Then Exit Property
@@ -541,7 +541,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwVoorasdruk() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwVoorasdruk, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwVoorasdruk, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwVoorasdruk = value Then Exit Property
@@ -551,7 +551,7 @@ Public Class clsVweTviOpvragen
 
     Property prpAntwWielbasis() As String
         Get
-            Return clsRdcTviOpvragen.mtdPropertyValueSet(varAntwwielbasis, enmPropertyDataType.encNumber)
+            Return clsRdcTviOpvragen.mtdPropertyValueFormat(varAntwwielbasis, enmPropertyDataType.encNumber)
         End Get
         Set(ByVal value As String)
             If varAntwwielbasis = value Then Exit Property
