@@ -145,7 +145,7 @@ Public Class BackupTests
 #End Region
 
 	''' <summary>
-	''' Jobs 1, 4 and 6: two administrations backed up with a password into one .ssb; restored from the
+	''' Two administrations backed up with a password into one .ssb; restored from the
 	''' choice page, where an unreadable backup and the wrong password keep Volgende disabled and the right
 	''' one enables it; both come back byte for byte in the JET folder.
 	''' </summary>
@@ -189,7 +189,7 @@ Public Class BackupTests
 	End Sub
 
 	''' <summary>
-	''' Jobs 6 and 7: started at a backup of two administrations (DOEL), the wizard goes to the
+	''' Started at a backup of two administrations (DOEL), the wizard goes to the
 	''' administrations; the one left unticked is not restored.
 	''' </summary>
 	<Fact>
@@ -213,7 +213,7 @@ Public Class BackupTests
 	End Sub
 
 	''' <summary>
-	''' Job 3: an older backup in the target folder brings the delete page; the chosen one is deleted
+	''' An older backup in the target folder brings the delete page; the chosen one is deleted
 	''' (after the wizard's question) while the new backup is written.
 	''' </summary>
 	<Fact>
@@ -235,7 +235,7 @@ Public Class BackupTests
 	End Sub
 
 	''' <summary>
-	''' Jobs 2 and 5: a database of the MariaDB test server (.ci/run) backed up into an .ssb, dropped, and
+	''' A database of the MariaDB test server (.ci/run) backed up into an .ssb, dropped, and
 	''' restored from it under the same name with its rows.
 	''' </summary>
 	<Fact>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports FendaVel.Bankieren
 
 ''' <summary>
-''' 007: statement files read through clsBankRekeningen as the suite uses it (jobs 21-23). The
+''' 007: statement files read through clsBankRekeningen as the suite uses it. The
 ''' files under data/bank hold the same two mutations in each format: -25.50 on 5 January 2024 to
 ''' 987654306 and +100.00 from 111111110.
 ''' </summary>

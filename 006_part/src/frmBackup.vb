@@ -1310,7 +1310,7 @@ Public Class frmBackup
                         varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead = New clsFrkRead
                         varBupDataInternTerugZetten.vtvBupTerugzettenFrkRead.mtdFrkTrgFileInfoSet(varBupDataInternTerugZetten.vtvBupTerugzettenBackupFolderFileExtName, varBupDataInternTerugZetten.vtvBupTerugzettenWachtwoord)
 
-                        'Ontwikkeling 2-12-2007 Actie 89379 vanwege wijzingen. waarbij sql-server versie 6 en 7 back-ups voor administraties afgewezen moeten worden.
+                        'Ontwikkeling 2-12-2007 vanwege wijzingen. waarbij sql-server versie 6 en 7 back-ups voor administraties afgewezen moeten worden.
                         If varBupDataInternTerugZetten.vtvBupTerugzettenSourceFileType = clsFrkSupport.enmFrkFileType.encFrkFileTypeBackUpSql Then
                             ' Reloads the SQL Server login settings from the registry for the
                             ' server name already held in vtvBupDbLoginSettings, before the SQL
@@ -1701,7 +1701,7 @@ Public Class frmBackup
         '[19-11-2004] Probleem database wordt teruggezet naar een nieuwe inaccessible folder.
         '[19-11-2004] Oplossing / Geef melding indien mogelijk de folder aan te maken. zoniet wvb
 
-        'Aanpassen [08-01-2005] bug 72692 banktransacties teruggezet zijn niet af te schrijven.
+        'Aanpassen [08-01-2005] banktransacties teruggezet zijn niet af te schrijven.
         '                       /kopieren beveilingd read / write KAN NIET
 
         If varUsrBupF12SelecteerDoelMap.prpDoelLoginSettingsGet IsNot Nothing Then

@@ -6,8 +6,6 @@ Option Strict On
 Public Class docXDocumentation
 	''' <summary>
 	''' docXering
-	''' 
-	''' Informatie toegevoegd obv mantis 9226
 	''' </summary>
 	''' <identification idSys="30251" idCatego="264" />
 
