@@ -122,9 +122,6 @@ Option Explicit On
         Catch ex As System.IO.DirectoryNotFoundException
             parErrorMelding = ex.Message
             retval = enmLeesSchrijfTestResultaat.encOnbekendeReden
-        Catch ex As System.IO.FileNotFoundException
-            parErrorMelding = ex.Message
-            retval = enmLeesSchrijfTestResultaat.encOnbekendeReden
         Catch ex As System.IO.IOException
             parErrorMelding = "Geblokeeerd door een ander programma"
             retval = enmLeesSchrijfTestResultaat.encLockedByProces
