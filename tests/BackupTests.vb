@@ -235,6 +235,25 @@ Public Class BackupTests
 	End Sub
 
 	''' <summary>
+	''' A compress step that fails (an administration held open by another user) ends on the result page with
+	''' its error, before the delete page: the older backup stays.
+	''' </summary>
+	<Fact>
+	Public Sub FailedCompressEndsOnTheResultPageAndKeepsTheOldBackup()
+		Dim lokOld As String = Path.Combine(varBupFolder, "Oud.ssb")
+		File.WriteAllBytes(lokOld, New Byte(1000) {})
+		Dim lokMade As clsBupObject
+		Using New FileStream(Path.Combine(varAdmFolder, "Admin2.mdb"), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+			lokMade = mtdWizardRun(mtdAccessData("BACKUP", varAdmFolder, "Admin1.mdb"), mtdBackupSteps("", 2))
+		End Using
+		With lokMade.prpBupDataExtraGet
+			Assert.Equal(clsBupObject.enmBupResult.encBupResultError, .vtvBupDataExtraResult)
+			Assert.Equal("- Het comprimeren van de gegevens is niet gelukt.", .vtvBupDataExtraErrMsg)
+		End With
+		Assert.True(File.Exists(lokOld))
+	End Sub
+
+	''' <summary>
 	''' A database of the MariaDB test server (.ci/run) backed up into an .ssb, dropped, and
 	''' restored from it under the same name with its rows.
 	''' </summary>

@@ -783,7 +783,9 @@ Public Class frmBackup
         End With
 
 
-        ' Schrijf het Zip bestand naar het Backup Doel.
+        ' Schrijf het Zip bestand naar het Backup Doel. The zip step sets varPhsVerder only when it
+        ' succeeds.
+        varPhsVerder = False
         varUsrBupF5En6En7StatusBackup.mtdBackupZipToTempFile(varBupDataInternMaken, varPhsVerder)
 
 
@@ -795,10 +797,12 @@ Public Class frmBackup
             'indien OK  dan de volgende fase uitvoeren
             varPhsDiagram.mtdPhsOver("BupWriteBronCompriToBupWriteDoelDelete")
         ElseIf varPhsVerder And Not varBupDataInternMaken.vtvBupMakenBupsInBupFolderAanwezig Then
-            ' Reached when the zip step leaves varPhsVerder True and no earlier backups are in the
-            ' target folder. When varPhsVerder is False, neither transition runs and the wizard
-            ' stays on this phase.
+            ' Reached when the zip step succeeded and no earlier backups are in the target folder.
             varPhsDiagram.mtdPhsOver("BupWriteBronCompriToBupWriteDoelAction")
+        Else
+            ' The zip step failed: the result phase shows its error text.
+            varPhsVerder = True
+            varPhsDiagram.mtdPhsOver("BupWriteBronCompriToBupWriteResultaat")
         End If
     End Sub
 
@@ -2402,9 +2406,11 @@ Public Class frmBackup
             .mtdPhsOverAdd("BupWriteBronCompri", "BupWriteBronCompriToBupWriteDoelDelete", "BupWriteDoelDelete")
 
 
-            ' The compress phase has two exits: through the old-backup removal phase when earlier
-            ' backups exist in the target folder, or straight to placing the file.
+            ' The compress phase has three exits: through the old-backup removal phase when earlier
+            ' backups exist in the target folder, straight to placing the file, or to the result
+            ' when compressing failed.
             .mtdPhsOverAdd("BupWriteBronCompri", "BupWriteBronCompriToBupWriteDoelAction", "BupWriteDoelAction")
+            .mtdPhsOverAdd("BupWriteBronCompri", "BupWriteBronCompriToBupWriteResultaat", "BupWriteResultaat")
 
 
             ' Maken Backup. Verwijderen van backup bestanden op geschereven doelmap
