@@ -217,6 +217,40 @@ Public Class PeriodTests
 		Directory.Delete(lokFolder, True)
 	End Sub
 
+	''' <summary>The last of two files checked, then a subfolder with one file chosen and that file checked: the
+	''' import goes on with it.</summary>
+	<Fact>
+	Public Sub ImportFromAFolderWithFewerFilesThanTheFirst()
+		Dim lokFolder As String = mtdFolderMake()
+		Dim lokBytes As Byte() = mtdDatabaseMake(Path.Combine(lokFolder, "Bedrijf - Uitwisseling 7.mdb"))
+		mtdAccountantExport(Path.Combine(lokFolder, "Bedrijf - Uitwisseling 7.mdb"), lokFolder)
+		Dim lokSub As String = Directory.CreateDirectory(Path.Combine(lokFolder, "Ander")).FullName
+		File.Copy(Path.Combine(lokFolder, "Bedrijf gecontroleerd.ssa"), Path.Combine(lokFolder, "Kopie gecontroleerd.ssa"))
+		File.Copy(Path.Combine(lokFolder, "Bedrijf gecontroleerd.ssa"), Path.Combine(lokSub, "Bedrijf gecontroleerd.ssa"))
+
+		Dim lokObject As New clsPrdObject
+		lokObject.prpPrdDataSet = mtdClientData(clsPrdObject.enmPrdAction.encPrdActionGeen)
+		mtdRun(AddressOf lokObject.mtdPrdFormOpen, Function() mtdOption(1), Function() mtdClick("btnVolgende"),
+			   Function()
+				   Dim lokList As ListView = mtdControl(Of ListView)("LvwDataSelect")
+				   If lokList Is Nothing OrElse lokList.Items.Count < 2 Then Return False
+				   lokList.Items(1).Checked = True
+				   mtdControl(Of usrTvwFolder)("tvwFolderSelect").mtdTvwExpand(lokSub)
+				   Return True
+			   End Function,
+			   Function()
+				   Dim lokList As ListView = mtdControl(Of ListView)("LvwDataSelect")
+				   If lokList.Items.Count <> 1 Then Return False
+				   lokList.Items(0).Checked = True
+				   Return True
+			   End Function,
+			   Function() mtdType("edtWachtwoord", "acc"), Function() mtdClick("btnVolgende"), Function() mtdClick("btnVoltooien"))
+		Assert.Equal(clsPrdObject.enmPrdResult.encPrdResultOk, lokObject.prpPrdDataExtraGet.vtvPrdDataExtraResult)
+		Assert.Equal(lokBytes, File.ReadAllBytes(lokObject.prpPrdDataGet.vtvPrdDataImportFolderFileExtName))
+		File.Delete(lokObject.prpPrdDataGet.vtvPrdDataImportFolderFileExtName)
+		Directory.Delete(lokFolder, True)
+	End Sub
+
 	<Fact>
 	Public Sub ImportRefusesAWrongPasswordAndATooOldProgram()
 		Dim lokFolder As String = mtdFolderMake()

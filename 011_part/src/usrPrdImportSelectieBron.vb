@@ -23,7 +23,7 @@ Public Class usrPrdImportSelectieBron
 	''' <summary>
 	''' This is the index of the item checked last. ItemCheck treats -1 as no previous item.
 	''' </summary>
-	Private varLastChecked As Integer
+	Private varLastChecked As Integer = -1
 	''' <summary>
 	''' This holds the password as typed at the last file check.
 	''' </summary>
@@ -168,6 +168,8 @@ Public Class usrPrdImportSelectieBron
 
 		'set files of selected folder and extensions
 		LvwDataSelect.mtdLvwFileDataSet(varFolder, LvwDataSelect.prpLvwFileExtShowGet)
+		' The new list has no checked item yet.
+		varLastChecked = -1
 
 		' A drive node's text already ends in "\", so FullPath doubles the separator after it.
 		' Collapsing "\\" turns "C:\\Temp" into "C:\Temp" before the folder is stored for
