@@ -114,9 +114,10 @@ Public Class RdcTests
 	<Fact>
 	Public Sub NapAutoPas()
 		Dim lokJob As New clsRdcNapAutoPas With {.prpKENTEKEN = "AU01AA", .prpKILOMETERSTAND = "30000", .prpNAAMTAV = "Jansen",
-			.prpBOVAGAANVULLENDEGARANTIE = "1", .prpBOVAGSTANDAARDGARANTIE = "2"}
+			.prpBOVAGAANVULLENDEGARANTIE = "1", .prpBOVAGSTANDAARDGARANTIE = "2", .prpMERKCODE = "12"}
 		lokJob.mtdAutoPasAanvragen(varAlgemeen)
 		Assert.Null(lokJob.PrpRdcXmlError)
+		Assert.EndsWith("merk 0012", lokJob.prpAntwMelding(0).prpMELDINGTEXT)
 		Assert.Equal({"123456", "42", "NAP"}, {lokJob.prpAntwAlgemeen.prpRDCNUMMER, lokJob.prpAntwAlgemeen.prpREFERENTIE, lokJob.prpAntwDIENST})
 		Assert.Equal(1, lokJob.prpAntwMeldingCount)
 		Assert.Contains("AU01AA met stand 30000 t.a.v. Jansen", lokJob.prpAntwMelding(0).prpMELDINGTEXT)

@@ -141,8 +141,9 @@ Public Class clsRdcNapAutoPas
             ' Each code is parsed as a whole number and padded to three digits, for example "7"
             ' becomes "007" and "42" becomes "042". A value of 1000 or more keeps all its digits.
             ' An empty, Nothing or non-numeric value makes Integer.Parse throw before anything is
+            ' sent. The brand code is padded the same way to four digits; with none set, "0000" is
             ' sent.
-            .AUTOBOVAGGARANTIE.MERKCODE = "0000" ' MUST BE 4 DIGITS!??!
+            .AUTOBOVAGGARANTIE.MERKCODE = If(varMERKCODE Is Nothing, "0000", Integer.Parse(varMERKCODE).ToString("0000")) ' MUST BE 4 DIGITS!??!
             .KENTEKEN = varKENTEKEN
             .KILOMETERSTAND = varKILOMETERSTAND
             .NAAMTAV = varNAAMTAV

@@ -2,8 +2,8 @@
 ' (SOAP-RPC xmlaanroep(string) As string, SOAPAction http://accxml.rdc.nl/server.php). The string
 ' sent holds a request message such as AANVRAGENAUTOPAS; the string returned holds either its answer
 ' (AANVRAGENAUTOPASANTWOORD: the RDC number, reference, service and version numbers sent come back,
-' with the messages of the registry, the last one 9999) or, where the request lacks what the
-' operation needs, the error message Err_van_rs6000 with MELDING MELDINGSNUMMER and text.
+' with the messages of the registry, the first naming the brand code sent, the last one 9999) or, where
+' the request lacks what the operation needs, the error message Err_van_rs6000 with MELDING MELDINGSNUMMER and text.
 Public Class clsRdcAccXml
 	Inherits clsSoapDienst
 
@@ -53,7 +53,7 @@ Public Class clsRdcAccXml
 				lokOpslag("Autopas") = "AP" & mtdVolgnummer()
 				Return New XElement("AANVRAGENAUTOPASANTWOORD", parBericht.Attribute("RELEASENUMMER"), parBericht.Attribute("VERSIENUMMER"), parBericht.Attribute("DIENST"),
 					New XElement("ALGEMENEGEGEVENS", lokAlgemeen.Element("RDCNUMMER"), lokAlgemeen.Element("REFERENTIE")),
-					New XElement("MELDING", New XAttribute("MELDINGSNUMMER", "0"), New XElement("MELDINGTEXT", "Autopas " & lokOpslag("Autopas") & " aangevraagd voor " & lokKenteken & " met stand " & lokStand & If(mtdWaarde(parBericht, "NAAMTAV") <> "", " t.a.v. " & mtdWaarde(parBericht, "NAAMTAV"), ""))),
+					New XElement("MELDING", New XAttribute("MELDINGSNUMMER", "0"), New XElement("MELDINGTEXT", "Autopas " & lokOpslag("Autopas") & " aangevraagd voor " & lokKenteken & " met stand " & lokStand & If(mtdWaarde(parBericht, "NAAMTAV") <> "", " t.a.v. " & mtdWaarde(parBericht, "NAAMTAV"), "") & ", merk " & mtdWaarde(parBericht, "MERKCODE"))),
 					New XElement("MELDING", New XAttribute("MELDINGSNUMMER", "9999"), New XElement("MELDINGTEXT", "")))
 			Case Else
 				Throw New clsBerichtFout(lokFunctie, "9000", "Onbekend bericht " & lokFunctie)
