@@ -1334,7 +1334,8 @@ Public Class frmBackup
 
 
         Catch ex As Exception
-
+            ' The wizard stays on this phase, so another backup can be chosen.
+            MsgBox("Het lezen van de back-up is niet gelukt. " & ex.Message, MsgBoxStyle.Information, "FendaVel")
 
         End Try
     End Sub
