@@ -37,6 +37,20 @@ Public Class PinTests
 	End Sub
 
 	<Fact>
+	Public Sub DamagedAnswerIsAskedAgainAndNeverTaken()
+		Using lokTerminal As New clsPinTerminal With {.prpBeschadigdeAntwoorden = 1}
+			lokTerminal.mtdStart()
+			Dim lokCCV As New clsCCVCommunicatie With {.prpPortName = lokTerminal.prpPortName}
+			Assert.Equal(clsCCVCommunicatie.enmTransactionResult.ecnTrOK, lokCCV.mtdPinTransactie(12.34D))
+			Assert.Equal(12.34D, lokCCV.prpAmount)
+			' damaged every time: no amount is taken
+			lokTerminal.prpBeschadigdeAntwoorden = 100
+			Assert.Equal(clsCCVCommunicatie.enmTransactionResult.encSlechtGeformatteerdBericht, lokCCV.mtdPinTransactie(12.34D))
+			Assert.Equal(0D, lokCCV.prpAmount)
+		End Using
+	End Sub
+
+	<Fact>
 	Public Sub RefusedRequestGivesNietGoedAndNoCardIssuer()
 		Using lokTerminal As New clsPinTerminal
 			lokTerminal.mtdStart()

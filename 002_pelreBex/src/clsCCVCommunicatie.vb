@@ -357,6 +357,7 @@ Public Class clsCCVCommunicatie
                     'First get the message type
                     For intTeller = 0 To 3
                         bytCharOntvangen = Me.varDataOntvanger.mtdGetNextByte
+                        Me.varIncommingLRC = Me.varIncommingLRC Xor bytCharOntvangen
 
                         'Check if wel got the rigth message, if not, send
                         ' not_done nummer = 84
@@ -368,6 +369,7 @@ Public Class clsCCVCommunicatie
                     'Now grab the terminal number
                     For intTeller = 0 To 7
                         bytPrtCharacter = Me.varDataOntvanger.mtdGetNextByte
+                        Me.varIncommingLRC = Me.varIncommingLRC Xor bytPrtCharacter
 
                         varMessage.Append(Chr(bytPrtCharacter))
                     Next
@@ -378,6 +380,7 @@ Public Class clsCCVCommunicatie
                     'Now grab the Amout
                     For intTeller = 0 To 11
                         bytPrtCharacter = Me.varDataOntvanger.mtdGetNextByte
+                        Me.varIncommingLRC = Me.varIncommingLRC Xor bytPrtCharacter
 
                         varMessage.Append(Chr(bytPrtCharacter))
                     Next
@@ -388,6 +391,7 @@ Public Class clsCCVCommunicatie
                     'and the Issuer Info
                     For intTeller = 0 To 1
                         bytPrtCharacter = Me.varDataOntvanger.mtdGetNextByte
+                        Me.varIncommingLRC = Me.varIncommingLRC Xor bytPrtCharacter
 
                         varMessage.Append(Chr(bytPrtCharacter))
                     Next
@@ -399,9 +403,18 @@ Public Class clsCCVCommunicatie
                     Dim transactionResult As enmTransactionResult
 
                     transactionResult = Me.varDataOntvanger.mtdGetNextByte
+                    Me.varIncommingLRC = Me.varIncommingLRC Xor CByte(transactionResult)
 
                     If Me.varDataOntvanger.mtdGetNextByte = 3 Then
-                        blnContinue = False
+                        ' The LRC follows ETX: the XOR of every byte after STX, ETX included. A good
+                        ' answer gets ACK; on NAK the terminal sends it again.
+                        If Me.varDataOntvanger.mtdGetNextByte = (Me.varIncommingLRC Xor 3) Then
+                            Me.varPort.Write(New Byte() {6}, 0, 1)
+                            blnContinue = False
+                        Else
+                            Me.varPort.Write(New Byte() {21}, 0, 1)
+                            transactionResult = enmTransactionResult.encSlechtGeformatteerdBericht
+                        End If
                     End If
 
                     retvalue = transactionResult

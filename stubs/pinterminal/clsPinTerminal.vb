@@ -3,7 +3,7 @@
 ' its port, with ptyshim.so preloaded so that Mono's SerialPort accepts a pty. It answers each request
 ' STX "00C1" + 56 characters + ETX + LRC with ACK (0x06), or NAK (0x15) when the LRC or the length is
 ' wrong, and then with STX "00D1" + terminal number (8) + the request's amount in cents (12) + card
-' issuer code (2) + result (1) + ETX, computed from the request.
+' issuer code (2) + result (1) + ETX + LRC, computed from the request, and again on each NAK.
 Imports System.Runtime.InteropServices
 Imports System.Text
 Imports System.Threading
@@ -63,6 +63,9 @@ Public Class clsPinTerminal
 
     ''' <summary>How many bytes of each answer it sends after the ACK; -1 sends them all (a terminal that stops answering halfway).</summary>
     Public Property prpAntwoordTekens() As Integer = -1
+
+    ''' <summary>How many times an answer is sent with one amount digit damaged (its LRC is the right answer's).</summary>
+    Public Property prpBeschadigdeAntwoorden() As Integer = 0
 
 #End Region
 
@@ -127,10 +130,13 @@ Public Class clsPinTerminal
         Dim lokInBericht As Boolean = False
         Dim lokLRC As Byte
         Dim lokByte As Integer
+        Dim lokLaatste As Byte() = Nothing
         Do
             lokByte = Me.mtdReadByte()
             If lokByte < 0 Then Exit Do
-            If lokByte = 2 Then             'STX: a request starts
+            If lokByte = &H15 AndAlso Not lokInBericht AndAlso lokLaatste IsNot Nothing Then
+                Me.mtdAntwoordWrite(lokLaatste)     'NAK: the answer again
+            ElseIf lokByte = 2 Then             'STX: a request starts
                 lokVerzoek.Length = 0
                 lokLRC = 0
                 lokInBericht = True
@@ -145,11 +151,14 @@ Public Class clsPinTerminal
                         Me.mtdWrite(New Byte() {&H15})
                     Else
                         Me.mtdWrite(New Byte() {&H6})
-                        Dim lokBytes As Byte() = Encoding.ASCII.GetBytes(Chr(2) & lokAntwoord & Chr(3))
-                        If Me.prpAntwoordTekens >= 0 AndAlso Me.prpAntwoordTekens < lokBytes.Length Then
-                            ReDim Preserve lokBytes(Me.prpAntwoordTekens - 1)
+                        lokLaatste = Encoding.ASCII.GetBytes(Chr(2) & lokAntwoord & Chr(3) & Chr(0))
+                        For lokIndex As Integer = 1 To lokLaatste.Length - 2
+                            lokLaatste(lokLaatste.Length - 1) = lokLaatste(lokLaatste.Length - 1) Xor lokLaatste(lokIndex)
+                        Next
+                        If Me.prpAntwoordTekens >= 0 AndAlso Me.prpAntwoordTekens < lokLaatste.Length Then
+                            ReDim Preserve lokLaatste(Me.prpAntwoordTekens - 1)
                         End If
-                        Me.mtdWrite(lokBytes)
+                        Me.mtdAntwoordWrite(lokLaatste)
                     End If
                 Else
                     lokVerzoek.Append(Chr(lokByte))
@@ -172,6 +181,16 @@ Public Class clsPinTerminal
         Loop
         Return -1
     End Function
+
+    ''' <summary>Sends an answer, damaged while prpBeschadigdeAntwoorden says so.</summary>
+    Private Sub mtdAntwoordWrite(ByVal parBytes As Byte())
+        Dim lokBytes As Byte() = CType(parBytes.Clone(), Byte())
+        If Me.prpBeschadigdeAntwoorden > 0 AndAlso lokBytes.Length > 20 Then
+            Me.prpBeschadigdeAntwoorden -= 1
+            lokBytes(20) = lokBytes(20) Xor CByte(8)
+        End If
+        Me.mtdWrite(lokBytes)
+    End Sub
 
     Private Sub mtdWrite(ByVal parBytes As Byte())
         If parBytes.Length > 0 Then write(Me.varMaster, parBytes, New IntPtr(parBytes.Length))
